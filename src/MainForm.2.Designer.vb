@@ -1,0 +1,51 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NewContestToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenExistingContestToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents DatabaseUtilitiesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ImportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UpdateDatabasesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TruncateLogToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenPublicFolderToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DXClusterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuRadioContgrol As ToolStripMenuItem
+    Friend WithEvents ShowOMXYLTableToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuOffLine As ToolStripMenuItem
+    Friend WithEvents UpdateContestUsersForLogToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ConfigurationToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ApplicaitonToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PersonalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LookupToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DXClusterToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ContestToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProcessContestToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ArchiveDeleteContestToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AwardsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents QSLToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuShortCut As ToolStripMenuItem
+    Friend WithEvents mnuAdd As ToolStripMenuItem
+    Friend WithEvents mnuDelete As ToolStripMenuItem
+    Friend WithEvents mnuUpdate As ToolStripMenuItem
+    Friend WithEvents mnuNote As ToolStripMenuItem
+    Friend WithEvents mnuInfo As ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ReadmeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RevisionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents stDate As ToolStripStatusLabel
+    Friend WithEvents StTime As ToolStripStatusLabel
+    Friend WithEvents stBD As ToolStripStatusLabel
+    Friend WithEvents stContestMode As ToolStripStatusLabel
+    Friend WithEvents SteditMode As ToolStripStatusLabel
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents bs1 As BindingSource
+End Class

@@ -1,0 +1,49 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FontAndColorsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContestNamesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CountryToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CountyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DXCusterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EPCToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OMXYLToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents P070ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrefixToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TenTenUSersDB95ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UtilityToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ShowScoreboardToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Win1010ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ADIFToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ADIFToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CSVToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As SaveFileDialog
+    Friend WithEvents AutoSizeColumnsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LogServerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents AlgnCountryDXCCToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GridSquareUpdateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents USCountyUpdateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZipToCountyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InitilizeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BarsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DXCountriesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents USCountiesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents WASToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents MemberLookupToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents VPLookupToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents lblCapsLock As ToolStripStatusLabel
+    Friend WithEvents pb1 As ProgressBar
+    Friend WithEvents layoutLog As TableLayoutPanel
+    Friend WithEvents layutLogTop As TableLayoutPanel
+    Friend WithEvents Label1 As Label
+    Friend WithEvents log_lbltenten As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents lblUSCounty As Label
+    Friend WithEvents Label6 As Label
+End Class

@@ -1,0 +1,271 @@
+Imports System.Data.SQLite
+
+Public Class frmDataUtility
+    Dim isActive As Boolean = False
+    Dim tablename As String = ""
+    Public isshowing = False
+    Dim da As SQLite.SQLiteDataAdapter
+    Dim ds As DataSet
+    Dim cmd As SQLiteCommand
+    Private Sub frmDataUtility_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        ' The colors are applied only on the first activation.
+        If isActive = False Then
+            Me.BackColor = FormColor
+            Me.ForeColor = LabelColor
+            isActive = True
+        End If
+    End Sub
+    Sub Execute(ByVal sql As String, name As String)
+        ' note that field names must be predefined for this to work
+        MainForm.Cursor = Cursors.AppStarting
+        ' This lets the AppStarting cursor paint before the fill blocks the UI thread. The Shown
+        ' handler restores the default cursor.
+        Application.DoEvents()
+        tablename = name
+        lblName.Text = tablename
+        cmd = New SQLiteCommand(sql)
+        da = New SQLiteDataAdapter(cmd)
+        ' The builder generates the insert, update and delete commands that da.Update uses on
+        ' close. It depends on the select returning a primary key column.
+        Dim cb As New SQLiteCommandBuilder(da)
+        ds = New DataSet
+        ' This replaces the connectionless command above with one bound to cn, which Fill and the
+        ' builder need.
+        da.SelectCommand = New SQLite.SQLiteCommand(sql, cn)
+        da.Fill(ds, tablename)
+        bs1.DataSource = ds.Tables(tablename)
+        BindingNavigator1.BindingSource = bs1
+        dgv.DataSource = bs1
+        ' Every query passed in must return a pkey column. A missing column gives Nothing here and
+        ' throws.
+        dgv.Columns("pkey").Visible = False    ' hide the pkey column
+        Label1.Visible = tablename.Contains("Country")
+        ' Table names are matched by substring, and the first matching branch wins. Each width
+        ' array sets columns 0 to its upper bound, so the grid must have at least that many
+        ' columns.
+        If tablename.Contains("Contest") Then
+            search.Visible = False
+            btnSearch.Visible = False
+            lblSearch.Text = ""
+            Dim i As Integer
+            For i = 0 To wdContest.GetUpperBound(0)
+                dgv.Columns(i).Width = wdContest(i)
+            Next
+        ElseIf tablename.Contains("Country") Then
+            search.Visible = True
+            btnSearch.Visible = True
+            lblSearch.Text = "Country Name"
+            dgv.AutoResizeColumns()
+        ElseIf tablename.Contains("County") Then
+            search.Visible = True
+            btnSearch.Visible = True
+            lblSearch.Text = "County Name"
+            dgv.AutoResizeColumns()
+        ElseIf tablename.Contains("EPC") Then
+            search.Visible = True
+            btnSearch.Visible = True
+            lblSearch.Text = "Callsign"
+            Dim i As Integer
+            For i = 0 To wdEPC.GetUpperBound(0)
+                dgv.Columns(i).Width = wdEPC(i)
+            Next
+        ElseIf tablename.Contains("P070") Then
+            search.Visible = True
+            btnSearch.Visible = True
+            lblSearch.Text = "Callsign"
+            Dim i As Integer
+            For i = 0 To wd070.GetUpperBound(0)
+                dgv.Columns(i).Width = wd070(i)
+            Next
+        ElseIf tablename.Contains("State") Then
+            search.Visible = False
+            btnSearch.Visible = False
+            lblSearch.Text = ""
+            Dim i As Integer
+            For i = 0 To wdState.GetUpperBound(0)
+                dgv.Columns(i).Width = wdState(i)
+            Next
+        ElseIf tablename.Contains("User") Then
+            search.Visible = True
+            btnSearch.Visible = True
+            lblSearch.Text = "Callsign or Ten-Ten"
+            Dim i As Integer
+            For i = 0 To wdDB95.GetUpperBound(0)
+                dgv.Columns(i).Width = wdDB95(i)
+            Next
+        ElseIf tablename.Contains("Mode") Then
+            search.Visible = False
+            btnSearch.Visible = False
+            lblSearch.Text = ""
+            Dim i As Integer
+            For i = 0 To wdModes.GetUpperBound(0)
+                dgv.Columns(i).Width = wdModes(i)
+            Next
+        ElseIf tablename.Contains("Prefix") Then
+            search.Visible = True
+            btnSearch.Visible = True
+            lblSearch.Text = "Prefix"
+            Dim i As Integer
+            For i = 0 To wdPrefix.GetUpperBound(0)
+                dgv.Columns(i).Width = wdPrefix(i)
+            Next
+            ' Prefix queries must return a dummy column.
+            dgv.Columns("dummy").Visible = False    ' hide the dummy column
+        ElseIf tablename.Contains("Zip") Then
+            search.Visible = True
+            btnSearch.Visible = True
+            lblSearch.Text = "@Zicode, !City, #County"
+            Dim i As Integer
+            For i = 0 To wdzips.GetUpperBound(0)
+                dgv.Columns(i).Width = wdzips(i)
+            Next
+            ' Zip queries must return a Country column.
+            dgv.Columns("Country").Visible = False    ' hide the country column
+        Else
+            dgv.AutoResizeColumns()
+        End If
+        If name.Contains("County") Then
+            btnUpdate.Visible = True
+        Else
+            btnUpdate.Visible = False
+        End If
+    End Sub
+
+    Private Sub frmDataUtility_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        ' make header(RasterHeader) bold
+        dgv.ColumnHeadersDefaultCellStyle.Font = New Font(dgv.ColumnHeadersDefaultCellStyle.Font, FontStyle.Bold)
+    End Sub
+
+    Private Sub btnDismiss_Click(sender As Object, e As EventArgs) Handles btnDismiss.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmDataUtility_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        MainForm.Cursor = Cursors.Default
+    End Sub
+
+#Region "Column widths"
+    Dim wdContest() As Integer = {138, 275, -1}
+    Dim wdCountry() As Integer = {59, 247, 43, 40, 62, 76, 40, 61, -1}
+    Dim wdCounty() As Integer = {43, 154, 100, 100, 150, -1}
+    Dim wdEPC() As Integer = {110, 65, -10}
+    Dim wdModes() As Integer = {105, -1, 55, 55}
+    Dim wd070() As Integer = {86, 65, -1}
+    Dim wdState() As Integer = {36, 122, 76, -1}
+    Dim wdPrefix() As Integer = {-1, 59, 153, -1}
+    Dim wdDB95() As Integer = {70, 100, 150, 200, -1}
+    Dim wdzips() As Integer = {56, 350, 68, 200, 150, 150, 88, 68}
+
+#End Region
+
+#Region "Search"
+
+    Private Sub Search_Users()
+        Dim searchfor As String = search.Text.ToUpper
+        Dim srch As String
+        Dim sortby As String
+        ' Numeric input searches TENTEN exactly, for example "123" gives TENTEN = 123. Other input
+        ' matches a callsign prefix, for example "w1" gives CALLSIGN LIKE 'W1%'. Empty input
+        ' clears the filter.
+        If Not IsNumeric(searchfor) Then
+            ' Single quotes are doubled so the text stays inside the filter's string literal.
+            srch = "CALLSIGN LIKE '" + searchfor.Replace("'", "''") + "%'"
+            sortby = "CALLSIGN"
+        Else
+            srch = "TENTEN = " + searchfor
+            sortby = "TENTEN"
+        End If
+        If searchfor <> "" Then
+            bs1.Filter = srch
+            bs1.Sort = sortby
+        Else
+            search.Text = ""
+            bs1.Filter = ""
+        End If
+    End Sub
+
+    Private Sub Search_Country()
+        Dim searchfor As String = search.Text.ToUpper
+        Dim srch As String
+        srch = "name like '" + searchfor.Replace("'", "''") + "%'"
+        If searchfor <> "" Then
+            bs1.Filter = srch
+            bs1.Sort = "name"
+        Else
+            search.Text = ""
+            bs1.Filter = ""
+        End If
+    End Sub
+
+    Private Sub Search_State()
+        Dim searchfor As String = search.Text.ToUpper
+        Dim srch As String
+        srch = "name like '" + searchfor.Replace("'", "''") + "%'"
+        If searchfor <> "" Then
+            bs1.Filter = srch
+            bs1.Sort = "name"
+        Else
+            search.Text = ""
+            bs1.Filter = ""
+        End If
+    End Sub
+#End Region
+
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
+        If tablename.Contains("User") Then
+            Search_Users()
+        ElseIf tablename.Contains("Country") Then
+            Search_Country()
+        ElseIf tablename.Contains("County") Then
+            ' County tables reuse the name-prefix search.
+            Search_State()
+        ElseIf tablename.Contains("Zip") Then
+            Search_Zip()
+        End If
+    End Sub
+    Private Sub Search_Zip()
+        Dim srch As String = ""
+        Dim searchfor As String = search.Text
+        ' The first character picks the column, for example "@021" gives ZIP like '021%'. Text
+        ' without a prefix leaves srch empty, so the filter is cleared but the rows are still
+        ' sorted by ZIP.
+        If searchfor.StartsWith("@") Then
+            srch = "ZIP like '" + searchfor.Substring(1).Replace("'", "''") + "%'"
+        ElseIf searchfor.StartsWith("!") Then
+            srch = "CITY LIKE '" + searchfor.Substring(1).Replace("'", "''") + "%'"
+        ElseIf searchfor.StartsWith("#") Then
+            srch = "COUNTY LIKE '" + searchfor.Substring(1).Replace("'", "''") + "%'"
+        End If
+        If searchfor <> "" Then
+            bs1.Filter = srch
+            bs1.Sort = "ZIP ASC"
+
+        Else
+            search.Text = ""
+            bs1.Filter = ""
+            bs1.Sort = ""
+        End If
+    End Sub
+
+
+    Private Sub dgv_KeyUp(sender As Object, e As KeyEventArgs) Handles dgv.KeyUp
+        ' if we're on a 'deleted' country record, then show its notes
+        If tablename.Contains("Country") AndAlso e.KeyCode = Keys.D AndAlso e.Modifiers = Keys.Control AndAlso dgv.SelectedRows.Count > 0 AndAlso dgv.SelectedRows.Item(0).Cells("deleted").Value.ToString = "Y" Then
+            Dim msg As String = dgv.SelectedRows.Item(0).Cells("Notes").Value.ToString
+            MessageBox.Show(Me, msg, "Delete Country")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Execute must have run before the form closes, because ds and da are set only there. Edits
+    ''' reach the database through the commands generated by the builder attached in Execute.
+    ''' </summary>
+    Private Sub frmDataUtility_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        If ds.HasChanges Then
+            da.Update(ds, tablename)
+        End If
+
+    End Sub
+
+End Class
