@@ -1,37 +1,5 @@
 Public Class IniFiles
 
-    'Win API functions used to read/write to ini files
-    Private Declare Ansi Function GetPrivateProfileString Lib "kernel32.dll" Alias "GetPrivateProfileStringA" (
-    ByVal lpApplicationName As String,
-    ByVal lpKeyName As String,
-    ByVal lpDefault As String,
-    ByVal lpReturnedString As System.Text.StringBuilder,
-    ByVal nSize As Integer,
-    ByVal lpFileName As String) As Integer
-
-    Private Declare Ansi Function WritePrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (
-    ByVal lpApplicationName As String,
-    ByVal lpKeyName As String,
-    ByVal lpString As String,
-    ByVal lpFileName As String) As Integer
-
-    Private Declare Ansi Function GetPrivateProfileInt Lib "kernel32.dll" Alias "GetPrivateProfileIntA" (
-    ByVal lpApplicationName As String,
-    ByVal lpKeyName As String,
-    ByVal nDefault As Integer,
-    ByVal lpFileName As String) As Integer
-
-    ''' <summary>
-    ''' Alias of WritePrivateProfileStringA with Integer parameters, so Nothing is passed as a null
-    ''' pointer. A call with null section, key and string only flushes the cached file.
-    ''' </summary>
-    Private Declare Ansi Function FlushPrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (
-    ByVal lpApplicationName As Integer,
-    ByVal lpKeyName As Integer,
-    ByVal lpString As Integer,
-    ByVal lpFileName As String) As Integer
-
-
     'Variables
     Private strFilename As String
 

@@ -11,7 +11,6 @@ Imports Microsoft.Win32
 Imports System.Runtime.CompilerServices
 
 Module Module1
-    Public Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long, ByVal dwNewLong As Long) As Long
     ''' <summary>
     ''' Each PM_ value is a distinct power of two, so flags can be combined with Or and tested with
     ''' And.
@@ -118,7 +117,6 @@ CREATE INDEX [_dxcc] ON [country]([dxcc]);"
     Public Declare Sub pGetVersionNr Lib "raccd32a.dll" (ByVal AVersionNr As Integer)
     Public Declare Sub pCheckDatabaseFormat Lib "raccd32a.dll" (<MarshalAs(UnmanagedType.AnsiBStr)> ByRef ADriveInfo As String, ByRef AResult As Integer, ByRef AErrorCode As Short)
     Public Declare Sub pGetCallInfo Lib "raccd32a.dll" (<MarshalAs(UnmanagedType.AnsiBStr)> ByRef DriveInfo As String, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef ACall As String, <MarshalAs(UnmanagedType.AnsiBStr)> ByRef aInfo As String, ByRef AErrorCode As Short)
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Long, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Long) As Long
     Public cn As SQLite.SQLiteConnection
     Public ini As IniFiles
     ''' <summary>
@@ -1114,24 +1112,4 @@ CREATE INDEX [_dxcc] ON [country]([dxcc]);"
             qsl = ""
         End Sub
     End Class
-    Public Structure TFccRec
-        Dim callsign As String
-        Dim entity_name As String
-        Dim first_name As String
-        Dim mi As String
-        Dim last_name As String
-        Dim street_address As String
-        Dim po_box As String
-        Dim city As String
-        Dim county As String
-        Dim state As String
-        Dim zip_code As String
-        Dim operator_class As String
-        Dim previous_callsign As String
-        Dim license_status As String
-        Dim grant_date As String
-        Dim expired_date As String
-        Dim effective_date As String
-        Dim last_action_date As String
-    End Structure
 End Module

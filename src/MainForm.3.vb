@@ -133,6 +133,7 @@ Partial Public Class MainForm
                 Next
             End If
             MenuStrip1.BackColor = Me.BackColor
+            MenuStrip1.Renderer = New clsMenuRenderer
             SetEditMode(False)
             Timer1.Enabled = True
             ' Must be set before ClearEditor and SetEditMode, because both do nothing while

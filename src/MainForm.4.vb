@@ -5,10 +5,6 @@ Imports Win1010V4.MyApplication
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Property OffLineLogging As Boolean
-    Property CurrentRecord As Integer
-    Property EditMode As Boolean
-
     Private Sub UpdateLogRecord()
         Dim d As New TCH95db
         ' While EditMode is True, log_tenten_Leave skips its checks, so the clearing and reloading

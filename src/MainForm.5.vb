@@ -315,9 +315,8 @@ Partial Public Class MainForm
             ls_version = New Version(Application.ProductVersion)
             ss_version = New Version(sversion)
         Catch ex As Exception
-            ' Any download or parse failure is rethrown as a general exception, so the caller gets
-            ' an exception rather than False.
-            Throw (New Exception("Oops!! ERROR has occured, something is wrong with your address"))
+            ' Any download or parse failure means no update is offered.
+            Return False
         End Try
         ' Versions compare part by part, so 4.10 is newer than 4.9.
         update = ss_version > ls_version

@@ -130,6 +130,70 @@ Public Class MyLookup
         End Try
 
     End Sub
+    ''' <summary>
+    ''' HamCall has no session: every lookup sends the credentials. The reply's callsign element
+    ''' carries its values as attributes or as child elements; an error element's text goes to
+    ''' rc.error.
+    ''' </summary>
+    Private Sub FetchHamCall(ByVal callsign As String)
+        Dim username As String
+        Dim pass As String
+        Dim url As String
+        Dim doc As New System.Xml.XmlDocument
+
+        username = ini.GetString("Lookup", "HAMCALLUSER", "")
+        pass = ini.GetString("Lookup", "HAMCALLPASS", "")
+        url = ini.GetString("Lookup", "HAMCALLURL", "https://hamcall.net/call")
+        url &= "?username=" & Uri.EscapeDataString(username) & "&password=" & Uri.EscapeDataString(pass) &
+            "&rawlookup=1&callsign=" & Uri.EscapeDataString(callsign)
+
+        Try
+            Using wc As New System.Net.WebClient
+                doc.LoadXml(wc.DownloadString(url))
+            End Using
+            Dim errs As System.Xml.XmlNodeList = doc.GetElementsByTagName("error")
+            Dim calls As System.Xml.XmlNodeList = doc.GetElementsByTagName("callsign")
+            If errs.Count > 0 AndAlso errs(0).InnerText.Trim <> "" Then
+                rc.error = errs(0).InnerText.Trim
+            ElseIf calls.Count = 0 Then
+                rc.error = "No HamCall record found for " & callsign
+            Else
+                Dim n As System.Xml.XmlNode = calls(0)
+                rc.callsign = HamCallField(n, "call").ToUpper
+                rc.FirstName = TitleCase(HamCallField(n, "first_name"))
+                rc.LastName = TitleCase(HamCallField(n, "last_name"))
+                rc.address = HamCallField(n, "address")
+                rc.city = TitleCase(HamCallField(n, "city"))
+                rc.state = HamCallField(n, "state")
+                rc.ZipCode = HamCallField(n, "zip")
+                rc.country = HamCallField(n, "country")
+                rc.county = HamCallField(n, "county")
+                rc.grid = HamCallField(n, "grid")
+                rc.latitude = HamCallField(n, "latitude")
+                rc.longitude = HamCallField(n, "longitude")
+                rc.opclass = HamCallField(n, "class")
+                DoExtras(callsign)
+            End If
+        Catch ex As Exception
+            Dim msg As String
+            msg = "The following Error has occured In the HamCall routine.  Please report this To the development team." & vbCrLf & ex.Message
+
+            MessageBox.Show(Me, msg, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' The attribute of that name, else the child element's text, else "".
+    ''' </summary>
+    Private Function HamCallField(ByVal n As System.Xml.XmlNode, ByVal name As String) As String
+        If n.Attributes IsNot Nothing AndAlso n.Attributes(name) IsNot Nothing Then
+            Return n.Attributes(name).Value.Trim
+        End If
+        For Each c As System.Xml.XmlNode In n.ChildNodes
+            If c.Name = name Then Return c.InnerText.Trim
+        Next
+        Return ""
+    End Function
     Private Sub FetchQRZ(ByVal callsign As String)
         Dim username As String
         Dim pass As String
