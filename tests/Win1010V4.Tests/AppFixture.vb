@@ -44,6 +44,52 @@ Public Class AppFixture
         End If
     End Sub
 
+    ''' <summary>
+    ''' Answers the next modal window that opens (a message box or a dialog) as a user would:
+    ''' onShown may fill it in, then the button with this text is clicked. The text of every window
+    ''' answered is kept in Answered.
+    ''' </summary>
+    Public Sub AnswerNext(buttonText As String, Optional onShown As Action(Of Form) = Nothing)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each w As Form In Application.OpenForms
+                    If Not w.Modal OrElse Not w.Visible Then Continue For
+                    Dim b As Button = FindButton(w, buttonText)
+                    If b Is Nothing Then Continue For
+                    t.Stop()
+                    t.Dispose()
+                    ' Mono's message box draws its text: it is read from the box's own field.
+                    Dim message = w.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Answered.Add(w.Text & ": " & If(message?.GetValue(w), "") & " " & String.Join(" ", AllText(w)))
+                    If onShown IsNot Nothing Then onShown(w)
+                    b.PerformClick()
+                    Return
+                Next
+            End Sub
+        t.Start()
+    End Sub
+
+    Public ReadOnly Answered As New List(Of String)
+
+    Private Shared Function FindButton(c As Control, text As String) As Button
+        For Each child As Control In c.Controls
+            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = text Then Return DirectCast(child, Button)
+            Dim b As Button = FindButton(child, text)
+            If b IsNot Nothing Then Return b
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Iterator Function AllText(c As Control) As IEnumerable(Of String)
+        For Each child As Control In c.Controls
+            If child.Text <> "" Then Yield child.Text
+            For Each t As String In AllText(child)
+                Yield t
+            Next
+        Next
+    End Function
+
     Public Function Scalar(sql As String) As String
         Return Module1.dm.ExecuteScalar(sql)
     End Function
@@ -51,6 +97,10 @@ Public Class AppFixture
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Close()
         Form.Dispose()
+        Try
+            Directory.Delete(Root, True)
+        Catch ex As IOException
+        End Try
     End Sub
 End Class
 
