@@ -279,10 +279,13 @@ Partial Public Class MainForm
         da.SelectCommand = New SQLiteCommand(sql, cn)
         ' The commands are generated from the select above, so they only cover the columns in
         ' LogColNames.
-        da.UpdateCommand = New SQLiteCommandBuilder(da).GetUpdateCommand
+        ' The update finds its row by pkey alone: read-back dates and flag texts don't compare equal.
+        da.UpdateCommand = New SQLiteCommandBuilder(da) With {.ConflictOption = ConflictOption.OverwriteChanges}.GetUpdateCommand
         da.DeleteCommand = New SQLiteCommandBuilder(da).GetDeleteCommand
         da.InsertCommand = New SQLiteCommandBuilder(da).GetInsertCommand
         da.Fill(ds, "log")
+        ' Unbound first: Mono's grid keeps its old row position when the new list is shorter, and throws.
+        dgv.DataSource = Nothing
         bs1.DataSource = ds.Tables("log")
         bn1.BindingSource = bs1
         dgv.DataSource = bs1

@@ -72,8 +72,8 @@ Partial Public Class MainForm
         log_vp.Enabled = band = "10M"
         log_lbltenten.Enabled = band = "10M"
         log_lblvp.Enabled = band = "10M"
-        ' The band is saved to the ini file as well as to the current record.
-        ini.WriteString("Application", "Band", band)
+        ' The band is saved to the settings (and the ini file) as well as to the current record.
+        AppSettings.CurrentBand = band
         logrecord.band = band
 
     End Sub
@@ -505,7 +505,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub log_btnclear_Click(sender As Object, e As EventArgs) Handles log_btnclear.Click
+    Private Sub log_btnclear_Click(sender As Object, e As EventArgs) Handles log_btnclear.Click, ClearEditorToolStripMenuItem.Click
         SetEditMode(0)
     End Sub
 

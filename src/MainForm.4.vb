@@ -13,7 +13,7 @@ Partial Public Class MainForm
         ' log_time holds four digits without a colon, so "1432" becomes "14:32" before it is
         ' joined to the date text; a time shorter than two characters makes Insert throw.
         d.date_time = Convert.ToDateTime(log_date.Text & " " & log_time.Text.Insert(2, ":"))
-        d.callsign = logrecord.callsign
+        d.callsign = log_callsign.Text
         d.name = logrecord.name
         d.mobile = logrecord.MOBILE
         ' For US contacts the qth list holds states; otherwise it holds countries, so state and
@@ -496,8 +496,8 @@ Partial Public Class MainForm
         Dim sixth As Integer = row("P070")
         If sixth <> 0 Then log_p070.Text = sixth.ToString
 
-        ' A file in PublicFolder named after the callsign marks that the call has a note.
-        hascallnote.Visible = File.Exists(PublicFolder & log_callsign.Text)
+        ' The <CALL>.not file NoteEdit writes in PublicFolder marks that the call has a note.
+        hascallnote.Visible = File.Exists(PublicFolder & log_callsign.Text.ToUpper & ".not")
         edSearch.Clear()
 
     End Sub
