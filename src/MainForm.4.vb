@@ -502,7 +502,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub dgv_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv.CellContentDoubleClick
+    Private Sub dgv_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv.CellDoubleClick
         ' A negative row index is the header row, which holds no record.
         If e.RowIndex < 0 Then Return
         ClearEditor()

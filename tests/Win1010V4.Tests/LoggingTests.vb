@@ -60,7 +60,7 @@ Public Class LoggingTests
 
     ''' <summary>Double-clicks the grid row of the callsign, which loads it into the editor.</summary>
     Private Sub DoubleClickRow(callsign As String)
-        Dim raise = GetType(DataGridView).GetMethod("OnCellContentDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim raise = GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         raise.Invoke(f.dgv, {New DataGridViewCellEventArgs(f.dgv.Columns("Callsign").Index, RowOf(callsign))})
         app.Pump()
     End Sub
@@ -89,6 +89,11 @@ Public Class LoggingTests
             Assert.Equal("599", f.log_rstr.Text)
             Assert.Equal("599", f.log_rsts.Text)
             Assert.StartsWith("Bearing ", f.stBD.Text)
+            f.rbUS.Checked = True
+            f.log_qth.SelectedItem = "TX"
+            f.log_county.SelectedItem = "Harris"
+            Assert.StartsWith("EL29", f.log_grid.Text)
+            Assert.Equal("Harris", logrecord.county)
             f.log_btnclear.PerformClick()
             TypeAndLeave(f.log_callsign, "LT2FILL/M")
             Assert.True(f.log_mobile.Checked)
