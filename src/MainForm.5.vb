@@ -281,6 +281,7 @@ Partial Public Class MainForm
 
     Private Sub radio_IsClosed() Handles radio.IsClosed
         Me.RadioEnabled = False
+        radio = Nothing
 
     End Sub
 

@@ -229,6 +229,8 @@ Public Class RadioControl
         ' start OmniRig immediately
 
         If OmniRigEngine Is Nothing Then OmniRigEngine = New OmniRigX
+        ' Forget the last frequency, so that the rig's is shown even when it is the same.
+        mCurrentFreq = 0
 
         ' set current rig type
         SelectRig(OurRigNo)
@@ -418,6 +420,11 @@ Public Class RadioControl
 
         RadioEnable = Not RadioEnable
 
+    End Sub
+
+    Private Sub rbRig_CheckedChanged(sender As Object, e As EventArgs) Handles rbRig1.CheckedChanged, rbRig2.CheckedChanged
+        OurRigNo = If(rbRig2.Checked, 2, 1)
+        If RadioEnable Then SelectRig(OurRigNo)
     End Sub
 
     Private Sub btn160_Click(sender As Object, e As EventArgs) Handles btn160.Click, btnGen.Click, btn60.Click, btn40.Click,
