@@ -23,7 +23,11 @@ Public Class AppFixture
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Module1.ApplicationFolder = Environment.CurrentDirectory & "/"
         AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
-        Form = New MainForm
+        ' The program reaches its main form as MainForm's default instance, as My.MyApplication
+        ' starts it.
+        Dim forms As Object = GetType(MainForm).Assembly.GetType("Win1010V4.My.MyProject").
+            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Form = forms.MainForm
         Form.Show()
         Form.Activate()
         Pump()

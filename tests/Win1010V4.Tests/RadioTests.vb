@@ -20,10 +20,6 @@ Public Class RadioTests
     ''' Options > Show Radio Control, then Enable; the window is closed again by CloseRadio.
     ''' </summary>
     Private Function OpenRadio() As RadioControl
-        ' The program reaches its main form as MainForm's default instance (StopOmniRig,
-        ' RadioControl's closing, the cluster): the fixture's form is made that instance.
-        Dim forms = GetType(MainForm).Assembly.GetType("Win1010V4.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        forms.GetType.GetField("m_MainForm").SetValue(forms, app.Form)
         If app.Form.radio Is Nothing Then app.Form.mnuRadioContgrol.PerformClick()
         app.Pump()
         If Not app.Form.radio.RadioEnable Then app.Form.radio.btnEnable.PerformClick()
