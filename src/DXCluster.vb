@@ -94,10 +94,10 @@ Public Class DXCluster
 
                       If recording = True Then
                           Dim responses() As String
-                          ' Only chunks containing CRLF are split. A line that arrives across two
-                          ' chunks is queued as two entries.
+                          ' Only chunks containing CRLF are split, at each CRLF. A line that arrives
+                          ' across two chunks is queued as two entries.
                           If sData.Contains(vbCrLf) Then
-                              responses = sData.Split(vbCr)
+                              responses = sData.Split({vbCrLf}, StringSplitOptions.None)
                           Else
                               responses = {sData}
                           End If

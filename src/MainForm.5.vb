@@ -284,6 +284,11 @@ Partial Public Class MainForm
 
     End Sub
 
+    Private Sub btnDXSpot_Click(sender As Object, e As EventArgs) Handles btnDXSpot.Click
+        ' The radio's frequency goes out in kHz, the mode as the spot's comment.
+        cluster.SendDX(log_callsign.Text, (radio.CurrentFreq / 1000).ToString("0.0", Globalization.CultureInfo.InvariantCulture), log_modes.Text)
+    End Sub
+
     Private Sub log_name_Leave(sender As Object, e As EventArgs) Handles log_name.Leave
         ' The typed name reaches the log record only when focus leaves the box.
         logrecord.Name = log_name.Text
