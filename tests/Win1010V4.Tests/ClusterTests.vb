@@ -136,10 +136,6 @@ Public Class ClusterTests
 
         Dim row As DataGridViewRow = c.dgv.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells(0).Value = "VK7XYZ")
         c.dgv.CurrentCell = row.Cells(0)
-        ' The program's main form is MainForm's default instance, whose radio the double-click
-        ' tunes; here the test's form plays that part.
-        Dim forms As Object = GetType(MainForm).Assembly.GetType("Win1010V4.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        forms.MainForm.radio = f.radio
         Raise(c.dgv, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row.Index))
         app.Pump()
         Assert.Equal(28125000, f.radio.CurrentFreq)
