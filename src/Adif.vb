@@ -57,7 +57,7 @@ Module Adif
     ''' </summary>
     Dim _adifTags As String() =
         {
-            "<QSO_DATE:", "<TIME_ON:", "<CALL:", "<NAME:", "<NOTES:", "<RST_SENT:", "<RST_RCVD:", "<BAND:", "<MODE:",
+            "<QSO_DATE:", "<TIME_ON:", "<CALL:", "<NAME:", "<NOTES:", "<MODE:", "<RST_SENT:", "<RST_RCVD:", "<BAND:",
             "<DXCC:", "<STATE:", "<CNTY:", "<GRIDSQUARE:", "<TEN_TEN:", "<QSL_SENT:", "<QSLSDATE:", "<QSL_RCVD:",
             "<QSLRDATE:", "<EQSL_QSL_SENT:", "<EQSL_QSLSDATE:", "<EQSL_QSL_RCVD:", "<EQSL_QSLRDATE:",
             "<LOTW_QSL_SENT:",
@@ -496,15 +496,15 @@ Module Adif
         Dim pos As Integer
         t = tag & "8:d"
         If line.Contains(t) Then
-            pos = line.ToUpper.IndexOf(t)
-            res = line.Substring(pos + t.Length + 2, 8)
+            pos = line.IndexOf(t)
+            res = line.Substring(pos + t.Length + 1, 8)
             ' The later dash goes in first so that index 4 still points into the undashed digits;
             ' "19000101" becomes "1900-01-01".
             res = res.Insert(6, "-")
             res = res.Insert(4, "-")
         Else
             pos = line.IndexOf(tag)
-            res = line.Substring(pos + tag.Length + 3, 8)
+            res = line.Substring(pos + tag.Length + 2, 8)
             res = res.Insert(6, "-")
             res = res.Insert(4, "-")
         End If
@@ -553,8 +553,8 @@ Module Adif
         sql = sql & "'" & SqlText(rec.callsign) & "',"
         sql = sql & "'" & SqlText(rec.name) & "',"
         sql = sql & "'" & SqlText(rec.Notes) & "',"
-        sql = sql & SqlNumber(rec.RstSnt) & ","
         sql = sql & SqlNumber(rec.RstRcv) & ","
+        sql = sql & SqlNumber(rec.RstSnt) & ","
         sql = sql & "'" & SqlText(rec.Band) & "',"
         sql = sql & "'" & SqlText(rec.Mode) & "',"
         sql = sql & "'" & SqlText(rec.State) & "',"
@@ -569,9 +569,10 @@ Module Adif
         sql = sql & SqlNumber(rec.dxcc) & ","
         sql = sql & "'" & SqlText(rec.Country) & "',"
 
-        ' Fifteen fixed defaults fill VP through LOTW, keeping the value count at 30 with the
-        ' prefix last.
-        sql = sql & "0,0,0,'-','-','-','-','-','-','-','-',0,0,0,0,"
+        ' VP, EPC and P070 (0 when absent), then twelve fixed defaults through LOTW, keeping the
+        ' value count at 30 with the prefix last.
+        sql = sql & SqlNumber(If(rec.vp = "", "0", rec.vp)) & "," & SqlNumber(If(rec.epc = "", "0", rec.epc)) & "," & SqlNumber(If(rec.p070 = "", "0", rec.p070)) & ","
+        sql = sql & "'-','-','-','-','-','-','-','-',0,0,0,0,"
 
 
         sql = sql & "'" & SqlText(GetPrefix(rec.callsign)) & "')"

@@ -11,7 +11,7 @@ Imports System.Text.RegularExpressions
 ''' </summary>
 Public Class Win1010Import
     Dim isContestMode As Boolean = False
-    Dim DefaultPath As String = "C:\Win1010"
+    Dim DefaultPath As String = Path.GetFullPath("C:\Win1010")
     Dim countylist() As String
     Private mch95path As String
     Private mlogpath As String
@@ -162,8 +162,8 @@ Public Class Win1010Import
                     name += Chr(data(p + 10))
                 Next
                 qth = ""
-                For p = 0 To 15
-                    qth += Chr(data(p + 21))
+                For p = 0 To 14
+                    qth += Chr(data(p + 22))
                 Next
                 callsign = callsign.Trim
                 name = name.Trim
@@ -199,6 +199,10 @@ Public Class Win1010Import
             While fs.Read(data, 0, data.Length) > 0
                 omxyl.par1 = BitConverter.ToInt32(data, 0)
                 omxyl.part2 = BitConverter.ToInt32(data, 4)
+                Dim cmd As New SQLiteCommand("insert into OMXYL (Pair1,Pair2) values ($p1,$p2)", dm.Cnn)
+                cmd.Parameters.AddWithValue("p1", omxyl.par1)
+                cmd.Parameters.AddWithValue("p2", omxyl.part2)
+                cmd.ExecuteNonQuery()
                 ProgOMXYL.Value += 1
                 Application.DoEvents()
             End While
