@@ -1,5 +1,3 @@
-Imports System.Text
-
 <Collection("App")>
 Public Class ImportExportTests
     Implements IDisposable
@@ -112,7 +110,7 @@ Public Class ImportExportTests
 
     ' Writes values into a fixed-size record: text padded with spaces, numbers little-endian.
     Private Shared Sub Put(b As Byte(), at As Integer, s As String, width As Integer)
-        Encoding.ASCII.GetBytes(s.PadRight(width)).CopyTo(b, at)
+        Text.Encoding.ASCII.GetBytes(s.PadRight(width)).CopyTo(b, at)
     End Sub
     Private Shared Sub Put(b As Byte(), at As Integer, v As Short)
         BitConverter.GetBytes(v).CopyTo(b, at)
