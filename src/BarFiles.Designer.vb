@@ -31,7 +31,6 @@ Partial Class BarFiles
         ' 
         ' dgv
         ' 
-        dgv.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
         dgv.Dock = DockStyle.Bottom
         dgv.Location = New Point(0, 74)

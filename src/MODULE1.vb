@@ -647,12 +647,12 @@ CREATE INDEX [_dxcc] ON [country]([dxcc]);"
         End If
     End Function
     ''' <summary>
-    ''' ".csv" is always appended to filename, any existing file of that name is deleted first, and
-    ''' the full path is returned.
+    ''' filename is the whole name of the file, ".csv" included; any existing file of that name is
+    ''' deleted first, and the full path is returned.
     ''' </summary>
     Public Function TableToCSV(ByVal dt As DataTable, ByVal filename As String, Optional ByVal headers As Boolean = True, Optional ByVal delim As String = ",")
         Dim content As String = ""
-        Dim csvfile As String = filename & ".csv"
+        Dim csvfile As String = filename
         Dim counter As Integer = 0
 
         If System.IO.File.Exists(csvfile) Then System.IO.File.Delete(csvfile)
@@ -736,6 +736,8 @@ CREATE INDEX [_dxcc] ON [country]([dxcc]);"
         ' iText takes margins as top, right, bottom, left in points, so this is 50 top and right
         ' and 36 bottom and left.
         MyDocument.SetMargins(50, 50, 36, 36)
+        eventHandler.TextHeaderEventHandler(MyDocument)
+        eventHandler.OnEvent(Nothing)
         MyDocument.Add(table)
         MyDocument.Close()
 

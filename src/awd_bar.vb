@@ -586,7 +586,7 @@ Public Class awd_bar
 
         sa = edAward.Text
 
-        Dim wb As XLWorkbook = New XLWorkbook(AwardsSource & "\PFXBarApp.xlsx")
+        Dim wb As XLWorkbook = New XLWorkbook(AwardsSource & "\PfxBarApp.xlsx")
         Dim ws As IXLWorksheet = wb.Worksheets.First
 
         ws.Cell("B2").Value = MyPersonal.FirstName & " " & MyPersonal.LastName

@@ -350,7 +350,6 @@ Partial Class awd_counties
         '
         'dgv
         '
-        Me.dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.layoutMain.SetColumnSpan(Me.dgv, 4)
         Me.dgv.Dock = System.Windows.Forms.DockStyle.Fill

@@ -9,7 +9,7 @@ Public Class awd_dx
     ''' Both 'Y' and 'YY' count as submitted.
     ''' </summary>
     Private ReadOnly sqlsubmitted As String = "select country,tenten,callsign,name,date_time,pkey from log where DXBAR='Y' or DXBAR='YY' order by country"
-    Private ReadOnly sqlworked As String = "select distinct country,tenten,callsign,name,date_time,pkey from log where DXBAR='N' order by country"
+    Private ReadOnly sqlworked As String = "select distinct country,tenten,callsign,name,date_time,pkey,state from log where DXBAR='N' order by country"
     Private Sub awd_dx_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.BackColor = FormColor
         Me.ForeColor = LabelColor

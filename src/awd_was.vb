@@ -250,7 +250,7 @@ Public Class awd_was
             ws.Cell("F" & row).Value = opDate
             index += 1
         Loop While index <= 49
-        Dim Outfile As String = AwardsFolder & "\" & MyPersonal.callsign & "_US County" & fileDate & ".xlsx"
+        Dim Outfile As String = AwardsFolder & "\" & MyPersonal.callsign & "_WAS" & fileDate & ".xlsx"
         wb.SaveAs(Outfile)
         Dim msg As String = "File saved to: " & Outfile & vbCrLf & "Do you wnat to view the file? Click Yes, otherwise click no to end"
         Dim Response As DialogResult = MessageBox.Show(Me, msg, "Open Document", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
