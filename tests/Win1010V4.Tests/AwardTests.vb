@@ -246,16 +246,19 @@ Public Class AwardTests
         Dim pdf = Module1.AwardsFolder & "DX Not Submitted.pdf"
         OnNextWindow(Sub(w)
                          Dim f = DirectCast(w, awd_dx)
-                         f.rbNotSubmitted.PerformClick()
-                         f.dgv.Sort(f.dgv.Columns("TenTen"), ListSortDirection.Descending)
-                         f.edSubmit.Text = "1"
-                         Answer("Yes", "No")
-                         f.btnSubmit.PerformClick()
-                         f.btnPrint.PerformClick()
-                         Assert.True(File.Exists(Module1.PublicFolder & "dx_bar.csv"))
-                         f.rbBarFile.PerformClick()
-                         Assert.Contains("AW5A", Values(f.txtView, "callsign"))
-                         f.Close()
+                         Try
+                             f.rbNotSubmitted.PerformClick()
+                             f.dgv.Sort(f.dgv.Columns("TenTen"), ListSortDirection.Descending)
+                             f.edSubmit.Text = "1"
+                             Answer("Yes", "No")
+                             f.btnSubmit.PerformClick()
+                             f.btnPrint.PerformClick()
+                             Assert.True(File.Exists(Module1.PublicFolder & "dx_bar.csv"))
+                             f.rbBarFile.PerformClick()
+                             Assert.Contains("AW5A", Values(f.txtView, "callsign"))
+                         Finally
+                             f.Close()
+                         End Try
                      End Sub)
         app.Form.DXCountriesToolStripMenuItem.PerformClick()
         app.Pump()
@@ -329,12 +332,15 @@ Public Class AwardTests
         Dim bars = Application.OpenForms.OfType(Of awd_bar).Last()
         OnNextWindow(Sub(w)
                          Dim f = DirectCast(w, Revert)
-                         f.rbcwbar.PerformClick()
-                         Assert.Contains("2024-06-01", f.cbodate.Items.Cast(Of String))
-                         f.cbodate.SelectedItem = "2024-05-01"
-                         Answer("OK")
-                         f.btnProcess.PerformClick()
-                         f.Close()
+                         Try
+                             f.rbcwbar.PerformClick()
+                             Assert.Contains("2024-06-01", f.cbodate.Items.Cast(Of String))
+                             f.cbodate.SelectedItem = "2024-05-01"
+                             Answer("OK")
+                             f.btnProcess.PerformClick()
+                         Finally
+                             f.Close()
+                         End Try
                      End Sub)
         bars.btnReverse.PerformClick()
         app.Pump()
