@@ -7,7 +7,7 @@ Imports System.IO
 Public Class clsHamQTH
     Implements IDisposable
 
-    Private dburl As String = "https://www.hamqth.com/xml.php"
+    Private dburl As String = ini.GetString("Lookup", "HAMQTHURL", "https://www.hamqth.com/xml.php")
     Private QTHData As New System.Data.DataSet("QData")
     Private wc As System.Net.WebClient
     Private strm As System.IO.Stream
