@@ -17,6 +17,8 @@ Public Class ExtLookup
                 rbQRZ.Checked = True
             Case TLookupType.HAMQTH
                 rbHamQTH.Checked = True
+            Case TLookupType.HAMCALL
+                rbHamCall.Checked = True
             Case TLookupType.FCCLOOK
                 rbFCC.Checked = True
             Case TLookupType.CALLSEARCH

@@ -387,10 +387,10 @@ Partial Public Class MainForm
 
         If MyExtLookup IsNot Nothing And AppSettings.CheckExternal Then
             MyExtLookup.Getcall(callsign)
-            ' When the external lookup runs, its result alone decides whether the editor is filled
-            ' below. Its numbered fields replace earlier values whenever they are non-empty, and
+            ' A record found here also fills the editor, keeping what an earlier source found. Its
+            ' numbered fields replace earlier values whenever they are non-empty, and
             ' Convert.ToInt32 throws on non-numeric text.
-            f = rc.callsign <> ""
+            f = f Or rc.callsign <> ""
             If name = "" Then name = rc.FirstName
             If rc.tenten <> "" Then ten = Convert.ToInt32(rc.tenten)
             If rc.vp <> "" Then vp = Convert.ToInt32(rc.vp)
