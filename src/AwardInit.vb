@@ -56,7 +56,7 @@ Public Class AwardInit
         If cbCounty.Checked Then
             ' co1_bar.dat is made from co_bar.dat only when it is missing, and an existing copy is
             ' reused as is. load_co_bar repeats this check, which then finds the file present.
-            If File.Exists("C:\win1010\co1_bar.dat") = False Then
+            If File.Exists(Path.GetFullPath("C:\win1010\co1_bar.dat")) = False Then
                 FixCOBar()
             End If
             cbCounty.ForeColor = Color.Red
@@ -171,7 +171,7 @@ Public Class AwardInit
         Dim fileIn As String = "c:\win1010\vp_bar.dat"
         Dim fileout As String = PublicFolder & "vp_bar.csv"
 
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             dm.ExecuteNonQuery("Begin")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
@@ -286,7 +286,7 @@ Public Class AwardInit
         Dim recepient As String
         Dim fileIn As String = "c:\win1010\px_bar.dat"
         Dim fileout As String = PublicFolder & "px_bar.csv"
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             dm.ExecuteNonQuery("Begin Transaction")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
@@ -401,7 +401,7 @@ Public Class AwardInit
         Dim recepient As String
         Dim fileIn As String = "c:\win1010\dx1_bar.dat"
         Dim fileout As String = PublicFolder & "dx_bar.csv"
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             ' Header for dx_bar.csv, which is built here line by line rather than from the table.
             strCmd = "'Sequence','Callsign','Country','CTX Date','TenTen','Rec #','Submit Date'"
             dxall.Add(strCmd.Replace("'", """"))
@@ -502,7 +502,7 @@ Public Class AwardInit
         Dim fileIn As String = "c:\win1010\dig_bar.dat"
         Dim fileout As String = PublicFolder & "dig_bar.csv"
         Dim fkey As Integer
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             dm.ExecuteNonQuery("Begin Transaction")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
@@ -552,7 +552,7 @@ Public Class AwardInit
         Dim st As String
         Dim pkey As Integer
         Dim cty As List(Of String) = New List(Of String)
-        If File.Exists("c:\win1010\co1_bar.dat") = False Then
+        If File.Exists(Path.GetFullPath("c:\win1010\co1_bar.dat")) = False Then
             FixCOBar()
         End If
 
@@ -600,7 +600,7 @@ Public Class AwardInit
         fileIn = "C:\Win1010\co_bar.Dat"
         Dim fileout As String
         fileout = "C:\Win1010\co1_bar.Dat"
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             Dim exstlines() As String = File.ReadAllLines(fileIn)
             For Each fixrec As String In exstlines
                 Dim vnum As Integer = fixrec.Length
@@ -628,7 +628,7 @@ Public Class AwardInit
         Dim recepient As String
         Dim fileIn As String = "c:\win1010\co1_bar.dat"
         Dim fileout As String = PublicFolder + "co_bar.csv"
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             countys.Add("TenTen,Callsign,Name,State,County,CTX Date,Rec #,Submit Date")
             lines = File.ReadAllLines(fileIn)
             dm.ExecuteNonQuery("Begin Transaction")
@@ -725,7 +725,7 @@ Public Class AwardInit
         Dim recepient As String
         Dim fileIn As String = "c:\win1010\m_bar.dat"
         Dim fileout As String = PublicFolder & "m_bar.csv"
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             dm.ExecuteNonQuery("Begin")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
@@ -858,7 +858,7 @@ Public Class AwardInit
         Dim recepient As String
         Dim fileIn As String = "c:\win1010\cw_bar.dat"
         Dim fileout As String = PublicFolder & "cw_bar.csv"
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             dm.ExecuteNonQuery("Begin Transaction")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
@@ -901,7 +901,7 @@ Public Class AwardInit
         Dim mode As String
         Dim fileIn As String = "c:\win1010\10x_bar.dat"
         Dim fileout As String = PublicFolder & "10x_bar.csv"
-        If File.Exists(fileIn) Then
+        If File.Exists(Path.GetFullPath(fileIn)) Then
             dm.ExecuteNonQuery("Begin")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1

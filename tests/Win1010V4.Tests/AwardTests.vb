@@ -100,21 +100,15 @@ Public Class AwardTests
     End Sub
 
     ''' <summary>
-    ''' An old bar file in c:\win1010. The program tests it with File.Exists, which Mono takes
-    ''' literally (a file named "c:\win1010\name" here), and reads it through a stream, which Mono
-    ''' maps to c:/win1010/name: both are made.
+    ''' An old bar file in c:\win1010, the drive's folder relative to the current directory here.
     ''' </summary>
     Private Shared Sub WriteDat(name As String, line As String)
         Directory.CreateDirectory("c:/win1010")
         File.WriteAllLines("c:/win1010/" & name, {line})
-        File.WriteAllLines("dat.tmp", {line})
-        File.Move("dat.tmp", "c:\win1010\" & name)
     End Sub
 
     Private Shared Sub RemoveDat(name As String)
         File.Delete("c:/win1010/" & name)
-        Dim literal As New FileInfo("c:\win1010\" & name)
-        If literal.Exists Then literal.Delete()
     End Sub
 
     Private Shared Function Values(grid As DataGridView, column As String) As List(Of String)
