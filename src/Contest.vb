@@ -812,9 +812,9 @@ Public Class Contest
 
         If ct_rbus.Checked Then
             PopulateCounty(ct_qth.SelectedItem)
-            state = QTH2Grid(ct_qth.SelectedItem, True)
+            state = QTH2Grid(If(ct_qth.SelectedItem, ""), True)
         Else
-            state = QTH2Grid(ct_qth.SelectedItem, False)
+            state = QTH2Grid(If(ct_qth.SelectedItem, ""), False)
         End If
 
         ct_grid.Text = state

@@ -132,7 +132,7 @@ Friend Class SqliteData
         cm.Parameters.AddWithValue("TenTen", rec.tenten)
         cm.Parameters.AddWithValue("EPC", rec.epc)
         cm.Parameters.AddWithValue("P070", rec.p070)
-        cm.Parameters.AddWithValue("VP", rc.vp)
+        cm.Parameters.AddWithValue("VP", rec.vp)
         cm.Parameters.AddWithValue("Points", rec.points)
         cm.ExecuteNonQuery()
     End Sub
@@ -154,7 +154,7 @@ Friend Class SqliteData
         cm.Parameters.AddWithValue("TenTen", rec.tenten)
         cm.Parameters.AddWithValue("EPC", rec.epc)
         cm.Parameters.AddWithValue("P070", rec.p070)
-        cm.Parameters.AddWithValue("VP", rc.vp)
+        cm.Parameters.AddWithValue("VP", rec.vp)
         cm.Parameters.AddWithValue("Points", rec.points)
 
         ' The WHERE clause in sql must use pkey to select the single row to change.
