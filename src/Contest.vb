@@ -329,6 +329,10 @@ Public Class Contest
         Next
     End Sub
 
+    Private Sub Ct_mode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ct_mode.SelectedIndexChanged
+        If ct_mode.SelectedItem IsNot Nothing Then CurrentMode = ct_mode.SelectedItem
+    End Sub
+
     Private Sub PopulateQTH()
         Dim selectedState As String
         Dim dt As DataTable
@@ -577,7 +581,7 @@ Public Class Contest
 
     End Sub
 
-    Private Sub BtnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
+    Private Sub BtnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click, ClearToolStripMenuItem.Click
         Clear()
     End Sub
 

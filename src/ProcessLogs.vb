@@ -43,6 +43,8 @@ Public Class ProcessLogs
             Return ffoldername
         End Get
         Set(value As String)
+            ' File names are joined to the folder as text, so a chosen folder gets a separator.
+            If Not value.EndsWith(Path.DirectorySeparatorChar) Then value &= Path.DirectorySeparatorChar
             ffoldername = value
             ini.WriteString("Contest", "Output Folder", ffoldername)
             txtFolderName.Text = ffoldername
@@ -266,8 +268,8 @@ Public Class ProcessLogs
         Next
 
         stb.Append("END_OF_LOG:" + vbCrLf)
-        ' FolderName is joined without a separator, so it must end with one. For example, table
-        ' Q95_Open_Season becomes "<callsign> Open Season.log" in that folder.
+        ' FolderName ends with a separator. For example, table Q95_Open_Season becomes
+        ' "<callsign> Open Season.log" in that folder.
         Dim outname As String = FolderName & Tablename.Replace("Q95", MyPersonal.callsign).Replace("_", " ")
         outname = outname + ".log"
         File.WriteAllText(outname, stb.ToString)
@@ -287,7 +289,8 @@ Public Class ProcessLogs
     End Sub
 
     Private Sub SetProcessFlag(tablename As String)
-
+        ' As Contest > Archive/Delete Contest: the "A" prefix moves the table to the archived ones.
+        dm.ExecuteNonQuery("alter table " & SqlTablename() & " rename to ""A" & tablename.Replace("""", """""") & """")
     End Sub
 
     Private Sub ExportToADIF()
