@@ -8,11 +8,6 @@ Public Class ContestTests
 
     Public Sub New(fixture As AppFixture)
         app = fixture
-        ' The contest window hides and shows the program's main form through its default instance,
-        ' which in the program is the form started first: here that is the fixture's form.
-        Dim forms As Object = GetType(MainForm).Assembly.GetType("Win1010V4.My.MyProject").
-            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        forms.GetType.GetField("m_MainForm").SetValue(forms, app.Form)
     End Sub
 
     ''' <summary>Picks a name in the next ContestSelect, clicks a File menu item, returns the window.</summary>
