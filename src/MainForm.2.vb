@@ -244,6 +244,7 @@ Partial Public Class MainForm
         ini.WriteStringArray("Application", "VColumn Names", coln)
         dm.CloseConnection()
         cn.Close()
+        If AppSettings.AutoBackup AndAlso AppSettings.BackupFolder <> "" Then Setupvb.BackupDatabase(AppSettings.BackupFolder)
         If Scoreboard IsNot Nothing Then
             Scoreboard.Close()
             Scoreboard.Dispose()
@@ -585,6 +586,8 @@ Partial Public Class MainForm
         frm.cbQSONotes.Checked = AppSettings.DisplayQSONotes
         frm.cbGridGroup.Checked = AppSettings.DisplayGridGroup
         frm.cbQSLgroup.Checked = AppSettings.DisplayQSLGroup
+        frm.cbAuto.Checked = AppSettings.AutoBackup
+        frm.edFilename.Text = AppSettings.BackupFolder
 
         frm.FormatIndex = AppSettings.FormatIndex
 
@@ -621,6 +624,8 @@ Partial Public Class MainForm
             AppSettings.DisplayQSONotes = frm.cbQSONotes.Checked
             AppSettings.DisplayGridGroup = frm.cbGridGroup.Checked
             AppSettings.DisplayQSLGroup = frm.cbQSLgroup.Checked
+            AppSettings.AutoBackup = frm.cbAuto.Checked
+            AppSettings.BackupFolder = frm.edFilename.Text.Trim
 
             ' The radio buttons are exclusive, so at most one of these applies. If none is
             ' checked, UOM keeps its value.

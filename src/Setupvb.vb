@@ -59,4 +59,28 @@ Public Partial Class Setupvb
         f.ShowDialog(Me)
     End Sub
 
+    Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
+        Using dlg As New FolderBrowserDialog With {.SelectedPath = edFilename.Text}
+            If dlg.ShowDialog(Me) = DialogResult.OK Then edFilename.Text = dlg.SelectedPath
+        End Using
+    End Sub
+
+    Private Sub btnBackup_Click(sender As Object, e As EventArgs) Handles btnBackup.Click
+        If edFilename.Text.Trim = "" Then
+            MessageBox.Show(Me, "Please choose a backup folder first.", "Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        BackupDatabase(edFilename.Text.Trim)
+        MessageBox.Show(Me, "The database was copied to " & edFilename.Text.Trim, "Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the database into the folder, replacing an earlier copy there. MainForm's closing
+    ''' calls this too when Auto Backup is set.
+    ''' </summary>
+    Public Shared Sub BackupDatabase(folder As String)
+        IO.Directory.CreateDirectory(folder)
+        IO.File.Copy(DatabaseName, IO.Path.Combine(folder, IO.Path.GetFileName(DatabaseName)), True)
+    End Sub
+
 End Class

@@ -106,7 +106,7 @@ Public Class frmFileDonwloader
         TextBox1.Refresh()
         ' Set just before starting so the speed covers only the transfer, not the backup step.
         StartTime = Date.Now()
-        client.DownloadFileAsync(downloadUri, filepath)
+        client.DownloadFileAsync(downloadUri, fpath)
 
     End Sub
     Private Sub OnDownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)

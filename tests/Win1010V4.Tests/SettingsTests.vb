@@ -1,0 +1,145 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+''' <summary>
+''' Settings and utility jobs: application settings and backup, fonts and colours, the reference
+''' table editor, zip to county, update databases, the OM/XYL table, help, the update check.
+''' </summary>
+<Collection("App")>
+Public Class SettingsTests
+    Private ReadOnly app As AppFixture
+
+    Public Sub New(fixture As AppFixture)
+        app = fixture
+    End Sub
+
+    ''' <summary>
+    ''' Lets events run until the condition holds or five seconds pass.
+    ''' </summary>
+    Friend Shared Function PumpUntil(cond As Func(Of Boolean)) As Boolean
+        Dim until As Date = Now.AddSeconds(5)
+        While Not cond() AndAlso Now < until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return cond()
+    End Function
+
+    ''' <summary>
+    ''' Answers the next modal window with this title, leaving the dialog beneath it open: for a
+    ''' window a dialog opens. Its text goes into app.Answered.
+    ''' </summary>
+    Friend Shared Sub AnswerTitled(app As AppFixture, title As String, buttonText As String, Optional onShown As Action(Of Form) = Nothing)
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each w As Form In Application.OpenForms
+                    If Not w.Modal OrElse Not w.Visible OrElse w.Text <> title Then Continue For
+                    Dim b As Button = FindButton(w, buttonText)
+                    If b Is Nothing Then Continue For
+                    t.Stop()
+                    t.Dispose()
+                    Dim message = w.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    app.Answered.Add(w.Text & ": " & If(message?.GetValue(w), ""))
+                    If onShown IsNot Nothing Then onShown(w)
+                    b.PerformClick()
+                    Return
+                Next
+            End Sub
+        t.Start()
+    End Sub
+
+    Friend Shared Function FindButton(c As Control, text As String) As Button
+        For Each child As Control In c.Controls
+            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = text Then Return DirectCast(child, Button)
+            Dim b As Button = FindButton(child, text)
+            If b IsNot Nothing Then Return b
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub ApplicationSettingsOkKeepsChoicesAndBackupNowCopiesTheDatabase()
+        Dim f As MainForm = app.Form
+        Dim folder As String = Module1.PublicFolder & "backup-now/"
+        app.AnswerNext("OK",
+            Sub(w)
+                Dim s = DirectCast(w, Setupvb)
+                s.cbQSONotes.Checked = True
+                s.rbFormat2.PerformClick()
+                s.edFilename.Text = folder
+                AnswerTitled(app, "Backup", "OK")
+                s.btnBackup.PerformClick()
+            End Sub)
+        f.ApplicaitonToolStripMenuItem.PerformClick()
+        app.Pump()
+
+        Assert.True(File.Exists(folder & "Win1010.db"))
+        Assert.True(AppSettings.DisplayQSONotes)
+        Assert.Equal(2, AppSettings.FormatIndex)
+        Assert.Equal(folder, AppSettings.BackupFolder)
+        Assert.Equal(folder, ini.GetString("Application", "Backupfolder", ""))
+        Assert.True(f.dgv.Columns("QSONOTE").Visible)
+        Assert.Equal(DateFormat(2) & TimeFormat, f.dgv.Columns("Date_Time").DefaultCellStyle.Format)
+
+        ' Cancel leaves the settings as they were.
+        app.AnswerNext("Cancel", Sub(w) DirectCast(w, Setupvb).cbQSONotes.Checked = False)
+        f.ApplicaitonToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.True(AppSettings.DisplayQSONotes)
+        AppSettings.DisplayQSONotes = False
+        AppSettings.FormatIndex = 0
+        f.RefreshData()
+    End Sub
+
+    <Fact>
+    Public Sub BackupNowWithoutAFolderAsksForOne()
+        app.AnswerNext("Cancel",
+            Sub(w)
+                Dim s = DirectCast(w, Setupvb)
+                s.edFilename.Text = " "
+                AnswerTitled(app, "Backup", "OK")
+                s.btnBackup.PerformClick()
+            End Sub)
+        app.Form.ApplicaitonToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Contains("choose a backup folder", app.Answered(app.Answered.Count - 1))
+    End Sub
+
+    <Fact>
+    Public Sub FontsAndColorsOkAppliesTheChosenFontAndCancelKeepsTheColour()
+        Dim f As MainForm = app.Form
+        Dim before As Color = FormColor
+        ' Cancel on the colour dialog keeps the colour, Cancel on the form writes nothing.
+        app.AnswerNext("Cancel",
+            Sub(w)
+                AnswerTitled(app, "Color", "Cancel")
+                DirectCast(w, FormFontColor).btnFormColor.PerformClick()
+            End Sub)
+        f.FontAndColorsToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal(before.ToArgb, FormColor.ToArgb)
+
+        ' Size 14 in the font dialog's size list, then OK on both.
+        app.AnswerNext("OK",
+            Sub(w)
+                Dim ff = DirectCast(w, FormFontColor)
+                AnswerTitled(app, "Font", "OK",
+                    Sub(c)
+                        Dim sizes As ListBox = c.Controls.OfType(Of ListBox).First(Function(b) b.Text = "10")
+                        sizes.SelectedIndex = sizes.FindStringExact("14")
+                    End Sub)
+                ff.btnLabelFont.PerformClick()
+                Assert.Equal(14, CInt(ff.lblPreview.Font.Size))
+            End Sub)
+        f.FontAndColorsToolStripMenuItem.PerformClick()
+        app.Pump()
+
+        Assert.Equal(14, CInt(f.lblUSCounty.Font.Size))
+        Assert.Equal(14, CInt(LabelFont.Size))
+        Assert.Equal(before.ToArgb, f.BackColor.ToArgb)
+        LabelFont = BaseFont
+        UpdateFontsColors(f)
+    End Sub
+End Class
