@@ -142,4 +142,86 @@ Public Class SettingsTests
         LabelFont = BaseFont
         UpdateFontsColors(f)
     End Sub
+
+    <Theory>
+    <InlineData(0, "Contest Table", "Contest")>
+    <InlineData(1, "Country Table", "Country")>
+    <InlineData(2, "County Table", "County")>
+    <InlineData(3, "DX Cluster Table", "DXClusters")>
+    <InlineData(4, "EPC Table", "EPC")>
+    <InlineData(5, "Mode Table", "modes")>
+    <InlineData(6, "OM/XYL Table", "OMXYL")>
+    <InlineData(7, "P070 Table", "P070")>
+    <InlineData(8, "Prefix Table", "prefix")>
+    <InlineData(9, "US State Table", "state")>
+    <InlineData(10, "DB95 User Table", "DB95")>
+    <InlineData(11, "Zip Code Table", "zipcodes")>
+    Public Sub DatabaseUtilitiesShowEachTable(item As Integer, title As String, table As String)
+        Dim rows As Integer = -1
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                Assert.Equal(title, u.lblName.Text)
+                rows = u.bs1.Count
+            End Sub)
+        app.Form.DatabaseUtilitiesToolStripMenuItem.DropDownItems(item).PerformClick()
+        app.Pump()
+        Assert.Equal(CInt(app.Scalar("select count(*) from " & table)), rows)
+    End Sub
+
+    <Fact>
+    Public Sub CountyTableSearchesAndTheUpdateButtonSavesAnEdit()
+        Dim found As New List(Of String)
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                Assert.True(u.btnUpdate.Visible)
+                u.search.Text = "har"
+                u.btnSearch.PerformClick()
+                For Each r As DataGridViewRow In u.dgv.Rows
+                    If Not r.IsNewRow Then found.Add(CStr(r.Cells("name").Value))
+                Next
+                ' Typing a new latitude into Hartford's row, then Update.
+                Dim cell = u.dgv.Rows(found.IndexOf("Hartford")).Cells("latitude")
+                u.dgv.CurrentCell = cell
+                u.dgv.BeginEdit(True)
+                u.dgv.EditingControl.Text = "41.5"
+                ' Leaving the cell commits it to the row, which stays in edit.
+                u.dgv.EndEdit()
+                u.btnUpdate.PerformClick()
+                Assert.Equal("41.5", app.Scalar("select latitude from county where name='Hartford'"))
+            End Sub)
+        app.Form.CountyToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal({"Harris", "Hartford"}, found.OrderBy(Function(x) x).ToArray)
+        Module1.dm.ExecuteNonQuery("update county set latitude=41.81 where name='Hartford'")
+    End Sub
+
+    <Theory>
+    <InlineData("06103-1234", "Hartford", "CT", "Hartford", " ")>
+    <InlineData("99999", "", "", "", "Zip code 99999 not found.")>
+    Public Sub ZipToCountyShowsTheCountyOfAZip(zip As String, city As String, state As String, county As String, status As String)
+        app.Form.ZipToCountyToolStripMenuItem.PerformClick()
+        app.Pump()
+        Dim z As zipcodes = Application.OpenForms.OfType(Of zipcodes).Single
+        z.txtZip.Text = zip
+        z.btnLookup.PerformClick()
+        Assert.Equal({city, state, county, status}, {z.txtCity.Text, z.txtState.Text, z.txtCounty.Text, z.lblStatus.Text})
+        z.Close()
+        app.Pump()
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsNameAndVersion()
+        Dim texts As String() = Nothing
+        app.AnswerNext("OK", Sub(w) texts = {DirectCast(w, AboutBox).lblProduct.Text, DirectCast(w, AboutBox).lblVersion.Text})
+        app.Form.AboutToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal({"Win1010V4", "Version " & GetType(MainForm).Assembly.GetName.Version.ToString}, texts)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateLabelStaysHiddenWhenNoVersionCanBeRead()
+        Assert.False(app.Form.tsProgramUpdate.Visible)
+    End Sub
 End Class
