@@ -224,4 +224,72 @@ Public Class SettingsTests
     Public Sub UpdateLabelStaysHiddenWhenNoVersionCanBeRead()
         Assert.False(app.Form.tsProgramUpdate.Visible)
     End Sub
+
+    <Fact>
+    Public Sub UpdateDatabasesDownloadsIntoThePublicFolderKeepingTheOldFileAsBak()
+        Dim port As Integer
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        port = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Dim server As New HttpListener
+        server.Prefixes.Add("http://localhost:" & port & "/")
+        server.Start()
+        Dim serve As New Thread(
+            Sub()
+                Dim c = server.GetContext()
+                Dim body = Text.Encoding.ASCII.GetBytes("new data " & c.Request.Url.AbsolutePath)
+                c.Response.ContentLength64 = body.Length
+                c.Response.OutputStream.Write(body, 0, body.Length)
+                c.Response.Close()
+            End Sub) With {.IsBackground = True}
+        serve.Start()
+        File.WriteAllText(Module1.PublicFolder & "update.dat", "old data")
+        Dim url As String = "http://localhost:" & port & "/files/update.dat"
+        Try
+            app.AnswerNext("Close",
+                Sub(w)
+                    Dim d = DirectCast(w, DataUpdate)
+                    ' An empty address is refused first.
+                    d.txtURL.Text = ""
+                    AnswerTitled(app, "Update Databases", "OK")
+                    d.btnDownload.PerformClick()
+                    d.txtURL.Text = url
+                    d.btnDownload.PerformClick()
+                    PumpUntil(Function() Not Application.OpenForms.OfType(Of frmFileDonwloader).Any)
+                End Sub)
+            app.Form.UpdateDatabasesToolStripMenuItem.PerformClick()
+            app.Pump()
+        Finally
+            server.Close()
+        End Try
+        Assert.Contains(app.Answered, Function(a) a.Contains("enter the address"))
+        Assert.Equal("new data /files/update.dat", File.ReadAllText(Module1.PublicFolder & "update.dat"))
+        Assert.Equal("old data", File.ReadAllText(Module1.PublicFolder & "update.dat.bak"))
+        Assert.Equal(url, ini.GetString("DataUpdate", "URL", ""))
+    End Sub
+
+    <Fact>
+    Public Sub OmXylTableColoursWorkedAndSilentKeyMembersAndSearches()
+        Module1.dm.ExecuteNonQuery("insert into log (Date_Time,Callsign,Band,TenTen) values ('2024-01-02 10:00','N4QRS','10M',10003)")
+        Dim items As New List(Of ListViewItem)
+        app.AnswerNext("Cancel",
+            Sub(w)
+                Dim o = DirectCast(w, frmomxyl)
+                items.AddRange(o.ListView1.Items.Cast(Of ListViewItem))
+                ' A search for what no pair holds says so.
+                o.TextBox1.Text = "nobody"
+                app.AnswerNext("OK")
+                o.btnSearch.PerformClick()
+            End Sub)
+        app.Form.ShowOMXYLTableToolStripMenuItem.PerformClick()
+        app.Pump()
+        Module1.dm.ExecuteNonQuery("delete from log where Callsign='N4QRS' and TenTen=10003")
+        Dim pair = items.Single(Function(i) i.Text = "10003")
+        Assert.Equal({"N4QRS", "James Brown", "10004", "KJ4LMB"}, {pair.SubItems(1).Text, pair.SubItems(2).Text, pair.SubItems(3).Text, pair.SubItems(4).Text})
+        Assert.Equal(Color.LimeGreen, pair.SubItems(1).BackColor)
+        Assert.NotEqual(Color.LimeGreen, pair.SubItems(4).BackColor)
+        Assert.Equal(Color.Red, items.Single(Function(i) i.Text = "10007").SubItems(1).BackColor)
+        Assert.Contains("Not found.", app.Answered(app.Answered.Count - 1))
+    End Sub
 End Class
