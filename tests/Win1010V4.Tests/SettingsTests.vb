@@ -1,0 +1,295 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+''' <summary>
+''' Settings and utility jobs: application settings and backup, fonts and colours, the reference
+''' table editor, zip to county, update databases, the OM/XYL table, help, the update check.
+''' </summary>
+<Collection("App")>
+Public Class SettingsTests
+    Private ReadOnly app As AppFixture
+
+    Public Sub New(fixture As AppFixture)
+        app = fixture
+    End Sub
+
+    ''' <summary>
+    ''' Lets events run until the condition holds or five seconds pass.
+    ''' </summary>
+    Friend Shared Function PumpUntil(cond As Func(Of Boolean)) As Boolean
+        Dim until As Date = Now.AddSeconds(5)
+        While Not cond() AndAlso Now < until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return cond()
+    End Function
+
+    ''' <summary>
+    ''' Answers the next modal window with this title, leaving the dialog beneath it open: for a
+    ''' window a dialog opens. Its text goes into app.Answered.
+    ''' </summary>
+    Friend Shared Sub AnswerTitled(app As AppFixture, title As String, buttonText As String, Optional onShown As Action(Of Form) = Nothing)
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each w As Form In Application.OpenForms
+                    If Not w.Modal OrElse Not w.Visible OrElse w.Text <> title Then Continue For
+                    Dim b As Button = FindButton(w, buttonText)
+                    If b Is Nothing Then Continue For
+                    t.Stop()
+                    t.Dispose()
+                    Dim message = w.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    app.Answered.Add(w.Text & ": " & If(message?.GetValue(w), ""))
+                    If onShown IsNot Nothing Then onShown(w)
+                    b.PerformClick()
+                    Return
+                Next
+            End Sub
+        t.Start()
+    End Sub
+
+    Friend Shared Function FindButton(c As Control, text As String) As Button
+        For Each child As Control In c.Controls
+            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = text Then Return DirectCast(child, Button)
+            Dim b As Button = FindButton(child, text)
+            If b IsNot Nothing Then Return b
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub ApplicationSettingsOkKeepsChoicesAndBackupNowCopiesTheDatabase()
+        Dim f As MainForm = app.Form
+        Dim folder As String = Module1.PublicFolder & "backup-now/"
+        app.AnswerNext("OK",
+            Sub(w)
+                Dim s = DirectCast(w, Setupvb)
+                s.cbQSONotes.Checked = True
+                s.rbFormat2.PerformClick()
+                s.edFilename.Text = folder
+                AnswerTitled(app, "Backup", "OK")
+                s.btnBackup.PerformClick()
+            End Sub)
+        f.ApplicaitonToolStripMenuItem.PerformClick()
+        app.Pump()
+
+        Assert.True(File.Exists(folder & "Win1010.db"))
+        Assert.True(AppSettings.DisplayQSONotes)
+        Assert.Equal(2, AppSettings.FormatIndex)
+        Assert.Equal(folder, AppSettings.BackupFolder)
+        Assert.Equal(folder, ini.GetString("Application", "Backupfolder", ""))
+        Assert.True(f.dgv.Columns("QSONOTE").Visible)
+        Assert.Equal(DateFormat(2) & TimeFormat, f.dgv.Columns("Date_Time").DefaultCellStyle.Format)
+
+        ' Cancel leaves the settings as they were.
+        app.AnswerNext("Cancel", Sub(w) DirectCast(w, Setupvb).cbQSONotes.Checked = False)
+        f.ApplicaitonToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.True(AppSettings.DisplayQSONotes)
+        AppSettings.DisplayQSONotes = False
+        AppSettings.FormatIndex = 0
+        f.RefreshData()
+    End Sub
+
+    <Fact>
+    Public Sub BackupNowWithoutAFolderAsksForOne()
+        app.AnswerNext("Cancel",
+            Sub(w)
+                Dim s = DirectCast(w, Setupvb)
+                s.edFilename.Text = " "
+                AnswerTitled(app, "Backup", "OK")
+                s.btnBackup.PerformClick()
+            End Sub)
+        app.Form.ApplicaitonToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Contains("choose a backup folder", app.Answered(app.Answered.Count - 1))
+    End Sub
+
+    <Fact>
+    Public Sub FontsAndColorsOkAppliesTheChosenFontAndCancelKeepsTheColour()
+        Dim f As MainForm = app.Form
+        Dim before As Color = FormColor
+        ' Cancel on the colour dialog keeps the colour, Cancel on the form writes nothing.
+        app.AnswerNext("Cancel",
+            Sub(w)
+                AnswerTitled(app, "Color", "Cancel")
+                DirectCast(w, FormFontColor).btnFormColor.PerformClick()
+            End Sub)
+        f.FontAndColorsToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal(before.ToArgb, FormColor.ToArgb)
+
+        ' Size 14 in the font dialog's size list, then OK on both.
+        app.AnswerNext("OK",
+            Sub(w)
+                Dim ff = DirectCast(w, FormFontColor)
+                AnswerTitled(app, "Font", "OK",
+                    Sub(c)
+                        Dim sizes As ListBox = c.Controls.OfType(Of ListBox).First(Function(b) b.Text = "10")
+                        sizes.SelectedIndex = sizes.FindStringExact("14")
+                    End Sub)
+                ff.btnLabelFont.PerformClick()
+                Assert.Equal(14, CInt(ff.lblPreview.Font.Size))
+            End Sub)
+        f.FontAndColorsToolStripMenuItem.PerformClick()
+        app.Pump()
+
+        Assert.Equal(14, CInt(f.lblUSCounty.Font.Size))
+        Assert.Equal(14, CInt(LabelFont.Size))
+        Assert.Equal(before.ToArgb, f.BackColor.ToArgb)
+        LabelFont = BaseFont
+        UpdateFontsColors(f)
+    End Sub
+
+    <Theory>
+    <InlineData(0, "Contest Table", "Contest")>
+    <InlineData(1, "Country Table", "Country")>
+    <InlineData(2, "County Table", "County")>
+    <InlineData(3, "DX Cluster Table", "DXClusters")>
+    <InlineData(4, "EPC Table", "EPC")>
+    <InlineData(5, "Mode Table", "modes")>
+    <InlineData(6, "OM/XYL Table", "OMXYL")>
+    <InlineData(7, "P070 Table", "P070")>
+    <InlineData(8, "Prefix Table", "prefix")>
+    <InlineData(9, "US State Table", "state")>
+    <InlineData(10, "DB95 User Table", "DB95")>
+    <InlineData(11, "Zip Code Table", "zipcodes")>
+    Public Sub DatabaseUtilitiesShowEachTable(item As Integer, title As String, table As String)
+        Dim rows As Integer = -1
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                Assert.Equal(title, u.lblName.Text)
+                rows = u.bs1.Count
+            End Sub)
+        app.Form.DatabaseUtilitiesToolStripMenuItem.DropDownItems(item).PerformClick()
+        app.Pump()
+        Assert.Equal(CInt(app.Scalar("select count(*) from " & table)), rows)
+    End Sub
+
+    <Fact>
+    Public Sub CountyTableSearchesAndTheUpdateButtonSavesAnEdit()
+        Dim found As New List(Of String)
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                Assert.True(u.btnUpdate.Visible)
+                u.search.Text = "har"
+                u.btnSearch.PerformClick()
+                For Each r As DataGridViewRow In u.dgv.Rows
+                    If Not r.IsNewRow Then found.Add(CStr(r.Cells("name").Value))
+                Next
+                ' Typing a new latitude into Hartford's row, then Update.
+                Dim cell = u.dgv.Rows(found.IndexOf("Hartford")).Cells("latitude")
+                u.dgv.CurrentCell = cell
+                u.dgv.BeginEdit(True)
+                u.dgv.EditingControl.Text = "41.5"
+                ' Leaving the cell commits it to the row, which stays in edit.
+                u.dgv.EndEdit()
+                u.btnUpdate.PerformClick()
+                Assert.Equal("41.5", app.Scalar("select latitude from county where name='Hartford'"))
+            End Sub)
+        app.Form.CountyToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal({"Harris", "Hartford"}, found.OrderBy(Function(x) x).ToArray)
+        Module1.dm.ExecuteNonQuery("update county set latitude=41.81 where name='Hartford'")
+    End Sub
+
+    <Theory>
+    <InlineData("06103-1234", "Hartford", "CT", "Hartford", " ")>
+    <InlineData("99999", "", "", "", "Zip code 99999 not found.")>
+    Public Sub ZipToCountyShowsTheCountyOfAZip(zip As String, city As String, state As String, county As String, status As String)
+        app.Form.ZipToCountyToolStripMenuItem.PerformClick()
+        app.Pump()
+        Dim z As zipcodes = Application.OpenForms.OfType(Of zipcodes).Single
+        z.txtZip.Text = zip
+        z.btnLookup.PerformClick()
+        Assert.Equal({city, state, county, status}, {z.txtCity.Text, z.txtState.Text, z.txtCounty.Text, z.lblStatus.Text})
+        z.Close()
+        app.Pump()
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsNameAndVersion()
+        Dim texts As String() = Nothing
+        app.AnswerNext("OK", Sub(w) texts = {DirectCast(w, AboutBox).lblProduct.Text, DirectCast(w, AboutBox).lblVersion.Text})
+        app.Form.AboutToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal({"Win1010V4", "Version " & GetType(MainForm).Assembly.GetName.Version.ToString}, texts)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateLabelStaysHiddenWhenNoVersionCanBeRead()
+        Assert.False(app.Form.tsProgramUpdate.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateDatabasesDownloadsIntoThePublicFolderKeepingTheOldFileAsBak()
+        Dim port As Integer
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        port = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Dim server As New HttpListener
+        server.Prefixes.Add("http://localhost:" & port & "/")
+        server.Start()
+        Dim serve As New Thread(
+            Sub()
+                Dim c = server.GetContext()
+                Dim body = Text.Encoding.ASCII.GetBytes("new data " & c.Request.Url.AbsolutePath)
+                c.Response.ContentLength64 = body.Length
+                c.Response.OutputStream.Write(body, 0, body.Length)
+                c.Response.Close()
+            End Sub) With {.IsBackground = True}
+        serve.Start()
+        File.WriteAllText(Module1.PublicFolder & "update.dat", "old data")
+        Dim url As String = "http://localhost:" & port & "/files/update.dat"
+        Try
+            app.AnswerNext("Close",
+                Sub(w)
+                    Dim d = DirectCast(w, DataUpdate)
+                    ' An empty address is refused first.
+                    d.txtURL.Text = ""
+                    AnswerTitled(app, "Update Databases", "OK")
+                    d.btnDownload.PerformClick()
+                    d.txtURL.Text = url
+                    d.btnDownload.PerformClick()
+                    PumpUntil(Function() Not Application.OpenForms.OfType(Of frmFileDonwloader).Any)
+                End Sub)
+            app.Form.UpdateDatabasesToolStripMenuItem.PerformClick()
+            app.Pump()
+        Finally
+            server.Close()
+        End Try
+        Assert.Contains(app.Answered, Function(a) a.Contains("enter the address"))
+        Assert.Equal("new data /files/update.dat", File.ReadAllText(Module1.PublicFolder & "update.dat"))
+        Assert.Equal("old data", File.ReadAllText(Module1.PublicFolder & "update.dat.bak"))
+        Assert.Equal(url, ini.GetString("DataUpdate", "URL", ""))
+    End Sub
+
+    <Fact>
+    Public Sub OmXylTableColoursWorkedAndSilentKeyMembersAndSearches()
+        Module1.dm.ExecuteNonQuery("insert into log (Date_Time,Callsign,Band,TenTen) values ('2024-01-02 10:00','N4QRS','10M',10003)")
+        Dim items As New List(Of ListViewItem)
+        app.AnswerNext("Cancel",
+            Sub(w)
+                Dim o = DirectCast(w, frmomxyl)
+                items.AddRange(o.ListView1.Items.Cast(Of ListViewItem))
+                ' A search for what no pair holds says so.
+                o.TextBox1.Text = "nobody"
+                app.AnswerNext("OK")
+                o.btnSearch.PerformClick()
+            End Sub)
+        app.Form.ShowOMXYLTableToolStripMenuItem.PerformClick()
+        app.Pump()
+        Module1.dm.ExecuteNonQuery("delete from log where Callsign='N4QRS' and TenTen=10003")
+        Dim pair = items.Single(Function(i) i.Text = "10003")
+        Assert.Equal({"N4QRS", "James Brown", "10004", "KJ4LMB"}, {pair.SubItems(1).Text, pair.SubItems(2).Text, pair.SubItems(3).Text, pair.SubItems(4).Text})
+        Assert.Equal(Color.LimeGreen, pair.SubItems(1).BackColor)
+        Assert.NotEqual(Color.LimeGreen, pair.SubItems(4).BackColor)
+        Assert.Equal(Color.Red, items.Single(Function(i) i.Text = "10007").SubItems(1).BackColor)
+        Assert.Contains("Not found.", app.Answered(app.Answered.Count - 1))
+    End Sub
+End Class
