@@ -11,6 +11,7 @@ Public Class SettingsLogTests
     End Sub
 
     Private Shared Sub LogRow(callsign As String, country As String, dxcc As Integer, state As String, county As String, band As String, tenten As Integer)
+        If Not Module1.dm.IsOpen Then Module1.dm.OpenConnection(DatabaseName)
         Using cm As New SQLite.SQLiteCommand("insert into log (Date_Time,Callsign,Name,Country,DXCC,State,County,Grid,Band,TenTen) values ('2024-03-04 12:00',$c,'Al',$co,$dx,$s,$cy,'',$b,$t)", Module1.dm.Cnn)
             cm.Parameters.AddWithValue("c", callsign)
             cm.Parameters.AddWithValue("co", country)
@@ -128,15 +129,18 @@ Public Class SettingsLogTests
     End Sub
 
     <Fact>
-    Public Sub TruncateLogKeepsTheLogWhenTheAnswerIsNo()
-        ' After Yes, the grid's rebinding to an empty log throws inside Mono's DataGridView, so
-        ' only the refusal is run here.
+    Public Sub TruncateLogEmptiesTheLogOnlyWhenTheAnswerIsYes()
         Dim before As Integer = CInt(app.Scalar("select count(*) from log"))
         app.AnswerNext("No")
         app.Form.TruncateLogToolStripMenuItem.PerformClick()
         app.Pump()
         Assert.Equal(before, CInt(app.Scalar("select count(*) from log")))
         Assert.Contains("delete all records", app.Answered.Last)
+        app.AnswerNext("Yes")
+        app.Form.TruncateLogToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal("0", app.Scalar("select count(*) from log"))
+        Assert.Equal(0, app.Form.dgv.Rows.Count - If(app.Form.dgv.AllowUserToAddRows, 1, 0))
     End Sub
 
     <Fact>
