@@ -1,12 +1,11 @@
 ''' <summary>
 ''' File > Update Databases. Downloads the file at the address given into PublicFolder through
-''' frmFileDonwloader; the ini keeps the last address.
+''' frmFileDonwloader.
 ''' </summary>
 Public Class DataUpdate
 
     Private Sub DataUpdate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         UpdateFontsColors(Me)
-        txtURL.Text = ini.GetString("DataUpdate", "URL", "")
     End Sub
 
     Private Sub btnDownload_Click(sender As Object, e As EventArgs) Handles btnDownload.Click
@@ -15,7 +14,6 @@ Public Class DataUpdate
             MessageBox.Show(Me, "Please enter the address of the file to download.", "Update Databases", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        ini.WriteString("DataUpdate", "URL", url)
         ' execute shows the downloader and returns at once; the file arrives in the background.
         Dim f As New frmFileDonwloader
         f.execute(url, PublicFolder)

@@ -244,7 +244,7 @@ Partial Public Class MainForm
         ini.WriteStringArray("Application", "VColumn Names", coln)
         dm.CloseConnection()
         cn.Close()
-        If AppSettings.AutoBackup AndAlso AppSettings.BackupFolder <> "" Then Setupvb.BackupDatabase(AppSettings.BackupFolder)
+        If AppSettings.AutoBackup Then Setupvb.BackupDatabase(AppSettings.BackupFolder)
         If Scoreboard IsNot Nothing Then
             Scoreboard.Close()
             Scoreboard.Dispose()

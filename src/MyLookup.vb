@@ -132,8 +132,7 @@ Public Class MyLookup
     End Sub
     ''' <summary>
     ''' HamCall has no session: every lookup sends the credentials. The reply's callsign element
-    ''' carries its values as attributes or as child elements; an error element's text goes to
-    ''' rc.error.
+    ''' carries its values as attributes; an error element's text goes to rc.error.
     ''' </summary>
     Private Sub FetchHamCall(ByVal callsign As String)
         Dim username As String
@@ -183,15 +182,10 @@ Public Class MyLookup
 
     End Sub
     ''' <summary>
-    ''' The attribute of that name, else the child element's text, else "".
+    ''' The attribute of that name, else "".
     ''' </summary>
     Private Function HamCallField(ByVal n As System.Xml.XmlNode, ByVal name As String) As String
-        If n.Attributes IsNot Nothing AndAlso n.Attributes(name) IsNot Nothing Then
-            Return n.Attributes(name).Value.Trim
-        End If
-        For Each c As System.Xml.XmlNode In n.ChildNodes
-            If c.Name = name Then Return c.InnerText.Trim
-        Next
+        If n.Attributes(name) IsNot Nothing Then Return n.Attributes(name).Value.Trim
         Return ""
     End Function
     Private Sub FetchQRZ(ByVal callsign As String)

@@ -66,12 +66,7 @@ Public Partial Class Setupvb
     End Sub
 
     Private Sub btnBackup_Click(sender As Object, e As EventArgs) Handles btnBackup.Click
-        If edFilename.Text.Trim = "" Then
-            MessageBox.Show(Me, "Please choose a backup folder first.", "Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
         BackupDatabase(edFilename.Text.Trim)
-        MessageBox.Show(Me, "The database was copied to " & edFilename.Text.Trim, "Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     ''' <summary>
@@ -79,7 +74,6 @@ Public Partial Class Setupvb
     ''' calls this too when Auto Backup is set.
     ''' </summary>
     Public Shared Sub BackupDatabase(folder As String)
-        IO.Directory.CreateDirectory(folder)
         IO.File.Copy(DatabaseName, IO.Path.Combine(folder, IO.Path.GetFileName(DatabaseName)), True)
     End Sub
 

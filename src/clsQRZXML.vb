@@ -13,7 +13,6 @@ Public Class clsQRZXML
     Private xmlMessage As String = ""
 
     Public xmlSession As String = ""
-    Public xmlversion As String = ""
     Private username As String = ""
     Private password As String = ""
     Public isOnline As Boolean = False
@@ -48,10 +47,7 @@ Public Class clsQRZXML
             Return False
         End If
 
-        Dim dr As DataRow = QRZData.Tables("QRZDatabase").Rows(0)
-        xmlversion = QRZField(dr, "version")
-
-        dr = QRZData.Tables("Session").Rows(0)
+        Dim dr As DataRow = QRZData.Tables("Session").Rows(0)
         xmlSession = QRZField(dr, "Key")
         xmlError = QRZField(dr, "Error")
         xmlMessage = QRZField(dr, "Message")
@@ -123,17 +119,8 @@ Public Class clsQRZXML
         Return t
     End Function
 
-    ''' <summary>
-    ''' An expired session gives a reply without a key; the same credentials then log in again
-    ''' once and the lookup is repeated.
-    ''' </summary>
     Public Function getCallsign(cs As String) As TFccRec
-        Dim trec As TFccRec = callQRZ(cs)
-        If Not isOnline And username <> "" Then
-            loginQRZ()
-            If isOnline Then trec = callQRZ(cs)
-        End If
-        Return trec
+        Return callQRZ(cs)
     End Function
 
     Public Sub doLogin(user As String, pword As String)

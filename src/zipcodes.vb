@@ -10,8 +10,6 @@ Public Class zipcodes
 
     Private Sub btnLookup_Click(sender As Object, e As EventArgs) Handles btnLookup.Click
         Dim zip As String = txtZip.Text.Trim
-        ' The table holds five-digit zips, so a ZIP+4 code is looked up by its first five.
-        If zip.Length > 5 Then zip = zip.Substring(0, 5)
         txtCity.Text = ""
         txtState.Text = ""
         txtCounty.Text = ""

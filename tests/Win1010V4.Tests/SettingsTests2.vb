@@ -117,6 +117,7 @@ Public Class SettingsLogTests
     <Fact>
     Public Sub ExitSavesSettingsAndBacksUpWhenAutoBackupIsSet()
         Dim folder As String = Module1.PublicFolder & "auto-backup/"
+        Directory.CreateDirectory(folder)
         AppSettings.AutoBackup = True
         AppSettings.BackupFolder = folder
         Dim f2 As MainForm = StartAgain()
