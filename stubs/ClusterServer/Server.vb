@@ -1,7 +1,8 @@
 ' Stand-in for a DX cluster node: a telnet-style server on a loopback port. A user logs in with a
 ' call and password listed in the users file; spots sent with "DX <freq> <call> <comment>" are kept
 ' and sent to every connected user as "DX de" lines; SH/DX, SH/WWV, SH/USERS and SH/FILTERS answer
-' from what the users have sent and set. Nothing is made up: an empty cluster has no spots.
+' from what the users have sent. Nothing is made up: an empty cluster has no spots, no WWV reports
+' and no filters.
 Imports System.Globalization
 Imports System.IO
 Imports System.Net
@@ -18,7 +19,6 @@ Public Class Server
     Private ReadOnly gate As New Object
     Private ReadOnly sessions As New List(Of Session)
     Private ReadOnly spots As New List(Of Spot)
-    Private ReadOnly wwv As New List(Of String)
 
     Private Class Spot
         Public Freq As Double
@@ -31,15 +31,6 @@ Public Class Server
     Private Class Session
         Public UserCall As String = ""
         Public Writer As StreamWriter
-        ''' <summary>
-        ''' Accepted spot frequencies in kHz (ACC/SPOTS ON low/high); High 0 accepts every spot.
-        ''' </summary>
-        Public Low As Double
-        Public High As Double
-
-        Public Function Accepts(ByVal f As Double) As Boolean
-            Return High = 0 OrElse (f >= Low AndAlso f <= High)
-        End Function
     End Class
 
     ''' <summary>
@@ -94,7 +85,7 @@ Public Class Server
             Do
                 Dim line As String = reader.ReadLine()
                 If line Is Nothing Then Exit Do
-                If line.Trim <> "" AndAlso Not Command(s, line.Trim) Then Exit Do
+                If line.Trim <> "" Then Command(s, line.Trim)
                 Prompt(s)
             Loop
         Catch ex As IOException
@@ -119,21 +110,16 @@ Public Class Server
         Return users
     End Function
 
-    ''' <summary>
-    ''' Runs one command line; False ends the session.
-    ''' </summary>
-    Private Function Command(ByVal s As Session, ByVal line As String) As Boolean
+    Private Sub Command(ByVal s As Session, ByVal line As String)
         Dim w() As String = line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
         Select Case w(0).ToUpper
             Case "DX"
                 AddSpot(s, w)
-            Case "WWV"
-                AddWwv(s, line.Substring(3).Trim)
             Case "SH/DX", "SHOW/DX"
                 Dim shown As New List(Of Spot)
                 SyncLock gate
                     For i As Integer = spots.Count - 1 To 0 Step -1
-                        If shown.Count < 10 AndAlso s.Accepts(spots(i).Freq) Then shown.Insert(0, spots(i))
+                        If shown.Count < 10 Then shown.Insert(0, spots(i))
                     Next
                 End SyncLock
                 If shown.Count = 0 Then Send(s, "No spots yet.")
@@ -142,12 +128,7 @@ Public Class Server
                     Send(s, ShowLine(p))
                 Next
             Case "SH/WWV", "SHOW/WWV"
-                SyncLock gate
-                    If wwv.Count = 0 Then Send(s, "No WWV reports yet.")
-                    For Each l As String In wwv
-                        Send(s, l)
-                    Next
-                End SyncLock
+                Send(s, "No WWV reports yet.")
             Case "SH/USERS", "SHOW/USERS"
                 Dim calls As New List(Of String)
                 SyncLock gate
@@ -157,39 +138,15 @@ Public Class Server
                 End SyncLock
                 Send(s, "Callsigns connected to " & NodeCall & ":" & vbCrLf & String.Join(" ", calls))
             Case "SH/FILTERS", "SHOW/FILTERS"
-                If s.High = 0 Then
-                    Send(s, "No filters set for " & s.UserCall)
-                Else
-                    Send(s, "Filters for " & s.UserCall & ": accept/spots on " & s.Low.ToString("0.0", Inv) & "/" & s.High.ToString("0.0", Inv))
-                End If
-            Case "ACC/SPOTS", "ACCEPT/SPOTS"
-                ' ACC/SPOTS ON <low kHz>/<high kHz>
-                Dim r() As String = If(w.Length = 3 AndAlso w(1).ToUpper = "ON", w(2).Split("/"c), New String() {})
-                Dim lo, hi As Double
-                If r.Length = 2 AndAlso Double.TryParse(r(0), NumberStyles.Float, Inv, lo) AndAlso
-                    Double.TryParse(r(1), NumberStyles.Float, Inv, hi) AndAlso hi > lo Then
-                    s.Low = lo
-                    s.High = hi
-                    Send(s, "Filter set.")
-                Else
-                    Send(s, "Usage: ACC/SPOTS ON <low kHz>/<high kHz>")
-                End If
-            Case "CLEAR/SPOTS"
-                s.Low = 0
-                s.High = 0
-                Send(s, "Filter cleared.")
-            Case "BYE", "QUIT"
-                Send(s, "73 from " & NodeCall)
-                Return False
+                Send(s, "No filters set for " & s.UserCall)
             Case Else
                 Send(s, "Sorry, unknown command: " & w(0))
         End Select
-        Return True
-    End Function
+    End Sub
 
     ''' <summary>
-    ''' DX &lt;freq kHz&gt; &lt;call&gt; &lt;comment&gt;: kept (the last 100) and sent to every user
-    ''' whose filter accepts it, the sender included.
+    ''' DX &lt;freq kHz&gt; &lt;call&gt; &lt;comment&gt;: kept (the last 100) and sent to every user,
+    ''' the sender included.
     ''' </summary>
     Private Sub AddSpot(ByVal s As Session, ByVal w() As String)
         Dim f As Double
@@ -203,34 +160,11 @@ Public Class Server
         SyncLock gate
             spots.Add(p)
             If spots.Count > 100 Then spots.RemoveAt(0)
-            For Each o As Session In sessions
-                If o.Accepts(f) Then targets.Add(o)
-            Next
+            targets.AddRange(sessions)
         End SyncLock
         For Each o As Session In targets
             Send(o, DxDeLine(p))
         Next
-    End Sub
-
-    ''' <summary>
-    ''' WWV SF=&lt;flux&gt;,A=&lt;a&gt;,K=&lt;k&gt;,&lt;forecast&gt;: kept (the last 5) for SH/WWV.
-    ''' </summary>
-    Private Sub AddWwv(ByVal s As Session, ByVal text As String)
-        Dim v As New Dictionary(Of String, String)
-        Dim forecast As String = ""
-        For Each part As String In text.Split(","c)
-            Dim kv() As String = part.Split("="c)
-            If kv.Length = 2 Then v(kv(0).Trim.ToUpper) = kv(1).Trim Else forecast = part.Trim
-        Next
-        If Not (v.ContainsKey("SF") AndAlso v.ContainsKey("A") AndAlso v.ContainsKey("K")) Then
-            Send(s, "Usage: WWV SF=<flux>,A=<a>,K=<k>,<forecast>")
-            Exit Sub
-        End If
-        SyncLock gate
-            wwv.Add(Date.UtcNow.ToString("dd-MMM-yyyy HH", Inv) & "Z SFI=" & v("SF") & " A=" & v("A") & " K=" & v("K") & " " & forecast & " <" & s.UserCall & ">")
-            If wwv.Count > 5 Then wwv.RemoveAt(0)
-        End SyncLock
-        Send(s, "WWV report kept.")
     End Sub
 
     ''' <summary>

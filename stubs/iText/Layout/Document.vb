@@ -3,7 +3,6 @@ Imports System.Collections.Generic
 Imports System.Linq
 Imports iText.Kernel.Pdf
 Imports iText.Layout.Element
-Imports iText.Layout.Properties
 Imports PdfSharp.Drawing
 Imports PdfSharp.Fonts
 Imports SharpPdf = PdfSharp.Pdf
@@ -95,23 +94,21 @@ Namespace Layout
         End Sub
 
         Private Sub DrawParagraph(ByVal paragraph As Paragraph)
-            For Each line In WrapLines(paragraph.Text, Usable)
-                If y + LineHeight > Bottom AndAlso y > marginTop Then NewPage()
-                gfx.DrawString(line, font, XBrushes.Black, New XRect(marginLeft, y, Usable, LineHeight), XStringFormats.TopLeft)
-                y += LineHeight
-            Next
+            If y + LineHeight > Bottom AndAlso y > marginTop Then NewPage()
+            gfx.DrawString(paragraph.Text, font, XBrushes.Black, New XRect(marginLeft, y, Usable, LineHeight), XStringFormats.TopLeft)
+            y += LineHeight
         End Sub
 
         Private Sub DrawTable(ByVal table As Table)
             Dim total = table.Widths.Sum()
             Dim widths = table.Widths.Select(Function(w) w / total * Usable).ToArray()
             Dim headerRows = SplitRows(table.HeaderCells, widths.Length)
-            Dim headerHeight = headerRows.Sum(Function(r) RowHeight(r, widths))
+            Dim headerHeight = headerRows.Sum(Function(r) RowHeight(r))
             If y + headerHeight > Bottom AndAlso y > marginTop Then NewPage()
             DrawRows(headerRows, widths)
             Dim bodyOnPage = False
             For Each row In SplitRows(table.Cells, widths.Length)
-                Dim height = RowHeight(row, widths)
+                Dim height = RowHeight(row)
                 ' A row that does not fit goes to a new page under a repeated header, unless it is
                 ' the first row under the header and so would not fit on any page.
                 If y + height > Bottom AndAlso bodyOnPage Then
@@ -125,7 +122,7 @@ Namespace Layout
 
         Private Sub DrawRows(ByVal rows As List(Of List(Of Cell)), ByVal widths As Double())
             For Each row In rows
-                DrawRow(row, widths, RowHeight(row, widths))
+                DrawRow(row, widths, RowHeight(row))
             Next
         End Sub
 
@@ -138,13 +135,11 @@ Namespace Layout
                     gfx.DrawRectangle(New XSolidBrush(XColor.FromArgb(cell.Background.R, cell.Background.G, cell.Background.B)), box)
                 End If
                 gfx.DrawRectangle(New XPen(XColors.Black, 0.5), box)
-                Dim format = If(cell.Alignment = TextAlignment.CENTER, XStringFormats.TopCenter,
-                                If(cell.Alignment = TextAlignment.RIGHT, XStringFormats.TopRight, XStringFormats.TopLeft))
                 Dim state = gfx.Save()
                 gfx.IntersectClip(box)
                 Dim lineY = y + Padding
-                For Each line In CellLines(cell, widths(c))
-                    gfx.DrawString(line, font, XBrushes.Black, New XRect(x + Padding, lineY, widths(c) - 2 * Padding, LineHeight), format)
+                For Each paragraph In cell.Paragraphs
+                    gfx.DrawString(paragraph.Text, font, XBrushes.Black, New XRect(x + Padding, lineY, widths(c) - 2 * Padding, LineHeight), XStringFormats.TopCenter)
                     lineY += LineHeight
                 Next
                 gfx.Restore(state)
@@ -153,42 +148,11 @@ Namespace Layout
             y += height
         End Sub
 
-        Private Function RowHeight(ByVal row As List(Of Cell), ByVal widths As Double()) As Double
-            Dim lines = 1
-            For c = 0 To row.Count - 1
-                lines = Math.Max(lines, CellLines(row(c), widths(c)).Count)
-            Next
-            Return lines * LineHeight + 2 * Padding
-        End Function
-
-        Private Function CellLines(ByVal cell As Cell, ByVal width As Double) As List(Of String)
-            Dim lines As New List(Of String)
-            For Each paragraph In cell.Paragraphs
-                lines.AddRange(WrapLines(paragraph.Text, width - 2 * Padding))
-            Next
-            Return lines
-        End Function
-
         ''' <summary>
-        ''' Breaks text at line ends and between words so each line fits the width. A word wider than
-        ''' the width stays whole on its own line and is clipped by its cell.
+        ''' A paragraph is one line; text wider than its cell is clipped.
         ''' </summary>
-        Private Function WrapLines(ByVal text As String, ByVal width As Double) As List(Of String)
-            Dim lines As New List(Of String)
-            For Each part In If(text, "").Replace(vbCrLf, vbLf).Split(vbLf(0))
-                Dim line = ""
-                For Each word In part.Split(" "c)
-                    Dim candidate = If(line = "", word, line & " " & word)
-                    If line <> "" AndAlso gfx.MeasureString(candidate, font).Width > width Then
-                        lines.Add(line)
-                        line = word
-                    Else
-                        line = candidate
-                    End If
-                Next
-                lines.Add(line)
-            Next
-            Return lines
+        Private Shared Function RowHeight(ByVal row As List(Of Cell)) As Double
+            Return Math.Max(1, row.Max(Function(cell) cell.Paragraphs.Count)) * LineHeight + 2 * Padding
         End Function
 
         Private Shared Function SplitRows(ByVal cells As List(Of Cell), ByVal columns As Integer) As List(Of List(Of Cell))

@@ -15,7 +15,6 @@ Namespace Layout.Element
 
     Public Class Cell
         Friend Background As Color
-        Friend Alignment As TextAlignment = TextAlignment.LEFT
         Friend ReadOnly Paragraphs As New List(Of Paragraph)
 
         Public Function SetBackgroundColor(ByVal color As Color) As Cell
@@ -23,8 +22,10 @@ Namespace Layout.Element
             Return Me
         End Function
 
+        ''' <summary>
+        ''' CENTER, the only alignment there is here: cells are drawn centred.
+        ''' </summary>
         Public Function SetTextAlignment(ByVal alignment As TextAlignment) As Cell
-            Me.Alignment = alignment
             Return Me
         End Function
 

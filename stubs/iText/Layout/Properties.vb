@@ -1,10 +1,9 @@
-' Stand-in for iText's TextAlignment: how a cell's lines sit across the cell.
+' Stand-in for iText's TextAlignment: how a cell's lines sit across the cell. The program centres
+' every cell.
 Namespace Layout.Properties
 
     Public Enum TextAlignment
-        LEFT
         CENTER
-        RIGHT
     End Enum
 
 End Namespace
