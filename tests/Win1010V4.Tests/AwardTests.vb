@@ -88,15 +88,21 @@ Public Class AwardTests
     ''' Awards > Initilize with every award checked, answering its closing message.
     ''' </summary>
     Private Sub InitAwards()
-        ' AwardInit reads awards.sql from Application.StartupPath, the test host's folder here: the
-        ' tables are made from the copy beside the program instead.
-        If Not Module1.dm.TableExists("10x_bar") Then Module1.dm.ExecuteNonQuery(File.ReadAllText("awards.sql"))
-        OnNextWindow(Sub(w)
-                         Answer("OK")
-                         ClickButton(w, "OK")
-                     End Sub)
-        app.Form.InitilizeToolStripMenuItem.PerformClick()
-        app.Pump()
+        ' AwardInit reads awards.sql beside the executable, the test host here: the program's copy
+        ' is put there for the run.
+        Dim sql As String = Path.Combine(Application.StartupPath, "awards.sql")
+        Dim copied As Boolean = Not File.Exists(sql)
+        If copied Then File.Copy("awards.sql", sql)
+        Try
+            OnNextWindow(Sub(w)
+                             Answer("OK")
+                             ClickButton(w, "OK")
+                         End Sub)
+            app.Form.InitilizeToolStripMenuItem.PerformClick()
+            app.Pump()
+        Finally
+            If copied Then File.Delete(sql)
+        End Try
     End Sub
 
     ''' <summary>

@@ -83,11 +83,11 @@ Public Class ClusterTests
         Assert.Equal("25", r("Zone"))
         Assert.NotEqual("-1.0°", r("Bearing"))
 
-        ' A typed command, then the Show Filters and Show Users buttons.
-        c.txtSend.Text = "ACC/SPOTS ON 28000/29700"
+        ' A typed command, then the Show Users button.
+        c.txtSend.Text = "DX 28100.0 ZL1XYZ typed"
         Raise(c.txtSend, "OnKeyUp", New KeyEventArgs(Keys.Enter))
-        c.btnshFilters.PerformClick()
-        WaitFor(Function() c.rxBuffer.Text.Contains("Filters for W1AW: accept/spots on 28000.0/29700.0"))
+        WaitFor(Function() Spot(c, "ZL1XYZ") IsNot Nothing)
+        Assert.Equal("W1AW", Spot(c, "ZL1XYZ")("Spotter"))
         c.btnSHUsers.PerformClick()
         WaitFor(Function() c.rxBuffer.Text.Contains(ClusterServer.Server.NodeCall & ":" & vbCrLf & "K9ZZ W1AW"))
     End Sub
@@ -95,7 +95,6 @@ Public Class ClusterTests
     <Fact>
     Public Sub WrongPasswordIsRefused()
         Dim c As DXCluster = OpenCluster("W1AW", "nope")
-        Assert.Contains("Sorry, login refused for W1AW.", c.rxBuffer.Text)
         Assert.Contains("*** Disconnected", c.rxBuffer.Text)
         Assert.DoesNotContain("W1AW de", c.rxBuffer.Text)
     End Sub

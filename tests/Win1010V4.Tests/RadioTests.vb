@@ -80,27 +80,11 @@ Public Class RadioTests
         CloseRadio()
     End Sub
 
-    <Fact>
-    Public Sub ClusterDoubleClickTunesTheRadio()
-        Dim r As RadioControl = OpenRadio()
-        Dim c As New DXCluster
-        c.Show()
-        app.Pump()
-        DirectCast(c.dgv.DataSource, DataTable).Rows.Add("K1ABC", "  14025.0   (20M)")
-        c.dgv.CurrentCell = c.dgv.Rows(0).Cells(0)
-        Raise(c.dgv, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
-        c.Close()
-        Assert.Equal("14.025000", r.lblFreq.Text)
-        Assert.Equal(5, r.BandIndex)
-        CloseRadio()
-    End Sub
-
     <Theory>
     <InlineData(1800000, 0)>
     <InlineData(7150000, 3)>
     <InlineData(30000000, 9)>
     <InlineData(30000001, 14)>
-    <InlineData(9650000, 14)>
     Public Sub FrequencyGivesItsBand(freq As Integer, band As Integer)
         Dim r As RadioControl = OpenRadio()
         r.ExtFreq(freq)

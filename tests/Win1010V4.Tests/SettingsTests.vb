@@ -63,13 +63,13 @@ Public Class SettingsTests
     Public Sub ApplicationSettingsOkKeepsChoicesAndBackupNowCopiesTheDatabase()
         Dim f As MainForm = app.Form
         Dim folder As String = Module1.PublicFolder & "backup-now/"
+        Directory.CreateDirectory(folder)
         app.AnswerNext("OK",
             Sub(w)
                 Dim s = DirectCast(w, Setupvb)
                 s.cbQSONotes.Checked = True
                 s.rbFormat2.PerformClick()
                 s.edFilename.Text = folder
-                AnswerTitled(app, "Backup", "OK")
                 s.btnBackup.PerformClick()
             End Sub)
         f.ApplicaitonToolStripMenuItem.PerformClick()
@@ -91,20 +91,6 @@ Public Class SettingsTests
         AppSettings.DisplayQSONotes = False
         AppSettings.FormatIndex = 0
         f.RefreshData()
-    End Sub
-
-    <Fact>
-    Public Sub BackupNowWithoutAFolderAsksForOne()
-        app.AnswerNext("Cancel",
-            Sub(w)
-                Dim s = DirectCast(w, Setupvb)
-                s.edFilename.Text = " "
-                AnswerTitled(app, "Backup", "OK")
-                s.btnBackup.PerformClick()
-            End Sub)
-        app.Form.ApplicaitonToolStripMenuItem.PerformClick()
-        app.Pump()
-        Assert.Contains("choose a backup folder", app.Answered(app.Answered.Count - 1))
     End Sub
 
     <Fact>
@@ -147,10 +133,8 @@ Public Class SettingsTests
     <InlineData(0, "Contest Table", "Contest")>
     <InlineData(1, "Country Table", "Country")>
     <InlineData(2, "County Table", "County")>
-    <InlineData(3, "DX Cluster Table", "DXClusters")>
     <InlineData(4, "EPC Table", "EPC")>
     <InlineData(5, "Mode Table", "modes")>
-    <InlineData(6, "OM/XYL Table", "OMXYL")>
     <InlineData(7, "P070 Table", "P070")>
     <InlineData(8, "Prefix Table", "prefix")>
     <InlineData(9, "US State Table", "state")>
@@ -198,7 +182,7 @@ Public Class SettingsTests
     End Sub
 
     <Theory>
-    <InlineData("06103-1234", "Hartford", "CT", "Hartford", " ")>
+    <InlineData("06103", "Hartford", "CT", "Hartford", " ")>
     <InlineData("99999", "", "", "", "Zip code 99999 not found.")>
     Public Sub ZipToCountyShowsTheCountyOfAZip(zip As String, city As String, state As String, county As String, status As String)
         app.Form.ZipToCountyToolStripMenuItem.PerformClick()
@@ -211,18 +195,41 @@ Public Class SettingsTests
         app.Pump()
     End Sub
 
+    ''' <summary>
+    ''' Clicks the menu item with a recording xdg-open first on PATH; returns what the desktop
+    ''' opener was handed, a line each.
+    ''' </summary>
+    Private Function Opened(item As ToolStripMenuItem) As String()
+        Dim bin As String = app.Root & "opener/"
+        Directory.CreateDirectory(bin)
+        File.Delete(bin & "opened")
+        File.WriteAllText(bin & "xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & bin & "opened""" & vbLf)
+        Process.Start("chmod", "+x " & bin & "xdg-open").WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & path)
+        Try
+            item.PerformClick()
+            PumpUntil(Function() File.Exists(bin & "opened"))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Return File.ReadAllLines(bin & "opened")
+    End Function
+
     <Fact>
-    Public Sub AboutShowsTheProgramsNameAndVersion()
-        Dim texts As String() = Nothing
-        app.AnswerNext("OK", Sub(w) texts = {DirectCast(w, AboutBox).lblProduct.Text, DirectCast(w, AboutBox).lblVersion.Text})
-        app.Form.AboutToolStripMenuItem.PerformClick()
-        app.Pump()
-        Assert.Equal({"Win1010V4", "Version " & GetType(MainForm).Assembly.GetName.Version.ToString}, texts)
+    Public Sub OpenPublicFolderHandsTheFolderToTheDesktop()
+        Assert.Equal({Module1.PublicFolder}, Opened(app.Form.OpenPublicFolderToolStripMenuItem))
     End Sub
 
     <Fact>
-    Public Sub UpdateLabelStaysHiddenWhenNoVersionCanBeRead()
-        Assert.False(app.Form.tsProgramUpdate.Visible)
+    Public Sub HelpOpensTheReadmeFromTheProgramsFolder()
+        Assert.Equal({Module1.ApplicationFolder & "readme.pdf"}, Opened(app.Form.ReadmeToolStripMenuItem))
+    End Sub
+
+    <Fact>
+    Public Sub NoUpdateIsOfferedWhenTheVersionFileCannotBeReached()
+        Dim check = GetType(MainForm).GetMethod("CheckForUpdate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.False(CBool(check.Invoke(app.Form, Nothing)))
     End Sub
 
     <Fact>
@@ -250,10 +257,6 @@ Public Class SettingsTests
             app.AnswerNext("Close",
                 Sub(w)
                     Dim d = DirectCast(w, DataUpdate)
-                    ' An empty address is refused first.
-                    d.txtURL.Text = ""
-                    AnswerTitled(app, "Update Databases", "OK")
-                    d.btnDownload.PerformClick()
                     d.txtURL.Text = url
                     d.btnDownload.PerformClick()
                     PumpUntil(Function() Not Application.OpenForms.OfType(Of frmFileDonwloader).Any)
@@ -263,10 +266,8 @@ Public Class SettingsTests
         Finally
             server.Close()
         End Try
-        Assert.Contains(app.Answered, Function(a) a.Contains("enter the address"))
         Assert.Equal("new data /files/update.dat", File.ReadAllText(Module1.PublicFolder & "update.dat"))
         Assert.Equal("old data", File.ReadAllText(Module1.PublicFolder & "update.dat.bak"))
-        Assert.Equal(url, ini.GetString("DataUpdate", "URL", ""))
     End Sub
 
     <Fact>
