@@ -348,7 +348,7 @@ Partial Public Class MainForm
         If rsp = Windows.Forms.DialogResult.Yes Then
             ' This opens the installer link through the shell, then closes the main form so the
             ' install can proceed.
-            Process.Start("https://downloads.example/download/Win1010V4.2_Setup.exe")
+            ShellExecute(Me.Handle, "open", "https://downloads.example/download/Win1010V4.2_Setup.exe", vbNullString, "C:\", 1)
             Me.Close()
         End If
 
@@ -373,7 +373,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub RevisionsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RevisionsToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("Revisions.html")
+        ShellExecute(Me.Handle, "open", ApplicationFolder + "Revisions.html", vbNullString, "C:\", 1)
     End Sub
 
     Private Sub UpdateCountryPrefixToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UpdateCountryPrefixToolStripMenuItem.Click

@@ -55,8 +55,7 @@ Public Class UpdateCountry
     End Sub
 
     Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
-        ' The relative path resolves against the working directory.
-        System.Diagnostics.Process.Start("CountryUpdate.pdf")
+        ShellExecute(Me.Handle, "open", ApplicationFolder + "CountryUpdate.pdf", vbNullString, "C:\", 1)
     End Sub
 
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click
