@@ -326,7 +326,7 @@ Module Adif
         If row.Table.Columns.Contains("County") Then
             County = row("County").ToString()
             If County <> "" Then
-                res = res & "<cnty:" & County.Length.ToString & ">" & State & "," & County & " "
+                res = res & "<cnty:" & (State & "," & County).Length.ToString & ">" & State & "," & County & " "
             End If
         End If
         If row.Table.Columns.Contains("Grid") Then
@@ -465,11 +465,6 @@ Module Adif
             ' StripAlpha keeps the digits. "<CALL:5>" yields ":5" and so 5, and "<QSO_DATE:8:D>"
             ' yields 8.
             Dim tl As Integer = Convert.ToInt32(StripAlpha(line.Substring(pos + tag.Length - 1, cp - pos - tag.Length + 1)))
-            ' Export writes the CNTY length as the county alone before "State,County", so 3 is
-            ' added here to cover a two-character state and the comma; <cnty:6>TX,DALLAS reads 9
-            ' characters.
-            If tag = "<CNTY:" Then tl += 3
-
             If tl > 0 Then
                 res = line.Substring(cp + 1, tl).ToUpper
             End If

@@ -60,6 +60,7 @@ Public Class ImportExportTests
         Assert.Contains(lines, Function(l) l.StartsWith("<ADIF_VER:"))
         Dim mine = lines.Where(Function(l) l.Contains("K1IEA") OrElse l.Contains("DL1IEB")).ToArray()
         Assert.Equal(2, mine.Length)
+        Assert.Contains("<cnty:9>TX,Dallas ", mine(0))
 
         ' Those two records, imported back, must give rows equal to the ones exported.
         Dim back As String = Path.Combine(dir, "back.adi")
@@ -97,10 +98,11 @@ Public Class ImportExportTests
     End Sub
 
     ' ADIF field parsing: a date tag anywhere in the record, with or without its type letter; RST
-    ' defaults by mode; band default; state and county only for DXCC 291.
+    ' defaults by mode; band default; state and county only for DXCC 291, CNTY's length that of
+    ' "State,County" as the standard has it, even at the end of the record.
     <Theory>
-    <InlineData("<call:5>K1IEE <qso_date:8:d>20240115 <time_on:4>1435 <mode:2>CW <dxcc:3>291 <state:2>TX <cnty:6>TX,DALLAS",
-                "2024-01-15 14:35:00|K1IEE|599|10M|TX|Dallas|United States")>
+    <InlineData("<call:5>K1IEE <qso_date:8:d>20240115 <time_on:4>1435 <mode:2>CW <dxcc:3>291 <state:2>MA <cnty:12>MA,MIDDLESEX",
+                "2024-01-15 14:35:00|K1IEE|599|10M|MA|Middlesex|United States")>
     <InlineData("<QSO_DATE:8>20231231<TIME_ON:6>235959<CALL:5>DL1IF<BAND:3>20M<DXCC:3>230<STATE:2>TX",
                 "2023-12-31 23:59:00|DL1IF|59|20M|||Germany")>
     Public Sub AdifRecordFieldsAreRead(line As String, expected As String)
