@@ -96,7 +96,7 @@ Public Class MyLookup
                 memo1.Clear()
                 Result = "Results from Radio Amateur Callbook" & vbCrLf
                 memo1.AppendText(Result)
-                ext = ini.GetString("Lookup", "RacPath", "")
+                ext = ini.GetString("Lookup", "RACDRIVE", "")
                 If ext = "" Then
                     MessageBox.Show(Me, "No path tothe RAC folder")
                 End If
@@ -273,6 +273,7 @@ Public Class MyLookup
             lk.CloseConnection()
             DoExtras(callsign)
         Else
+            lk.CloseConnection()
             MessageBox.Show(Me, "No external record found for " & callsign)
         End If
 

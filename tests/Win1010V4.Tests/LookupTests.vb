@@ -153,24 +153,7 @@ Public Class LookupTests
     <InlineData(CInt(TLookupType.FCCLOOK), "FCCLOOKPATH", "Results from FCC Lookup")>
     <InlineData(CInt(TLookupType.CALLSEARCH), "CALLSEARCHPATH", "Results from Call Search")>
     Public Sub FccLookupReadsTheFccAndPostalFiles(type As Integer, key As String, header As String)
-        Dim dir As String = app.Root & "fcc" & key & "/"
-        Directory.CreateDirectory(dir)
-        Using cn As New SQLiteConnection("Data Source=" & dir & "FCCData.db")
-            cn.Open()
-            Exec(cn, "create table fcc_en (unique_system_identifier integer, call_sign text, entity_name text, first_name text, mi text, last_name text, street_address text, po_box text, city text, county text, state text, zip_code text, service text)")
-            Exec(cn, "create table fcc_am (unique_system_identifier integer, call_sign text, operator_class text, previous_callsign text)")
-            Exec(cn, "create table fcc_hd (unique_system_identifier integer, call_sign text, license_status text, grant_date text, expired_date text, effective_date text, last_action_date text)")
-            Exec(cn, "insert into fcc_en values (@p0,@p1,@p2,@p3,'',@p4,'',@p5,@p6,'',@p7,@p8,'AMAT')", 7, "KF5LKC", "", "ANNA", "LEE", "12", "AUSTIN", "TX", "787011234")
-            Exec(cn, "insert into fcc_en values (@p0,@p1,'','OLD','','GONE','','','','','TX','78701','AMAT')", 8, "KF5LKD")
-            Exec(cn, "insert into fcc_am values (@p0,@p1,'E',''), (@p2,@p3,'E','')", 7, "KF5LKC", 8, "KF5LKD")
-            Exec(cn, "insert into fcc_hd values (@p0,@p1,'A','','','',''), (@p2,@p3,'C','','','','')", 7, "KF5LKC", 8, "KF5LKD")
-        End Using
-        Using cn As New SQLiteConnection("Data Source=" & dir & "postal.db")
-            cn.Open()
-            Exec(cn, "create table zipcodes (zip text, city text, state text, county text, latitude float, longitude float)")
-            Exec(cn, "insert into zipcodes values (@p0,'Austin','TX',@p1,@p2,@p3)", "78701", "Travis", 30.27, -97.74)
-        End Using
-        ini.WriteString("Lookup", key, dir & "FCCData.db")
+        FccFiles(key, "KF5LKC")
         Setup(type, "secret", False, False)
         LeaveCallsign("KF5LKC",
             Sub()
@@ -185,6 +168,46 @@ Public Class LookupTests
         app.AnswerNext("OK")
         AppSettings.CheckExternal = True
         LeaveCallsign("KF5LKD", Sub() Assert.Contains("No external record found for KF5LKD", app.Answered.Last))
+    End Sub
+
+    ''' <summary>
+    ''' After a miss in the FCC file, Call Search reads its own file: the FCC's callsign is not found.
+    ''' </summary>
+    <Fact>
+    Public Sub CallSearchAfterAnFccMissReadsItsOwnFile()
+        FccFiles("FCCLOOKPATH", "KF5LKF")
+        FccFiles("CALLSEARCHPATH", "KF5LKG")
+        Setup(TLookupType.FCCLOOK, "secret", False, False)
+        app.AnswerNext("OK")
+        LeaveCallsign("KF5LKG", Sub() Assert.Contains("No external record found for KF5LKG", app.Answered.Last))
+        Setup(TLookupType.CALLSEARCH, "secret", False, False)
+        app.AnswerNext("OK")
+        LeaveCallsign("KF5LKF", Sub() Assert.Contains("No external record found for KF5LKF", app.Answered.Last))
+    End Sub
+
+    ''' <summary>
+    ''' The user's FCCData.db, with the active licence callsign and the lapsed KF5LKD, and postal.db
+    ''' beside it; the look-up settings' key holds its path.
+    ''' </summary>
+    Private Sub FccFiles(key As String, callsign As String)
+        Dim dir As String = app.Root & "fcc" & key & callsign & "/"
+        Directory.CreateDirectory(dir)
+        Using cn As New SQLiteConnection("Data Source=" & dir & "FCCData.db")
+            cn.Open()
+            Exec(cn, "create table fcc_en (unique_system_identifier integer, call_sign text, entity_name text, first_name text, mi text, last_name text, street_address text, po_box text, city text, county text, state text, zip_code text, service text)")
+            Exec(cn, "create table fcc_am (unique_system_identifier integer, call_sign text, operator_class text, previous_callsign text)")
+            Exec(cn, "create table fcc_hd (unique_system_identifier integer, call_sign text, license_status text, grant_date text, expired_date text, effective_date text, last_action_date text)")
+            Exec(cn, "insert into fcc_en values (@p0,@p1,@p2,@p3,'',@p4,'',@p5,@p6,'',@p7,@p8,'AMAT')", 7, callsign, "", "ANNA", "LEE", "12", "AUSTIN", "TX", "787011234")
+            Exec(cn, "insert into fcc_en values (@p0,@p1,'','OLD','','GONE','','','','','TX','78701','AMAT')", 8, "KF5LKD")
+            Exec(cn, "insert into fcc_am values (@p0,@p1,'E',''), (@p2,@p3,'E','')", 7, callsign, 8, "KF5LKD")
+            Exec(cn, "insert into fcc_hd values (@p0,@p1,'A','','','',''), (@p2,@p3,'C','','','','')", 7, callsign, 8, "KF5LKD")
+        End Using
+        Using cn As New SQLiteConnection("Data Source=" & dir & "postal.db")
+            cn.Open()
+            Exec(cn, "create table zipcodes (zip text, city text, state text, county text, latitude float, longitude float)")
+            Exec(cn, "insert into zipcodes values (@p0,'Austin','TX',@p1,@p2,@p3)", "78701", "Travis", 30.27, -97.74)
+        End Using
+        ini.WriteString("Lookup", key, dir & "FCCData.db")
     End Sub
 
     Private Shared Sub Exec(cn As SQLiteConnection, sql As String, ParamArray values As Object())
