@@ -26,6 +26,7 @@ Public Class BarFiles
         dgv.Columns("pkey").Visible = False
         dgv.AutoResizeColumns()
         lblRecords.Text = "Total Records: " & VDt.Rows.Count.ToString
+        TableToCSV(VDt.Copy(), fname)
         lblFileName.Text = "A File " & fname & " has been createfor import into a spreadsheet"
         ' Show is modeless and owned by MainForm, so it returns at once and the cursor is reset
         ' straight away.

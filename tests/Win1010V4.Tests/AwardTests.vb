@@ -205,10 +205,17 @@ Public Class AwardTests
         Assert.Equal("1|" & today & "|OH", app.Scalar("select submitted || '|' || date(submitdate) || '|' || qth from [10x_bar] where reckey=" & a))
         Assert.Contains("AW3B", File.ReadAllText(Module1.PublicFolder & "10x_bar.csv"))
 
-        ' Display Bar File shows the table of the award chosen.
-        f.rbCP_Bar.PerformClick()
-        f.rb10X_bar.PerformClick()
-        app.Pump()
+        ' Display Bar File shows the table of the award chosen and writes it to C:\Win1010, made here
+        ' for the while: beside c:\win1010 it would take WriteDat's files.
+        Directory.CreateDirectory("C:/Win1010")
+        Try
+            f.rbCP_Bar.PerformClick()
+            f.rb10X_bar.PerformClick()
+            app.Pump()
+            Assert.Contains("AW3B", File.ReadAllText("C:/Win1010/10x_bar.csv"))
+        Finally
+            Directory.Delete("C:", True)
+        End Try
         Dim shown = Application.OpenForms.OfType(Of BarFiles).Last()
         Assert.Equal("Total Records: " & app.Scalar("select count(*) from [10x_bar]"), shown.lblRecords.Text)
         shown.Close()
