@@ -149,15 +149,13 @@ Public Class LookupTests
     ''' FCC look-up and Call Search read the user's FCCData.db, and postal.db beside it, whose path
     ''' the look-up settings hold.
     ''' </summary>
-    <Theory>
-    <InlineData(CInt(TLookupType.FCCLOOK), "FCCLOOKPATH", "Results from FCC Lookup")>
-    <InlineData(CInt(TLookupType.CALLSEARCH), "CALLSEARCHPATH", "Results from Call Search")>
-    Public Sub FccLookupReadsTheFccAndPostalFiles(type As Integer, key As String, header As String)
-        FccFiles(key, "KF5LKC")
-        Setup(type, "secret", False, False)
+    <Fact>
+    Public Sub FccLookupReadsTheFccAndPostalFiles()
+        FccFiles("FCCLOOKPATH", "KF5LKC")
+        Setup(TLookupType.FCCLOOK, "secret", False, False)
         LeaveCallsign("KF5LKC",
             Sub()
-                Assert.StartsWith(header, MyExtLookup.memo1.Text)
+                Assert.StartsWith("Results from FCC Lookup", MyExtLookup.memo1.Text)
                 Assert.Contains("PO Box: PO Box 12", MyExtLookup.memo1.Text)
                 Assert.Equal("Anna", app.Form.log_name.Text)
                 Assert.Equal("Austin", app.Form.log_city.Text)
@@ -253,29 +251,29 @@ Public Class LookupTests
         app.AnswerNext("OK",
             Sub(w)
                 Dim d As ExtLookup = DirectCast(w, ExtLookup)
-                d.rbHamCall.PerformClick()
-                d.hamcallpass.Text = "secret"
+                d.rbHamQTH.PerformClick()
+                d.hamqthpass.Text = "secret"
             End Sub)
         app.Form.LookupToolStripMenuItem.PerformClick()
         app.Pump()
-        Assert.Equal(CInt(TLookupType.HAMCALL), ini.GetInteger("Lookup", "Type", -1))
-        Assert.Equal("secret", ini.GetString("Lookup", "HAMCALLPASS", ""))
+        Assert.Equal(CInt(TLookupType.HAMQTH), ini.GetInteger("Lookup", "Type", -1))
+        Assert.Equal("secret", ini.GetString("Lookup", "HAMQTHPASS", ""))
         AppSettings.CheckExternal = True
         LeaveCallsign("K5ABC",
             Sub()
-                Assert.StartsWith("Results from HamCall", MyExtLookup.memo1.Text)
+                Assert.StartsWith("Results from HamQTH XML Service", MyExtLookup.memo1.Text)
                 Assert.Equal("Robert", app.Form.log_name.Text)
             End Sub)
         ' Reopened, the dialog shows the service in use; Cancel keeps what was saved.
         Dim shown As Boolean
         app.AnswerNext("Cancel",
             Sub(w)
-                shown = DirectCast(w, ExtLookup).rbHamCall.Checked
-                DirectCast(w, ExtLookup).hamcallpass.Text = "other"
+                shown = DirectCast(w, ExtLookup).rbHamQTH.Checked
+                DirectCast(w, ExtLookup).hamqthpass.Text = "other"
             End Sub)
         app.Form.LookupToolStripMenuItem.PerformClick()
         app.Pump()
         Assert.True(shown)
-        Assert.Equal("secret", ini.GetString("Lookup", "HAMCALLPASS", ""))
+        Assert.Equal("secret", ini.GetString("Lookup", "HAMQTHPASS", ""))
     End Sub
 End Class

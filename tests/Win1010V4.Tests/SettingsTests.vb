@@ -222,8 +222,9 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub HelpOpensTheReadmeFromTheProgramsFolder()
+    Public Sub HelpOpensTheReadmeAndRevisionsFromTheProgramsFolder()
         Assert.Equal({Module1.ApplicationFolder & "readme.pdf"}, Opened(app.Form.ReadmeToolStripMenuItem))
+        Assert.Equal({Module1.ApplicationFolder & "Revisions.html"}, Opened(app.Form.RevisionsToolStripMenuItem))
     End Sub
 
     <Fact>
