@@ -1571,6 +1571,7 @@ Partial Class MainForm
         Me.edSearch.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.edSearch.Name = "edSearch"
         Me.edSearch.Size = New System.Drawing.Size(100, 25)
+        Me.edSearch.TextBox.MinimumSize = New System.Drawing.Size(Me.edSearch.Width, 0)
         '
         'ToolStripButton1
         '

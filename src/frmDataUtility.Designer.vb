@@ -161,6 +161,7 @@ Partial Class frmDataUtility
         Me.search.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.search.Name = "search"
         Me.search.Size = New System.Drawing.Size(100, 25)
+        Me.search.TextBox.MinimumSize = New System.Drawing.Size(Me.search.Width, 0)
         '
         'btnSearch
         '
