@@ -251,6 +251,12 @@ Public Class frmDataUtility
     End Sub
 
 
+    Private Sub dgv_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgv.CellEndEdit
+        ' Under Mono a row typed into the new row is still the grid's new row here, and the grid,
+        ' stepping on, cancels the source's pending row and ends the program: commit it first.
+        If dgv.Rows(e.RowIndex).IsNewRow Then bs1.EndEdit()
+    End Sub
+
     Private Sub dgv_KeyUp(sender As Object, e As KeyEventArgs) Handles dgv.KeyUp
         ' if we're on a 'deleted' country record, then show its notes
         If tablename.Contains("Country") AndAlso e.KeyCode = Keys.D AndAlso e.Modifiers = Keys.Control AndAlso dgv.SelectedRows.Count > 0 AndAlso dgv.SelectedRows.Item(0).Cells("deleted").Value.ToString = "Y" Then
