@@ -140,6 +140,7 @@ Partial Class ClusterSetup
         '
         'dgv
         '
+        Me.dgv.AllowUserToAddRows = False
         Me.dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgv.Location = New System.Drawing.Point(12, 53)
         Me.dgv.Name = "dgv"
