@@ -241,7 +241,7 @@ Public Class frmDataUtility
         End If
         If searchfor <> "" Then
             bs1.Filter = srch
-            bs1.Sort = "ZIP ASC"
+            bs1.Sort = "zip ASC"
 
         Else
             search.Text = ""
