@@ -55,6 +55,8 @@ Public Class DXCluster
         clustertable.Columns.Add("Zone")
         clustertable.Columns.Add("Bearing")
         clustertable.Columns.Add("Distance (KM)")
+        ' The 12 pt bold row font needs taller rows than the default, or Mono draws no text.
+        dgv.RowTemplate.Height = dgv.RowsDefaultCellStyle.Font.Height + 8
         dgv.DataSource = clustertable
 
         dgv.Columns("Call").Width = 104
