@@ -221,8 +221,8 @@ Public Class DXCluster
                               If Not MyExtLookup Is Nothing And country = "United States" Then
                                   With MyExtLookup.LookupUpCall(p.callsign)
                                       country = country & " (" & .state & ")"
-                                      g.Lat = CDbl(.latitude)
-                                      g.Long = CDbl(.longitude)
+                                      g.Lat = If(.latitude = "", 0, CDbl(.latitude))
+                                      g.Long = If(.longitude = "", 0, CDbl(.longitude))
 
                                   End With
                               End If
@@ -423,9 +423,9 @@ Public Class DXCluster
             If dgv.Rows(e.RowIndex).Cells(1).Value.ToString.Contains("10M") Then
                 rec = dgv.Rows(e.RowIndex).Cells(6).Value.ToString
                 If rec.Contains("(") Then
-                    ' Reads the two characters after "(", which is the state added by the United
-                    ' States lookup.
-                    usstate = rec.Substring(rec.IndexOf("(") + 1, 2)
+                    ' Reads up to two characters after "(", which is the state added by the United
+                    ' States lookup (none when the lookup gave no state).
+                    usstate = Mid(rec, rec.IndexOf("(") + 2, 2)
                 End If
 
                 If usstate <> "" And USNeeded.Contains(usstate) Then

@@ -170,6 +170,51 @@ Public Class ClusterTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' With no look-up service the United States spot has no position: it is listed with the
+    ''' country's zone and no bearing, its row shows its text, and no error box opens.
+    ''' </summary>
+    <Fact>
+    Public Sub UsSpotWithoutLookupPositionIsListedAndReadable()
+        Dim boxes As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                Dim w As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal)
+                If w IsNot Nothing Then boxes.Add(w.Text) : w.Close()
+            End Sub
+        ' Configuration > Lookup "None". Left so: SH/DX shows this spot to the later tests too.
+        LookupType = TLookupType.NONE
+        t.Start()
+        Try
+            Dim c As DXCluster = OpenCluster("W1AW", "secret")
+            c.TabControl1.SelectedIndex = 1
+            SendAsOther("DX 28400.0 N0UNK ssb")
+            WaitFor(Function() Spot(c, "N0UNK") IsNot Nothing OrElse boxes.Count > 0)
+            Assert.Empty(boxes)
+            Dim r As DataRow = Spot(c, "N0UNK")
+            Assert.Equal("United States ()", r("Country"))
+            Assert.Equal("5", r("Zone"))
+            Assert.Equal("-1.0°", r("Bearing"))
+            Assert.Equal("-1", r("Distance (KM)"))
+
+            Dim row As Integer = c.dgv.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells(0).Value = "N0UNK").Index
+            Dim cell As Rectangle = c.dgv.GetCellDisplayRectangle(0, row, False)
+            Dim white As Integer = 0
+            Using b As New Bitmap(c.dgv.Width, c.dgv.Height)
+                c.dgv.DrawToBitmap(b, New Rectangle(Point.Empty, b.Size))
+                For x As Integer = cell.Left To cell.Right - 1
+                    For y As Integer = cell.Top To cell.Bottom - 1
+                        If b.GetPixel(x, y).GetBrightness > 0.9 Then white += 1
+                    Next
+                Next
+            End Using
+            Assert.True(white > 20, "no text drawn in the Call cell")
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ClusterSetupPicksTheClusterAndSavesLoginPasswordAndShowBand()
         Dim label As String = ""
