@@ -21,6 +21,7 @@ Public Class BarFiles
             sql = "select * from " & table & " order by tenten"
         End If
         Dim VDt As DataTable = dm.GetDataTable(sql, table)
+        Dim handle As IntPtr = dgv.Handle    ' Mono rebuilds a bound grid's columns when its handle is made: made first, the settings below hold.
         dgv.DataSource = VDt
         ' The query result must include a pkey column, which is kept hidden from the user.
         dgv.Columns("pkey").Visible = False

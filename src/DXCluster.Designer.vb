@@ -137,6 +137,7 @@ Partial Class DXCluster
         Me.dgv.EnableHeadersVisualStyles = False
         Me.dgv.Location = New System.Drawing.Point(3, 3)
         Me.dgv.MultiSelect = False
+        Me.dgv.ReadOnly = True
         Me.dgv.Name = "dgv"
         Me.dgv.RowHeadersVisible = False
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.Blue

@@ -57,6 +57,7 @@ Public Class DXCluster
         clustertable.Columns.Add("Distance (KM)")
         ' The 12 pt bold row font needs taller rows than the default, or Mono draws no text.
         dgv.RowTemplate.Height = dgv.RowsDefaultCellStyle.Font.Height + 8
+        Dim handle As IntPtr = dgv.Handle    ' Mono rebuilds a bound grid's columns when its handle is made: made first, the settings below hold.
         dgv.DataSource = clustertable
 
         dgv.Columns("Call").Width = 104

@@ -1602,6 +1602,7 @@ Partial Class MainForm
         '
         'dgv
         '
+        Me.dgv.AllowUserToAddRows = False
         Me.dgv.AllowUserToOrderColumns = True
         Me.dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgv.Dock = System.Windows.Forms.DockStyle.Fill

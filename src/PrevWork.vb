@@ -6,6 +6,7 @@ Public Class PrevWork
 
     Private Sub PrevWork_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         UpdateFontsColors(Me)
+        Dim handle As IntPtr = dgv.Handle    ' Mono rebuilds a bound grid's columns when its handle is made: made first, MainForm's column sizes hold.
         ' Read back from the keys written in PrevWork_FormClosing.
         Top = ini.GetInteger("PrevWork", "Top", Top)
         Left = ini.GetInteger("PrevWork", "Left", Left)

@@ -14,6 +14,7 @@ Public Class ShowCoBar
         Next
         ' Setting the index raises SelectedIndexChanged, which fills the grid with ALL, so this
         ' must follow loading the items.
+        Dim handle As IntPtr = dgv.Handle    ' Mono rebuilds a bound grid's columns when its handle is made: made first, the settings below hold.
         cboState.SelectedIndex = 0 ' load datagridview
 
     End Sub

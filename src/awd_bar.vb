@@ -50,6 +50,7 @@ Public Class awd_bar
         Me.Height = ini.GetInteger("AWDBAR", "height", Me.Height)
         Me.Width = ini.GetInteger("AWDBAR", "width", Me.Width)
 
+        Dim handle As IntPtr = dgv.Handle    ' Mono rebuilds a bound grid's columns when its handle is made: made first, the settings below hold.
         ProcessSubmitted()
         ' SD is used only in saved file names.
         SD = DateTime.Now.ToString("yyyy-MM-dd")

@@ -14,6 +14,8 @@ Public Class awd_dx
         Me.BackColor = FormColor
         Me.ForeColor = LabelColor
         dgv.ColumnHeadersDefaultCellStyle.Font = New Font(dgv.ColumnHeadersDefaultCellStyle.Font, FontStyle.Bold)
+        ' Mono rebuilds a bound grid's columns when its handle is made: made first, the widths and formats set later hold.
+        Dim gridHandles() As IntPtr = {dgv.Handle, txtView.Handle}
     End Sub
 
     Private Sub rbSubmitted_Click(sender As Object, e As EventArgs) Handles rbSubmitted.Click, rbNeeded.Click, rbNotSubmitted.Click, rbBarFile.Click

@@ -35,6 +35,7 @@ Public Class frmDataUtility
         da.Fill(ds, tablename)
         bs1.DataSource = ds.Tables(tablename)
         BindingNavigator1.BindingSource = bs1
+        Dim handle As IntPtr = dgv.Handle    ' Mono rebuilds a bound grid's columns when its handle is made: made first, the settings below hold.
         dgv.DataSource = bs1
         ' Every query passed in must return a pkey column. A missing column gives Nothing here and
         ' throws.
@@ -166,21 +167,17 @@ Public Class frmDataUtility
     Private Sub Search_Users()
         Dim searchfor As String = search.Text.ToUpper
         Dim srch As String
-        Dim sortby As String
         ' Numeric input searches TENTEN exactly, for example "123" gives TENTEN = 123. Other input
         ' matches a callsign prefix, for example "w1" gives CALLSIGN LIKE 'W1%'. Empty input
         ' clears the filter.
         If Not IsNumeric(searchfor) Then
             ' Single quotes are doubled so the text stays inside the filter's string literal.
             srch = "CALLSIGN LIKE '" + searchfor.Replace("'", "''") + "%'"
-            sortby = "CALLSIGN"
         Else
             srch = "TENTEN = " + searchfor
-            sortby = "TENTEN"
         End If
         If searchfor <> "" Then
             bs1.Filter = srch
-            bs1.Sort = sortby
         Else
             search.Text = ""
             bs1.Filter = ""
@@ -193,7 +190,6 @@ Public Class frmDataUtility
         srch = "name like '" + searchfor.Replace("'", "''") + "%'"
         If searchfor <> "" Then
             bs1.Filter = srch
-            bs1.Sort = "name"
         Else
             search.Text = ""
             bs1.Filter = ""
@@ -206,7 +202,6 @@ Public Class frmDataUtility
         srch = "name like '" + searchfor.Replace("'", "''") + "%'"
         If searchfor <> "" Then
             bs1.Filter = srch
-            bs1.Sort = "name"
         Else
             search.Text = ""
             bs1.Filter = ""
@@ -225,13 +220,18 @@ Public Class frmDataUtility
         ElseIf tablename.Contains("Zip") Then
             Search_Zip()
         End If
+        ' The rows found are kept by their pkey, so an edit never takes a row out of the view: Mono's
+        ' grid breaks rows when one leaves it. Rows added in this visit have no pkey yet.
+        If bs1.Filter <> "" Then
+            bs1.Filter = "pkey IN (0" & String.Concat(ds.Tables(tablename).Select("(" & bs1.Filter & ") AND pkey IS NOT NULL").Select(Function(r) "," & r("pkey").ToString)) & ")"
+        End If
     End Sub
     Private Sub Search_Zip()
         Dim srch As String = ""
         Dim searchfor As String = search.Text
         ' The first character picks the column, for example "@021" gives ZIP like '021%'. Text
-        ' without a prefix leaves srch empty, so the filter is cleared but the rows are still
-        ' sorted by ZIP.
+        ' without a prefix leaves srch empty, so the filter is cleared. No search sorts: Mono's grid
+        ' breaks rows when an edit moves a row in a sorted view, so the rows keep their order.
         If searchfor.StartsWith("@") Then
             srch = "ZIP like '" + searchfor.Substring(1).Replace("'", "''") + "%'"
         ElseIf searchfor.StartsWith("!") Then
@@ -241,7 +241,6 @@ Public Class frmDataUtility
         End If
         If searchfor <> "" Then
             bs1.Filter = srch
-            bs1.Sort = "zip ASC"
 
         Else
             search.Text = ""
@@ -251,10 +250,13 @@ Public Class frmDataUtility
     End Sub
 
 
-    Private Sub dgv_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgv.CellEndEdit
-        ' Under Mono a row typed into the new row is still the grid's new row here, and the grid,
-        ' stepping on, cancels the source's pending row and ends the program: commit it first.
-        If dgv.Rows(e.RowIndex).IsNewRow Then bs1.EndEdit()
+    Private Sub BindingNavigatorAddNewItem_Click(sender As Object, e As EventArgs) Handles BindingNavigatorAddNewItem.Click
+        ' The row goes straight into the table and its first cell is made current for typing, the
+        ' search's filter cleared: under Mono the grid's own new row and BindingSource.AddNew save blank or doubled rows.
+        bs1.RemoveFilter()
+        ds.Tables(tablename).Rows.Add()
+        dgv.CurrentCell = dgv.Rows(dgv.RowCount - 1).Cells(dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+        dgv.Focus()
     End Sub
 
     Private Sub dgv_KeyUp(sender As Object, e As KeyEventArgs) Handles dgv.KeyUp
@@ -273,6 +275,10 @@ Public Class frmDataUtility
     ''' </summary>
     Private Sub frmDataUtility_FormClosing(sender As Object, e As EventArgs) Handles MyBase.FormClosing, btnUpdate.Click
         bs1.EndEdit()
+        ' A row added and left empty is not saved.
+        For Each r As DataRow In ds.Tables(tablename).Select("", "", DataViewRowState.Added)
+            If String.Concat(r.ItemArray) = "" Then r.Delete()
+        Next
         If ds.HasChanges Then
             da.Update(ds, tablename)
         End If

@@ -1,8 +1,7 @@
 ' Stand-in for a DX cluster node: a telnet-style server on a loopback port. A user logs in with a
 ' call and password listed in the users file; spots sent with "DX <freq> <call> <comment>" are kept
-' and sent to every connected user as "DX de" lines; SH/DX, SH/WWV, SH/USERS and SH/FILTERS answer
-' from what the users have sent. Nothing is made up: an empty cluster has no spots, no WWV reports
-' and no filters.
+' and sent to every connected user as "DX de" lines; SH/DX lists the last spots and SH/USERS the
+' connected calls; SH/WWV answers that there are no WWV reports and SH/FILTERS that no filters are set.
 Imports System.Globalization
 Imports System.IO
 Imports System.Net
