@@ -245,6 +245,24 @@ Public Class LoggingTests
     End Sub
 
     <Fact>
+    Public Sub SearchThatFindsNothingLeavesNoBlankRowInTheLog()
+        Dim before As String = app.Scalar("select count(*) from log")
+        f.cboSearch.SelectedItem = "Callsign"
+        f.edSearch.Text = "NO1SUCH"
+        f.ToolStripButton1.PerformClick()
+        app.Pump()
+        ' A click on the grid's first line.
+        Dim at As New MouseEventArgs(MouseButtons.Left, 1, 60, f.dgv.ColumnHeadersHeight + 5, 0)
+        For Each handler As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dgv, {at})
+        Next
+        app.Pump()
+        f.ToolStripButton1.PerformClick()
+        app.Pump()
+        Assert.Equal(before, app.Scalar("select count(*) from log"))
+    End Sub
+
+    <Fact>
     Public Sub AutoSizeColumnsWidensANarrowColumn()
         f.dgv.Columns("Callsign").Width = 5
         app.AnswerNext("Yes")

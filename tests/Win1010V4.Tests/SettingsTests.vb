@@ -153,6 +153,50 @@ Public Class SettingsTests
         Assert.Equal(CInt(app.Scalar("select count(*) from " & table)), rows)
     End Sub
 
+    ''' <summary>Types text into a cell of the grid's current row and leaves the cell, as a user does.</summary>
+    Private Shared Sub TypeInCell(g As DataGridView, column As String, text As String)
+        g.CurrentCell = g.CurrentRow.Cells(column)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub AddNewSavesEachTypedRowOnceAndNoEmptyRow()
+        Dim before As Integer = CInt(app.Scalar("select count(*) from OMXYL"))
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                u.BindingNavigatorAddNewItem.PerformClick()
+                TypeInCell(u.dgv, "Pair1", "10011")
+                TypeInCell(u.dgv, "Pair2", "10012")
+                u.BindingNavigatorAddNewItem.PerformClick()
+                TypeInCell(u.dgv, "Pair1", "10015")
+                TypeInCell(u.dgv, "Pair2", "10016")
+                ' A row added and left empty.
+                u.BindingNavigatorAddNewItem.PerformClick()
+            End Sub)
+        app.Form.OMXYLToolStripMenuItem.PerformClick()
+        app.Pump()
+        Dim saved As String = app.Scalar("select group_concat(Pair1 || '/' || Pair2) from OMXYL where pkey > (select max(pkey) - 2 from OMXYL)")
+        Module1.dm.ExecuteNonQuery("delete from OMXYL where Pair1 in (10011, 10015)")
+        Assert.Equal("10011/10012,10015/10016", saved)
+        Assert.Equal(before, CInt(app.Scalar("select count(*) from OMXYL")))
+    End Sub
+
+    <Fact>
+    Public Sub ZipCodeTableKeepsTheColumnsItsCodeSetsOnceShown()
+        Dim shown As Object() = Nothing
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                shown = {u.dgv.Columns("pkey").Visible, u.dgv.Columns("country").Visible, u.dgv.Columns("city").Width}
+            End Sub)
+        app.Form.ZipCodesToolStripMenuItem.PerformClick()
+        app.Pump()
+        Assert.Equal(New Object() {False, False, 350}, shown)
+    End Sub
+
     <Fact>
     Public Sub CountyTableSearchesAndTheUpdateButtonSavesAnEdit()
         Dim found As New List(Of String)
@@ -165,20 +209,18 @@ Public Class SettingsTests
                 For Each r As DataGridViewRow In u.dgv.Rows
                     If Not r.IsNewRow Then found.Add(CStr(r.Cells("name").Value))
                 Next
-                ' Typing a new latitude into Hartford's row, then Update.
-                Dim cell = u.dgv.Rows(found.IndexOf("Hartford")).Cells("latitude")
-                u.dgv.CurrentCell = cell
-                u.dgv.BeginEdit(True)
-                u.dgv.EditingControl.Text = "41.5"
-                ' Leaving the cell commits it to the row, which stays in edit.
-                u.dgv.EndEdit()
+                ' Typing a name the search doesn't find into Hartford's row, then Update: the row is
+                ' saved and stays in view.
+                u.dgv.CurrentCell = u.dgv.Rows(found.IndexOf("Hartford")).Cells(0)
+                TypeInCell(u.dgv, "name", "Capitol")
                 u.btnUpdate.PerformClick()
-                Assert.Equal("41.5", app.Scalar("select latitude from county where name='Hartford'"))
+                Assert.Equal(2, u.bs1.Count)
+                Assert.Equal("1", app.Scalar("select count(*) from county where name='Capitol'"))
             End Sub)
         app.Form.CountyToolStripMenuItem.PerformClick()
         app.Pump()
+        Module1.dm.ExecuteNonQuery("update county set name='Hartford' where name='Capitol'")
         Assert.Equal({"Harris", "Hartford"}, found.OrderBy(Function(x) x).ToArray)
-        Module1.dm.ExecuteNonQuery("update county set latitude=41.81 where name='Hartford'")
     End Sub
 
     <Theory>
