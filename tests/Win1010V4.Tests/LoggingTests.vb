@@ -142,9 +142,7 @@ Public Class LoggingTests
         AddContact("LT3GRID")
         Dim r As Integer = RowOf("LT3GRID")
         f.dgv.CurrentCell = f.dgv.Rows(r).Cells("Name")
-        f.dgv.BeginEdit(True)
-        f.dgv.EditingControl.Text = "Gridname"
-        f.dgv.EndEdit()
+        SettingsTests.TypeInCell(f.dgv, "Name", "Gridname")
         f.dgv.CurrentCell = f.dgv.Rows(If(r = 0, 1, 0)).Cells("Name")
         app.Pump()
         Assert.Equal("Gridname", app.Scalar("select name from log where callsign='LT3GRID'"))

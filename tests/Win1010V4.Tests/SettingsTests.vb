@@ -154,7 +154,7 @@ Public Class SettingsTests
     End Sub
 
     ''' <summary>Types text into a cell of the grid's current row and leaves the cell, as a user does.</summary>
-    Private Shared Sub TypeInCell(g As DataGridView, column As String, text As String)
+    Friend Shared Sub TypeInCell(g As DataGridView, column As String, text As String)
         g.CurrentCell = g.CurrentRow.Cells(column)
         g.BeginEdit(True)
         g.EditingControl.Text = text
