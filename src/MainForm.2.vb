@@ -331,7 +331,7 @@ Partial Public Class MainForm
         Refreshing = False
     End Sub
 
-    Private Sub dgv_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs)
+    Private Sub dgv_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles dgv.ColumnWidthChanged
         'Make sure user column widths remembered
         If Refreshing Then Return
         ' Indexed by DisplayIndex to match the order used when saving on close.

@@ -221,7 +221,9 @@ Partial Public Class MainForm
             Else
                 str = searchitem & "='" & searchstring & "'"
             End If
-            bs1.Filter = str
+            ' The rows found are kept by their pkey, so an edit never takes a row out of the view: Mono's
+            ' grid breaks rows when one leaves it.
+            bs1.Filter = "pkey IN (0" & String.Concat(ds.Tables("log").Select(str).Select(Function(r) "," & r("pkey").ToString)) & ")"
             Me.edSearch.Text = ""
         Else
 

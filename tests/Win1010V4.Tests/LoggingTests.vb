@@ -261,6 +261,31 @@ Public Class LoggingTests
     End Sub
 
     <Fact>
+    Public Sub SearchThenAnEditOfTheSearchedColumnIsSavedAndItsRowStaysInView()
+        AddContact("LT8SRCA")
+        AddContact("LT8SRCB")
+        f.cboSearch.SelectedItem = "Callsign"
+        f.edSearch.Text = "LT8SRC%"
+        f.ToolStripButton1.PerformClick()
+        f.dgv.CurrentCell = f.dgv.Rows(RowOf("LT8SRCA")).Cells("Callsign")
+        SettingsTests.TypeInCell(f.dgv, "Callsign", "ZZ8ZZ")
+        ' Moving to the other row found saves the edit.
+        f.dgv.CurrentCell = f.dgv.Rows(RowOf("LT8SRCB")).Cells("Callsign")
+        app.Pump()
+        Assert.Equal("1", app.Scalar("select count(*) from log where callsign='ZZ8ZZ'"))
+        Assert.Equal(2, f.bs1.Count)
+        Assert.True(RowOf("ZZ8ZZ") >= 0)
+        f.ToolStripButton1.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub AColumnWidthSetInTheGridHoldsThroughTheRefreshOfAnAdd()
+        f.dgv.Columns("Name").Width = 171
+        AddContact("LT9WIDE")
+        Assert.Equal(171, f.dgv.Columns("Name").Width)
+    End Sub
+
+    <Fact>
     Public Sub AutoSizeColumnsWidensANarrowColumn()
         f.dgv.Columns("Callsign").Width = 5
         app.AnswerNext("Yes")
