@@ -31,6 +31,7 @@ Partial Class BarFiles
         ' 
         ' dgv
         ' 
+        dgv.AllowUserToAddRows = False
         dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
         dgv.Dock = DockStyle.Bottom
         dgv.Location = New Point(0, 74)

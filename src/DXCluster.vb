@@ -505,6 +505,11 @@ Public Class DXCluster
 
     End Sub
 
+    Private Sub dgv_VisibleChanged(sender As Object, e As EventArgs) Handles dgv.VisibleChanged
+        ' Mono places a grid's scrollbars only while they show, and the Spots tab was hidden when Load sized the columns.
+        dgv.PerformLayout()
+    End Sub
+
     Private Sub DXCluster_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Timer1.Enabled = True
 

@@ -247,8 +247,8 @@ Partial Class awd_counties
         '
         'gbParameters
         '
-        Me.gbParameters.AutoSize = True
         Me.gbParameters.Controls.Add(Me.layoutSubmission)
+        Me.gbParameters.Dock = System.Windows.Forms.DockStyle.Fill
         Me.gbParameters.Enabled = False
         Me.gbParameters.Location = New System.Drawing.Point(271, 3)
         Me.gbParameters.Name = "gbParameters"

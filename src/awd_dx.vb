@@ -86,8 +86,7 @@ Public Class awd_dx
             txtView.Columns(4).Width = 70
             txtView.Columns(5).Width = 80
             txtView.Columns(6).Width = 130
-            ' Subtracts the blank new-row placeholder at the bottom of the grid.
-            lblRecords.Text = (txtView.Rows.Count - 1).ToString
+            lblRecords.Text = txtView.Rows.Count.ToString
         Else
             Dim s As String = "The dx bar file " + file + " does not exists"
             MessageBox.Show(Me, s, "File Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -259,6 +259,11 @@ Public Class frmDataUtility
         dgv.Focus()
     End Sub
 
+    Private Sub BindingNavigatorDeleteItem_Click(sender As Object, e As EventArgs) Handles BindingNavigatorDeleteItem.Click
+        ' Runs before the navigator's own Delete: a cell left in edit under a removed row breaks Mono's grid.
+        dgv.EndEdit()
+    End Sub
+
     Private Sub dgv_KeyUp(sender As Object, e As KeyEventArgs) Handles dgv.KeyUp
         ' if we're on a 'deleted' country record, then show its notes
         If tablename.Contains("Country") AndAlso e.KeyCode = Keys.D AndAlso e.Modifiers = Keys.Control AndAlso dgv.SelectedRows.Count > 0 AndAlso dgv.SelectedRows.Item(0).Cells("deleted").Value.ToString = "Y" Then

@@ -185,6 +185,28 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub DeleteDuringACellEditRemovesAndSavesThatRowAndTheGridGoesOn()
+        Module1.dm.ExecuteNonQuery("insert into OMXYL (Pair1, Pair2) values (10031, 10032)")
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                u.dgv.CurrentCell = u.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Pair1").Value) = "10031").Cells("Pair2")
+                u.dgv.BeginEdit(True)
+                u.dgv.EditingControl.Text = "10039"
+                u.BindingNavigatorDeleteItem.PerformClick()
+                u.dgv.CurrentCell = u.dgv.Rows(0).Cells("Pair1")
+                u.BindingNavigatorAddNewItem.PerformClick()
+                TypeInCell(u.dgv, "Pair1", "10035")
+                TypeInCell(u.dgv, "Pair2", "10036")
+            End Sub)
+        app.Form.OMXYLToolStripMenuItem.PerformClick()
+        app.Pump()
+        Dim saved As String = app.Scalar("select group_concat(Pair1 || '/' || Pair2) from OMXYL where Pair1 in (10031, 10035)")
+        Module1.dm.ExecuteNonQuery("delete from OMXYL where Pair1 in (10031, 10035)")
+        Assert.Equal("10035/10036", saved)
+    End Sub
+
+    <Fact>
     Public Sub ZipCodeTableKeepsTheColumnsItsCodeSetsOnceShown()
         Dim shown As Object() = Nothing
         app.AnswerNext("Dismiss",
