@@ -205,6 +205,8 @@ Partial Public Class MainForm
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         Dim searchstring As String = edSearch.Text()
         Dim searchitem As String = Me.cboSearch.SelectedItem
+        ' A pending edit is saved before the filter changes: saved inside that change, the reload kept the old filter.
+        bs1_CurrentItemChanged(Me, Nothing)
         If searchstring <> "" Then
             ' Callsign and State searches are upper-cased before matching, so lowercase input
             ' still finds them.

@@ -275,6 +275,13 @@ Public Class LoggingTests
         Assert.Equal("1", app.Scalar("select count(*) from log where callsign='ZZ8ZZ'"))
         Assert.Equal(2, f.bs1.Count)
         Assert.True(RowOf("ZZ8ZZ") >= 0)
+        ' A search while an edit is pending saves it and shows what it finds.
+        SettingsTests.TypeInCell(f.dgv, "Callsign", "ZZ9ZZ")
+        f.edSearch.Text = "ZZ8ZZ"
+        f.ToolStripButton1.PerformClick()
+        Assert.Equal("1", app.Scalar("select count(*) from log where callsign='ZZ9ZZ'"))
+        Assert.Equal("ZZ8ZZ", CStr(f.dgv.Rows(0).Cells("Callsign").Value))
+        Assert.Equal(1, f.bs1.Count)
         f.ToolStripButton1.PerformClick()
     End Sub
 
