@@ -4,7 +4,7 @@ Public Class frmDataUtility
     Dim isActive As Boolean = False
     Dim tablename As String = ""
     Public isshowing = False
-    Dim da As SQLite.SQLiteDataAdapter
+    Dim WithEvents da As SQLite.SQLiteDataAdapter
     Dim ds As DataSet
     Dim cmd As SQLiteCommand
     Private Sub frmDataUtility_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
@@ -261,7 +261,24 @@ Public Class frmDataUtility
 
     Private Sub BindingNavigatorDeleteItem_Click(sender As Object, e As EventArgs) Handles BindingNavigatorDeleteItem.Click
         ' Runs before the navigator's own Delete: a cell left in edit under a removed row breaks Mono's grid.
+        ' The edit goes with its row, so text the column can't take doesn't keep the cell in edit.
+        dgv.CancelEdit()
         dgv.EndEdit()
+    End Sub
+
+    Private Sub bs1_ListChanged(sender As Object, e As ComponentModel.ListChangedEventArgs) Handles bs1.ListChanged
+        ' After a Delete, Mono's grid leaves the navigator one row past the row it lights: the lit row is made current.
+        If e.ListChangedType = ComponentModel.ListChangedType.ItemDeleted AndAlso dgv.CurrentRow IsNot Nothing Then bs1.Position = dgv.CurrentRow.Index
+    End Sub
+
+    Private Sub da_RowUpdated(sender As Object, e As Common.RowUpdatedEventArgs) Handles da.RowUpdated
+        ' A row added in this visit is read back as saved (its new pkey, and the defaults of the columns
+        ' left empty), so a later update or delete of it finds the row.
+        If e.StatementType = StatementType.Insert Then
+            Dim saved As New DataTable
+            Call New SQLiteDataAdapter(New SQLiteCommand("select * from (" & da.SelectCommand.CommandText & ") where pkey = last_insert_rowid()", cn)).Fill(saved)
+            e.Row.ItemArray = saved.Rows(0).ItemArray
+        End If
     End Sub
 
     Private Sub dgv_KeyUp(sender As Object, e As KeyEventArgs) Handles dgv.KeyUp

@@ -184,15 +184,18 @@ Public Class SettingsTests
         Assert.Equal(before, CInt(app.Scalar("select count(*) from OMXYL")))
     End Sub
 
-    <Fact>
-    Public Sub DeleteDuringACellEditRemovesAndSavesThatRowAndTheGridGoesOn()
+    ''' <summary>Text the number column takes, and text it can't take.</summary>
+    <Theory>
+    <InlineData("10039")>
+    <InlineData("abc")>
+    Public Sub DeleteDuringACellEditRemovesAndSavesThatRowAndTheGridGoesOn(typed As String)
         Module1.dm.ExecuteNonQuery("insert into OMXYL (Pair1, Pair2) values (10031, 10032)")
         app.AnswerNext("Dismiss",
             Sub(w)
                 Dim u = DirectCast(w, frmDataUtility)
                 u.dgv.CurrentCell = u.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Pair1").Value) = "10031").Cells("Pair2")
                 u.dgv.BeginEdit(True)
-                u.dgv.EditingControl.Text = "10039"
+                u.dgv.EditingControl.Text = typed
                 u.BindingNavigatorDeleteItem.PerformClick()
                 u.dgv.CurrentCell = u.dgv.Rows(0).Cells("Pair1")
                 u.BindingNavigatorAddNewItem.PerformClick()
@@ -204,6 +207,47 @@ Public Class SettingsTests
         Dim saved As String = app.Scalar("select group_concat(Pair1 || '/' || Pair2) from OMXYL where Pair1 in (10031, 10035)")
         Module1.dm.ExecuteNonQuery("delete from OMXYL where Pair1 in (10031, 10035)")
         Assert.Equal("10035/10036", saved)
+    End Sub
+
+    <Fact>
+    Public Sub AfterADeleteTheNextDeleteRemovesTheRowLitInTheGrid()
+        Module1.dm.ExecuteNonQuery("insert into OMXYL (Pair1, Pair2) values (10041, 1), (10042, 1), (10043, 1), (10044, 1)")
+        Dim lit As String = ""
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                u.dgv.CurrentCell = u.dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Pair1").Value) = "10042").Cells("Pair2")
+                u.BindingNavigatorDeleteItem.PerformClick()
+                lit = CStr(u.dgv.CurrentRow.Cells("Pair1").Value)
+                u.BindingNavigatorDeleteItem.PerformClick()
+            End Sub)
+        app.Form.OMXYLToolStripMenuItem.PerformClick()
+        app.Pump()
+        Dim kept As String = app.Scalar("select group_concat(Pair1) from OMXYL where Pair1 between 10041 and 10044")
+        Module1.dm.ExecuteNonQuery("delete from OMXYL where Pair1 between 10041 and 10044")
+        Assert.Equal("10043", lit)
+        Assert.Equal("10041,10044", kept)
+    End Sub
+
+    <Fact>
+    Public Sub ARowAddedAndSavedWithUpdateIsSavedAgainAfterAnEdit()
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                u.BindingNavigatorAddNewItem.PerformClick()
+                TypeInCell(u.dgv, "state", "CT")
+                TypeInCell(u.dgv, "name", "Tolland")
+                ' Longitude is left to the table's default.
+                TypeInCell(u.dgv, "latitude", "41.85")
+                u.btnUpdate.PerformClick()
+                TypeInCell(u.dgv, "latitude", "41.86")
+                u.btnUpdate.PerformClick()
+            End Sub)
+        app.Form.CountyToolStripMenuItem.PerformClick()
+        app.Pump()
+        Dim saved As String = app.Scalar("select group_concat(latitude || '/' || longitude) from county where name='Tolland'")
+        Module1.dm.ExecuteNonQuery("delete from county where name='Tolland'")
+        Assert.Equal("41.86/0.0", saved)
     End Sub
 
     <Fact>
