@@ -677,6 +677,8 @@ Partial Public Class MainForm
     Private Sub InitilizeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InitilizeToolStripMenuItem.Click
         Dim f As New AwardInit
         f.ShowDialog(Me)
+        ' Disposed here, not later on the finalizer thread, where its layout may measure with fonts already finalized.
+        f.Dispose()
     End Sub
 
     Private Sub log_btnadd_Click(sender As Object, e As EventArgs) Handles log_btnadd.Click

@@ -350,6 +350,7 @@ Partial Class awd_counties
         '
         'dgv
         '
+        Me.dgv.AllowUserToAddRows = False
         Me.dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.layoutMain.SetColumnSpan(Me.dgv, 4)
         Me.dgv.Dock = System.Windows.Forms.DockStyle.Fill

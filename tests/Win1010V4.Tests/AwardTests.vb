@@ -85,16 +85,18 @@ Public Class AwardTests
     End Function
 
     ''' <summary>
-    ''' Awards > Initilize with every award checked, answering its closing message.
+    ''' Awards > Initilize with every award checked, answering its closing message. Returns the dialog.
     ''' </summary>
-    Private Sub InitAwards()
+    Private Function InitAwards() As Form
         ' AwardInit reads awards.sql beside the executable, the test host here: the program's copy
         ' is put there for the run.
         Dim sql As String = Path.Combine(Application.StartupPath, "awards.sql")
         Dim copied As Boolean = Not File.Exists(sql)
         If copied Then File.Copy("awards.sql", sql)
+        Dim dialog As Form = Nothing
         Try
             OnNextWindow(Sub(w)
+                             dialog = w
                              Answer("OK")
                              ClickButton(w, "OK")
                          End Sub)
@@ -103,7 +105,8 @@ Public Class AwardTests
         Finally
             If copied Then File.Delete(sql)
         End Try
-    End Sub
+        Return dialog
+    End Function
 
     ''' <summary>
     ''' An old bar file in c:\win1010, the drive's folder relative to the current directory here.
@@ -134,12 +137,15 @@ Public Class AwardTests
         Dim second = AddContact("AW1B", 970002, at:="2024-01-07 10:00:00")
         ' 10x_bar.dat: tenten 0-6, call 7-16, name 17-29, county 30-45, date 47-56; then the day count.
         WriteDat("10x_bar.dat", "1,""" & "970001".PadRight(7) & "AW1A".PadRight(10) & "ANN".PadRight(13) & "".PadRight(17) & "01-05-2024"",16000")
+        Dim dialog As Form
         Try
-            InitAwards()
+            dialog = InitAwards()
         Finally
             RemoveDat("10x_bar.dat")
         End Try
 
+        ' Nothing of the closed dialog is left for the finalizer thread to dispose.
+        Assert.True(dialog.IsDisposed)
         Assert.Equal("1|2023-10-21|" & claimed, app.Scalar("select submitted || '|' || date(submitdate) || '|' || reckey from [10x_bar] where tenten=970001"))
         Assert.Contains("AW1A", File.ReadAllText(Module1.PublicFolder & "10x_bar.csv"))
         Assert.Equal("Y", Flag("BAR", claimed))
@@ -302,6 +308,26 @@ Public Class AwardTests
         Assert.Equal("AW6A|ZY-Testshire", ws.Cell("C9").GetString() & "|" & ws.Cell("E9").GetString())
         Assert.Equal("YY", Flag("COBAR", key))
         Assert.Equal("Testshire|" & today, app.Scalar("select county || '|' || date(submitdate) from co_bar where reckey=" & key))
+    End Sub
+
+    <Fact>
+    Public Sub CountiesSubmitOfMoreThanTheRowsShownWritesOnlyTheRowsShown()
+        InitAwards()
+        AddContact("AW6B", NextTen(), state:="ZY", county:="Overshire", flags:="COBAR=N")
+        app.Form.USCountiesToolStripMenuItem.PerformClick()
+        app.Pump()
+        Dim f = Application.OpenForms.OfType(Of awd_counties).Last()
+        f.rbNotSubmitted.PerformClick()
+        Dim shown As Integer = CInt(f.lblRecords.Text.Split(":"c)(1))
+        f.edSubmit.Text = (shown + 1).ToString
+        Answer("No", "No")
+        f.btnSubmit.PerformClick()
+        app.Pump()
+        f.Close()
+
+        Dim ws = Sheet(Module1.AwardsFolder & "W1AW_US County" & today & ".xlsx")
+        Assert.Equal(shown.ToString, ws.Cell("A" & (8 + shown)).GetString())
+        Assert.Equal("", ws.Cell("A" & (9 + shown)).GetString())
     End Sub
 
     <Fact>
