@@ -221,7 +221,7 @@ Public Class frmDataUtility
             Search_Zip()
         End If
         ' The rows found are kept by their pkey, so an edit never takes a row out of the view: Mono's
-        ' grid breaks rows when one leaves it. Rows added in this visit have no pkey yet.
+        ' grid breaks rows when one leaves it. Rows added and not yet saved have no pkey.
         If bs1.Filter <> "" Then
             bs1.Filter = "pkey IN (0" & String.Concat(ds.Tables(tablename).Select("(" & bs1.Filter & ") AND pkey IS NOT NULL").Select(Function(r) "," & r("pkey").ToString)) & ")"
         End If
