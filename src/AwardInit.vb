@@ -203,7 +203,8 @@ Public Class AwardInit
                 Dim strsql As String = "select pkey from log where tenten=" & ton.ToString() &
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
 
-                Dim rcd_key As String = CStr(CInt(dm.ExecuteScalar(strsql)))
+                Dim rcd_key As String = dm.ExecuteScalar(strsql)
+                If rcd_key = "" Then Continue For
                 Dim fkey As Integer = Convert.ToInt32(EngX(2))
                 ' The day count is added to 1979-12-31, so 1 gives 1980-01-01 and 366 gives
                 ' 1980-12-31.
@@ -310,7 +311,8 @@ Public Class AwardInit
                 daysub = daysub.AddDays(fkey)
                 Dim strsql As String = "select pkey from log where tenten=" & ton.ToString() &
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
-                Dim rcdkey As Integer = CInt(dm.ExecuteScalar(strsql))
+                Dim rcdkey As String = dm.ExecuteScalar(strsql)
+                If rcdkey = "" Then Continue For
                 strCmd = "update pfx_bar set reckey=" & rcdkey.ToString() & ",submitted=1,submitdate='" & daysub.ToString("yyyy-MM-dd") &
                     "' where tenten=" & ton.ToString()
                 dm.ExecuteNonQuery(strCmd)
@@ -420,7 +422,8 @@ Public Class AwardInit
                 Dim dx As Date = New Date(yr, mt, dy)
                 tenten = EngX(4)
                 strsql = "select pkey from log where tenten=" & tenten & " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
-                Dim reckey As String = CStr(CInt(dm.ExecuteScalar(strsql)))
+                Dim reckey As String = dm.ExecuteScalar(strsql)
+                If reckey = "" Then Continue For
                 Dim fkey As Integer = Convert.ToInt32(EngX(6))
                 ' The day count here is added to 1979-12-13, so 1 gives 1979-12-14.
                 Dim daysub As DateTime = New DateTime(1979, 12, 13)
@@ -524,10 +527,12 @@ Public Class AwardInit
                 Dim dx As Date = New Date(yr, mt, dy)
                 Dim strsql As String = "select pkey from log where tenten=" & tenten &
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
-                Dim recpt As String = CStr(CInt(dm.ExecuteScalar(strsql)))
+                Dim recpt As String = dm.ExecuteScalar(strsql)
+                If recpt = "" Then Continue For
+                fkey = Convert.ToInt32(EngX(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
-                strCmd = "update dig_bar set reckey=" & recpt.ToString & ", submitted=1, submitdate=" & QuotedStr(daysub.ToString("yyyy-MM-dd")) & " where tenten=" & tenten.ToString
+                strCmd = "update dig_bar set reckey=" & recpt.ToString & ", submitted=1, submitdate=" & QuotedStr(daysub.ToString("yyyy-MM-dd")) & " where tenten=" & tenten.ToString & " and mode=" & QuotedStr(dbmode)
                 dm.ExecuteNonQuery(strCmd)
             Next
             dm.ExecuteNonQuery("Commit")
@@ -611,6 +616,8 @@ Public Class AwardInit
                         fixCO = fixrec.Substring(0, 78) & fixrec.Substring(78)
                     Case 92
                         fixCO = fixrec.Substring(0, 79) & fixrec.Substring(79)
+                    Case Else
+                        fixCO = fixrec
                 End Select
                 lines.Add(fixCO)
             Next
@@ -655,11 +662,12 @@ Public Class AwardInit
                 Dim dx As Date = New Date(yr, mt, dy)
                 strsql = "select pkey from log where tenten=" & tenten &
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
-                Dim rcdkey As String = CStr(CInt(dm.ExecuteScalar(strsql)))
+                Dim rcdkey As String = dm.ExecuteScalar(strsql)
+                If rcdkey = "" Then Continue For
                 Dim fkey As Integer = Convert.ToInt32(EngX(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
-                strCmd = tenten & "," & state & "," & call1 & "," & ct & "," & name _
+                strCmd = tenten & "," & call1 & "," & name & "," & state & "," & ct _
                          & "," & dx.ToString("yyyy-MM-dd") & "," & rcdkey &
                          "," & daysub.ToString("yyyy-MM-dd")
                 countys.Add(strCmd)
@@ -745,7 +753,8 @@ Public Class AwardInit
                 Dim dx As Date = New Date(yr, mt, dy)
                 Dim strsql As String = "select pkey from log where tenten=" & tenten &
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
-                Dim recpt As String = CStr(CInt(dm.ExecuteScalar(strsql)))
+                Dim recpt As String = dm.ExecuteScalar(strsql)
+                If recpt = "" Then Continue For
                 Dim fkey As Integer = Convert.ToInt32(EngX(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
@@ -878,7 +887,8 @@ Public Class AwardInit
                 Dim dx As Date = New Date(yr, mt, dy)
                 Dim strsql As String = "select pkey from log where tenten=" & tenten &
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
-                Dim recpt As String = CStr(CInt(dm.ExecuteScalar(strsql)))
+                Dim recpt As String = dm.ExecuteScalar(strsql)
+                If recpt = "" Then Continue For
                 Dim fkey As Integer = Convert.ToInt32(EngX(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
@@ -923,7 +933,8 @@ Public Class AwardInit
                 Dim dx As DateTime = New DateTime(yr, mt, dy)
                 Dim strsql As String = "select pkey from log where tenten=" & tenten &
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
-                Dim recpt As String = CStr(CInt(dm.ExecuteScalar(strsql)))
+                Dim recpt As String = dm.ExecuteScalar(strsql)
+                If recpt = "" Then Continue For
                 Dim fkey As Integer = Convert.ToInt32(EngX(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
