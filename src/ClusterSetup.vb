@@ -60,7 +60,7 @@ Public Class ClusterSetup
 		If n < 0 OrElse dgv.Rows(n).IsNewRow Then Exit Sub
 		Dim pkey As Integer = CInt(dgv.Rows(n).Cells("pkey").Value)
 		ini.WriteInteger("DXCluster", "Cluster", pkey)
-		Dim s As String = CStr(dgv.Rows(n).Cells("NickName").Value.ToString + "  " + dgv.Rows(n).Cells("Address").Value + dgv.Rows(n).Cells("City").Value + "," + dgv.Rows(n).Cells("State").Value)
+		Dim s As String = CStr(dgv.Rows(n).Cells("NickName").Value.ToString + "   " + dgv.Rows(n).Cells("Address").Value + "   " + dgv.Rows(n).Cells("City").Value + ", " + dgv.Rows(n).Cells("State").Value)
 
 		lblDefaultCluster.Text = s
 	End Sub
