@@ -262,6 +262,7 @@ Public Class Contest
             Computescore()
 
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             MessageBox.Show(Me, ex.Message)
         End Try
 
@@ -357,8 +358,8 @@ Public Class Contest
     Private Sub Contest_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ContestMode = False
         MainForm.Visible = True
-        If Pworked IsNot Nothing Then Pworked.Visible = False
-        If Scoreboard IsNot Nothing Then Scoreboard.Visible = False
+        If Pworked IsNot Nothing Then Pworked.Visible = (pworkstatus = 1)
+        If Scoreboard IsNot Nothing Then Scoreboard.Visible = (scorestatus = 1)
         cn.Close()
         ini.WriteInteger("ContestForm", "Top", Me.Top)
         ini.WriteInteger("ContestForm", "Left", Me.Left)
@@ -674,9 +675,10 @@ Public Class Contest
 
         End If
 
-        If MyExtLookup.Visible And AppSettings.CheckExternal Then
-            MyExtLookup.Getcall(workingstring)
-            If rc.FirstName <> "" Or rc.entityname <> "" Or rc.LastName <> "" Then
+        Dim useExternal As Boolean = MyExtLookup.Visible And AppSettings.CheckExternal
+        If useExternal Or AppSettings.CheckMembers Then
+            If useExternal Then MyExtLookup.Getcall(workingstring)
+            If useExternal AndAlso (rc.FirstName <> "" Or rc.entityname <> "" Or rc.LastName <> "") Then
                 ct_tenten.Text = rc.tenten
                 ' Name preference: first name, then entity name, then last name.
                 If rc.FirstName <> "" Then

@@ -135,8 +135,15 @@ Public Class ContestTests
             c.ct_callsign.Text = "W6XYZ"
             c.ClearToolStripMenuItem.PerformClick()
             Assert.Equal("", c.ct_callsign.Text)
+
+            ' Members are looked up while the external look-up window is hidden.
+            AppSettings.CheckDB95 = False
+            AppSettings.CheckMembers = True
+            TypeAndLeave(c, c.ct_callsign, "W6XYZ")
+            Assert.Equal("10002", c.ct_tenten.Text)
         Finally
             AppSettings.CheckDB95 = False
+            AppSettings.CheckMembers = False
             CloseContest(c)
         End Try
     End Sub
