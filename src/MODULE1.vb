@@ -240,9 +240,10 @@ CREATE INDEX [_dxcc] ON [country]([dxcc]);"
     ''' </summary>
     Public Function HKLM_GetString(ByVal path As String, ByVal key As String) As String
         Try
-            Dim rk As RegistryKey = Registry.LocalMachine.OpenSubKey(path)
-            If rk Is Nothing Then Return ""
-            Return CStr(rk.GetValue(key))
+            Using rk As RegistryKey = Registry.LocalMachine.OpenSubKey(path)
+                If rk Is Nothing Then Return ""
+                Return CStr(rk.GetValue(key))
+            End Using
         Catch
             Return ""
         End Try
@@ -325,7 +326,7 @@ CREATE INDEX [_dxcc] ON [country]([dxcc]);"
             Case 19044
                 Ver = "Windows 10, Version 21H2"
             Case 19045
-                Ver = "Windows 10, Version 22H1"
+                Ver = "Windows 10, Version 22H2"
             Case 20348
                 Ver = "Windows Server 2022"
             Case 22000
@@ -491,11 +492,11 @@ CREATE INDEX [_dxcc] ON [country]([dxcc]);"
                 ParseCallsign.sufix = subs(1)
             Else                                        ' prfix exists
                 ParseCallsign.callsign = subs(1)
-                ParseCallsign.sufix = subs(0)
+                ParseCallsign.prefix = subs(0)
             End If
         End If
         If ParseCallsign.prefix.Length > 3 Then ParseCallsign.prefix = ParseCallsign.prefix.Substring(0, 3)
-        ' sufix is cut to at most 3 characters, so "KH6X/W1ABCD" keeps "KH6".
+        ' prefix and sufix are cut to at most 3 characters, so "KH6X/W1ABCD" keeps "KH6".
         If ParseCallsign.sufix.Length > 3 Then ParseCallsign.sufix = ParseCallsign.sufix.Substring(0, 3)
     End Function
 
