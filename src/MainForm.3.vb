@@ -316,8 +316,8 @@ Partial Public Class MainForm
                 ' The 10-10 number and VP are used only on 10M. EPC and P070 are read for every
                 ' band.
                 If AppSettings.CurrentBand = "10M" Then
-                    ten = row.Item("TenTen").ToString
-                    vp = row.Item("VP")
+                    Integer.TryParse(row.Item("TenTen").ToString, ten)
+                    Integer.TryParse(row.Item("VP").ToString, vp)
                 End If
                 epc = row.Item("EPC")
                 p070 = row.Item("P070")
@@ -551,7 +551,7 @@ Partial Public Class MainForm
     Private Sub ADIFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ADIFToolStripMenuItem.Click
         Dim msg As String = "This process will Export all records to a formated ADIF file.  Do you wnat to contine?"
         If MessageBox.Show(Me, msg, "Save File", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-            SaveFileDialog1.Filter = "ADIF Files|*.adi,*adif|All Files| *.*"
+            SaveFileDialog1.Filter = "ADIF Files|*.adi;*.adif|All Files|*.*"
             SaveFileDialog1.DefaultExt = ".adi"
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 Adif.ADIFExport(SaveFileDialog1.FileName, pb1)
@@ -639,7 +639,7 @@ Partial Public Class MainForm
             For Each col As String In header
                 ' Every value is wrapped in double quotes, for example a row with A and 5 becomes
                 ' "A","5".
-                s = s & """" & row(col).ToString & ""","
+                s = s & """" & row(col).ToString.Replace("""", """""") & ""","
             Next
             ' Drops the trailing comma left by the loop.
             csv.AppendLine(s.Substring(0, s.Length - 1))
