@@ -19,63 +19,68 @@ Partial Public Class MainForm
         ' Every update below runs inside this one transaction, and the Commit after the loop
         ' writes them together.
         dm.ExecuteNonQuery("Begin Transaction")
-        Dim call_sign As String
-        Dim cty As String
-        Dim dxcc As Integer
-        Dim pkey As Integer
-        pb1.Visible = True
-        pb1.Maximum = dt.Rows.Count + 10
-        For Each dr As DataRow In dt.Rows
-            call_sign = dr.Item("callsign").ToString
-            cty = dr.Item("country").ToString
-            dxcc = dr.Item("dxcc")
-            pkey = dr.Item("pkey")
-            ' The four branches cover every combination of empty country and zero DXCC. A row with
-            ' both values set and matching the country table is left untouched.
-            If dxcc = 0 And cty = "" Then
-                'if both don't exist, locate the country and create them both (likely a new import)
-                cty = LocateCountry(call_sign)
-                dxcc = GetDXCC(cty)
-                ' Single quotes are doubled so a country name containing an apostrophe stays a
-                ' valid SQL literal.
-                sql = "update log set country='" & cty.Replace("'", "''") & "',dxcc=" & dxcc.ToString & " where pkey=" & pkey.ToString
-                dm.ExecuteNonQuery(sql)
-            ElseIf cty = "" And dxcc <> 0 Then
-                'if dxcc exist but not the country, get the country from the DXCC table or if not that, locate it (likely country spelled different)
-                sql = "select name from country where dxcc=" & dxcc.ToString
-                cty = dm.ExecuteScalar(sql)
-                ' An empty name from the country table falls back to locating the country from the
-                ' callsign, which also replaces the stored DXCC.
-                If cty <> "" Then
-                    sql = "Update log set country='" & cty.Replace("'", "''") & "' where pkey=" & pkey.ToString
-                    dm.ExecuteNonQuery(sql)
-                Else
+        Try
+            Dim call_sign As String
+            Dim cty As String
+            Dim dxcc As Integer
+            Dim pkey As Integer
+            pb1.Visible = True
+            pb1.Maximum = dt.Rows.Count + 10
+            For Each dr As DataRow In dt.Rows
+                call_sign = dr.Item("callsign").ToString
+                cty = dr.Item("country").ToString
+                dxcc = dr.Item("dxcc")
+                pkey = dr.Item("pkey")
+                ' The four branches cover every combination of empty country and zero DXCC. A row with
+                ' both values set and matching the country table is left untouched.
+                If dxcc = 0 And cty = "" Then
+                    'if both don't exist, locate the country and create them both (likely a new import)
                     cty = LocateCountry(call_sign)
                     dxcc = GetDXCC(cty)
+                    ' Single quotes are doubled so a country name containing an apostrophe stays a
+                    ' valid SQL literal.
                     sql = "update log set country='" & cty.Replace("'", "''") & "',dxcc=" & dxcc.ToString & " where pkey=" & pkey.ToString
                     dm.ExecuteNonQuery(sql)
-                End If
-            ElseIf cty <> "" And dxcc <> 0 Then
-                'is the name in the DXCC the same or different in the log?. If different, update it to match DXCC Name
-                sql = "select name from country where dxcc=" & dxcc.ToString
-                oldcty = dm.ExecuteScalar(sql)
-                ' A differing name is not just renamed: country and DXCC are both looked up again
-                ' from the callsign, so the DXCC number stored for this row can change too.
-                If cty <> oldcty Then
-                    'if not the same, look up the country and dxcc from the callsign and update the record
-                    cty = LocateCountry(call_sign)
+                ElseIf cty = "" And dxcc <> 0 Then
+                    'if dxcc exist but not the country, get the country from the DXCC table or if not that, locate it (likely country spelled different)
+                    sql = "select name from country where dxcc=" & dxcc.ToString
+                    cty = dm.ExecuteScalar(sql)
+                    ' An empty name from the country table falls back to locating the country from the
+                    ' callsign, which also replaces the stored DXCC.
+                    If cty <> "" Then
+                        sql = "Update log set country='" & cty.Replace("'", "''") & "' where pkey=" & pkey.ToString
+                        dm.ExecuteNonQuery(sql)
+                    Else
+                        cty = LocateCountry(call_sign)
+                        dxcc = GetDXCC(cty)
+                        sql = "update log set country='" & cty.Replace("'", "''") & "',dxcc=" & dxcc.ToString & " where pkey=" & pkey.ToString
+                        dm.ExecuteNonQuery(sql)
+                    End If
+                ElseIf cty <> "" And dxcc <> 0 Then
+                    'is the name in the DXCC the same or different in the log?. If different, update it to match DXCC Name
+                    sql = "select name from country where dxcc=" & dxcc.ToString
+                    oldcty = dm.ExecuteScalar(sql)
+                    ' A differing name is not just renamed: country and DXCC are both looked up again
+                    ' from the callsign, so the DXCC number stored for this row can change too.
+                    If cty <> oldcty Then
+                        'if not the same, look up the country and dxcc from the callsign and update the record
+                        cty = LocateCountry(call_sign)
+                        dxcc = GetDXCC(cty)
+                        sql = "update log set country='" & cty.Replace("'", "''") & "',dxcc=" & dxcc.ToString & " where pkey=" & pkey.ToString
+                        dm.ExecuteNonQuery(sql)
+                    End If
+                ElseIf cty <> "" And dxcc = 0 Then
+                    'we have the country but not the DXCC, lookup the DXCC and update just the DXCC
                     dxcc = GetDXCC(cty)
-                    sql = "update log set country='" & cty.Replace("'", "''") & "',dxcc=" & dxcc.ToString & " where pkey=" & pkey.ToString
+                    sql = "update log set dxcc=" & dxcc.ToString & " where pkey=" & pkey.ToString
                     dm.ExecuteNonQuery(sql)
                 End If
-            ElseIf cty <> "" And dxcc = 0 Then
-                'we have the country but not the DXCC, lookup the DXCC and update just the DXCC
-                dxcc = GetDXCC(cty)
-                sql = "update log set dxcc=" & dxcc.ToString & " where pkey=" & pkey.ToString
-                dm.ExecuteNonQuery(sql)
-            End If
-            pb1.Value += 1
-        Next
+                pb1.Value += 1
+            Next
+        Catch
+            dm.ExecuteNonQuery("Rollback")
+            Throw
+        End Try
 
         dm.ExecuteNonQuery("Commit")
         Dim msg As String = "Country/DXCC alignment Update complete"
