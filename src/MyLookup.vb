@@ -234,7 +234,7 @@ Public Class MyLookup
             rc.entityname = TitleCase(dr("entity_name").ToString)
             rc.FirstName = TitleCase(dr("First_name").ToString)
             rc.LastName = TitleCase(dr("last_name").ToString)
-            If dr("po_box").ToString <> "" Then rc.pobox = "PO Box " & dr("po_box").ToString
+            If dr("po_box").ToString <> "" Then rc.pobox = dr("po_box").ToString
             rc.address = dr("street_address").ToString
             rc.city = TitleCase(dr("City").ToString)
             rc.state = dr("state").ToString
@@ -249,7 +249,7 @@ Public Class MyLookup
             path = path.Replace("FCCData", "postal")
 
             ''Fetch zip information
-            qs = "select * from zipcodes where zip='" & Replace(rc.ZipCode.Substring(0, 5), "'", "''") & "'"
+            qs = "select * from zipcodes where zip='" & Replace(Strings.Left(rc.ZipCode, 5), "'", "''") & "'"
 
             Dim dt2 As DataTable = lk.GetlkDataTable(qs, path, "zips")
             If dt2.Rows.Count > 0 Then

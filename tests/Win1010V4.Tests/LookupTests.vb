@@ -156,7 +156,7 @@ Public Class LookupTests
         LeaveCallsign("KF5LKC",
             Sub()
                 Assert.StartsWith("Results from FCC Lookup", MyExtLookup.memo1.Text)
-                Assert.Contains("PO Box: PO Box 12", MyExtLookup.memo1.Text)
+                Assert.Contains("PO Box: 12", MyExtLookup.memo1.Text)
                 Assert.Equal("Anna", app.Form.log_name.Text)
                 Assert.Equal("Austin", app.Form.log_city.Text)
                 Assert.Equal("Travis", app.Form.log_county.Text)
