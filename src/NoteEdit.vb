@@ -12,7 +12,7 @@ Public Class NoteEdit
 
         ' One note file per callsign, uppercased so case variants share it. PublicFolder is joined
         ' directly, so it must end with a separator.
-        Filename = PublicFolder & callsign.ToUpper & ".not"
+        Filename = PublicFolder & callsign.ToUpper.Replace("/", "_") & ".not"
         If File.Exists(Filename) Then
 
             RichTextBox1.Lines = File.ReadAllLines(Filename)
