@@ -297,7 +297,6 @@ Partial Class Personal
         '
         Me.btnOK.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.btnOK.AutoSize = True
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Location = New System.Drawing.Point(602, 269)
         Me.btnOK.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.btnOK.Name = "btnOK"

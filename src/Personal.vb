@@ -64,9 +64,9 @@ Public Class Personal
             Dim message As String = "You must set a VP effective date to go along with a VP number"
             Dim icon As MessageBoxIcon = MessageBoxIcon.Exclamation
             MessageBox.Show(Me, message, "Effective VP Date", MessageBoxButtons.OK, icon)
-            ' Any DialogResult other than None closes a modal dialog, so this returns Cancel
-            ' without writing anything.
-            Me.DialogResult = DialogResult.Cancel
+            ' Any DialogResult other than None closes a modal dialog, so this keeps the dialog
+            ' open without writing anything.
+            Me.DialogResult = DialogResult.None
             Exit Sub
         End If
 

@@ -79,21 +79,21 @@ Public Class SettingsLogTests
 
     <Fact>
     Public Sub PersonalRefusesAVpNumberWithoutItsDate()
+        Dim kept As String = ""
         app.AnswerNext("OK",
             Sub(w)
                 Dim p = DirectCast(w, Personal)
                 p.edVP.Text = "4321"
                 p.edvpdate.Text = ""
-                AnswerTitledLater("Effective VP Date")
+                ' After the warning the dialog is still open with what was typed.
+                SettingsTests.AnswerTitled(app, "Effective VP Date", "OK",
+                    Sub(m) SettingsTests.AnswerTitled(app, "Personal", "Cancel", Sub(d) kept = DirectCast(d, Personal).edVP.Text))
             End Sub)
         app.Form.PersonalToolStripMenuItem.PerformClick()
         app.Pump()
-        Assert.Contains("VP effective date", app.Answered.Last)
+        Assert.Contains("VP effective date", app.Answered(app.Answered.Count - 2))
+        Assert.Equal("4321", kept)
         Assert.Equal("", MyPersonal.vp)
-    End Sub
-
-    Private Sub AnswerTitledLater(title As String)
-        SettingsTests.AnswerTitled(app, title, "OK")
     End Sub
 
     <Fact>
