@@ -12,6 +12,7 @@ Public Class Revert
   Private Sub rb10xbar_Click(sender As Object, e As EventArgs) Handles rb10xbar.Click, rbcwbar.Click, rbdxcountry.Click, rbPrefix.Click, rbcounty.Click, rbDigital.Click, rbMobile.Click, rbvp.Click
     Dim barat As RadioButton = sender
     Me.cbodate.Items.Clear()
+    table = Nothing
     ' Tag holds the strings "0" to "7", which convert for comparison with these numbers. Any other
     ' Tag keeps the previous table and column.
     Select Case barat.Tag
