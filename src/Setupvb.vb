@@ -52,11 +52,12 @@ Public Partial Class Setupvb
 
 
     Private Sub btnConfigure_Click(sender As Object, e As EventArgs) Handles btnConfigure.Click
-        Dim f As New frmDataUtility()
-        Dim sql = "Select * from modes"
-        ' Loads the whole modes table, shown modal to this form.
-        f.Execute(sql, "Mode Table")
-        f.ShowDialog(Me)
+        Using f As New frmDataUtility()
+            Dim sql = "Select * from modes"
+            ' Loads the whole modes table, shown modal to this form.
+            f.Execute(sql, "Mode Table")
+            f.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
