@@ -95,6 +95,7 @@ Public Class Splash
         Using p As New Pen(Color.Black, 2)
             e.Graphics.DrawPath(p, path)
         End Using
+        path.Dispose()
     End Sub
 
 #End Region
