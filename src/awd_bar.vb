@@ -364,6 +364,7 @@ Public Class awd_bar
         ' This must run before the grid is reloaded. It reads the same dgv rows that were just
         ' flagged, in the same order and up to the same count.
         UpdateBarTables()
+        ProcessPending()
     End Sub
     ''' <summary>
     ''' Copies each submitted contact into the bar table for the current type, then rewrites that

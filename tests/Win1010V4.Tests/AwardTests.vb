@@ -208,6 +208,8 @@ Public Class AwardTests
         Dim a = AddContact("AW3A", NextTen(), at:="2024-04-01 10:00:00", state:="OH", flags:="BAR=N")
         Dim b = AddContact("AW3B", NextTen(), at:="2024-04-02 10:00:00", flags:="BAR=N")
         Dim f = SubmitBar(Function(x) x.rb10x, 2)
+        ' The committed contacts leave the list, so a second Submit can't add them again.
+        Assert.DoesNotContain("AW3B", Values(f.dgv, "callsign"))
 
         Dim ws = Sheet(Module1.AwardsFolder & "W1AW_10-10 Bar Awards Application_" & today & ".xlsx")
         Assert.Equal("10-10 Bar Awards Application", ws.Cell("A1").GetString())
