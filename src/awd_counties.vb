@@ -69,6 +69,7 @@ Public Class awd_counties
     Private Sub rbState_Click(sender As Object, e As EventArgs) Handles rbState.Click
         gbParameters.Enabled = rbNotSubmitted.Checked And rbAll.Checked
         btnSubmit.Enabled = rbNotSubmitted.Checked And rbAll.Checked
+        ProcessCounties()
     End Sub
 
     Private Sub rbSubmitted_Click(sender As Object, e As EventArgs) Handles rbSubmitted.Click, rbNotSubmitted.Click, rbNeeded.Click
@@ -158,6 +159,7 @@ Public Class awd_counties
 
         curFile = AwardsFolder & "\" & MyPersonal.callsign & "_US County" & now1 & ".xlsx"
         wb.SaveAs(curFile)
+        wb.Dispose()
 
         ' The workbook is already saved at this point. Answering No leaves the database unchanged.
         Dim msg = "File saved to: " & curFile & vbNewLine & "To commit this action to the database, click Yes, otherwise click no to end."
@@ -174,55 +176,60 @@ Public Class awd_counties
     ''' </summary>
     Sub CommitData()
         Dim sql = "insert into [co_bar] (tenten,callsign,name,state,county,ctxdate,submitted,submitdate,reckey) values (:tenten,:callsign,:name,:state,:county,:ctxdate,:submitted,:submitdate,:reckey)"
-        dm.ExecuteNonQuery("Begin Transaction")
-        Dim sql1 As String
         Dim myCSV As String
-        Dim s_tenten As Integer
-        Dim s_callsign As String
-        Dim s_name As String
-        Dim s_state As String
-        Dim s_county As String
-        Dim s_when As Date
-        Dim now1 As Date
-        Dim applied As Integer
-        Dim loopNum = CInt(edSubmit.Text)
-        Dim s_reckey As String
-        Dim dataRows = dgv.Rows.Count
-        ' The grid's blank new-entry row is excluded so it is never read as a contact.
-        If dataRows > 0 AndAlso dgv.Rows(dataRows - 1).IsNewRow Then dataRows -= 1
-        If loopNum > dataRows Then loopNum = dataRows
+        dm.ExecuteNonQuery("Begin Transaction")
+        Try
+            Dim sql1 As String
+            Dim s_tenten As Integer
+            Dim s_callsign As String
+            Dim s_name As String
+            Dim s_state As String
+            Dim s_county As String
+            Dim s_when As Date
+            Dim now1 As Date
+            Dim applied As Integer
+            Dim loopNum = CInt(edSubmit.Text)
+            Dim s_reckey As String
+            Dim dataRows = dgv.Rows.Count
+            ' The grid's blank new-entry row is excluded so it is never read as a contact.
+            If dataRows > 0 AndAlso dgv.Rows(dataRows - 1).IsNewRow Then dataRows -= 1
+            If loopNum > dataRows Then loopNum = dataRows
 
-        For i = 0 To loopNum - 1
-            s_reckey = dgv.Rows(i).Cells("pkey").Value.ToString
-            ' 'YY' satisfies the Submitted query, so these rows leave the Not Submitted list.
-            sql1 = "update log set COBAR='YY' where pkey=" & s_reckey
-            dm.ExecuteNonQuery(sql1)
-        Next
-        For cntr = 0 To loopNum - 1
-            s_tenten = dgv.Rows(cntr).Cells("tenten").Value
-            s_callsign = dgv.Rows(cntr).Cells("callsign").Value.ToString
-            s_name = dgv.Rows(cntr).Cells("name").Value.ToString
-            s_state = dgv.Rows(cntr).Cells("state").Value.ToString
-            s_county = dgv.Rows(cntr).Cells("county").Value.ToString
-            s_when = dgv.Rows(cntr).Cells("date_time").Value
-            s_reckey = dgv.Rows(cntr).Cells("pkey").Value.ToString
-            now1 = Now()
-            applied = 1
-            ' Values are written straight into the SQL text. No placeholder name is a prefix of
-            ' another, so the order of these Replace calls does not change the result.
-            sql1 = sql.Replace(":tenten", CStr(s_tenten))
-            sql1 = sql1.Replace(":callsign", "'" & s_callsign.Replace("'", "''") & "'")
-            sql1 = sql1.Replace(":name", "'" & s_name.Replace("'", "''") & "'")
-            sql1 = sql1.Replace(":state", "'" & s_state.Replace("'", "''") & "'")
-            sql1 = sql1.Replace(":county", "'" & s_county.Replace("'", "''") & "'")
-            sql1 = sql1.Replace(":ctxdate", "'" & s_when.ToString("yyyy-MM-dd") & "'")
-            sql1 = sql1.Replace(":reckey", s_reckey.ToString)
-            sql1 = sql1.Replace(":submitted", applied.ToString).Replace(":submitdate", "'" & now1.ToString("yyyy-MM-dd") & "'")
-            dm.ExecuteNonQuery(sql1)
-        Next
-        myCSV = PublicFolder & "co_bar.csv"
-        ' The export runs after the commit so the CSV holds the full updated table.
-        dm.ExecuteNonQuery("Commit")
+            For i = 0 To loopNum - 1
+                s_reckey = dgv.Rows(i).Cells("pkey").Value.ToString
+                ' 'YY' satisfies the Submitted query, so these rows leave the Not Submitted list.
+                sql1 = "update log set COBAR='YY' where pkey=" & s_reckey
+                dm.ExecuteNonQuery(sql1)
+            Next
+            For cntr = 0 To loopNum - 1
+                s_tenten = dgv.Rows(cntr).Cells("tenten").Value
+                s_callsign = dgv.Rows(cntr).Cells("callsign").Value.ToString
+                s_name = dgv.Rows(cntr).Cells("name").Value.ToString
+                s_state = dgv.Rows(cntr).Cells("state").Value.ToString
+                s_county = dgv.Rows(cntr).Cells("county").Value.ToString
+                s_when = dgv.Rows(cntr).Cells("date_time").Value
+                s_reckey = dgv.Rows(cntr).Cells("pkey").Value.ToString
+                now1 = Now()
+                applied = 1
+                ' Values are written straight into the SQL text. No placeholder name is a prefix of
+                ' another, so the order of these Replace calls does not change the result.
+                sql1 = sql.Replace(":tenten", CStr(s_tenten))
+                sql1 = sql1.Replace(":callsign", "'" & s_callsign.Replace("'", "''") & "'")
+                sql1 = sql1.Replace(":name", "'" & s_name.Replace("'", "''") & "'")
+                sql1 = sql1.Replace(":state", "'" & s_state.Replace("'", "''") & "'")
+                sql1 = sql1.Replace(":county", "'" & s_county.Replace("'", "''") & "'")
+                sql1 = sql1.Replace(":ctxdate", "'" & s_when.ToString("yyyy-MM-dd") & "'")
+                sql1 = sql1.Replace(":reckey", s_reckey.ToString)
+                sql1 = sql1.Replace(":submitted", applied.ToString).Replace(":submitdate", "'" & now1.ToString("yyyy-MM-dd") & "'")
+                dm.ExecuteNonQuery(sql1)
+            Next
+            myCSV = PublicFolder & "co_bar.csv"
+            ' The export runs after the commit so the CSV holds the full updated table.
+            dm.ExecuteNonQuery("Commit")
+        Catch
+            dm.ExecuteNonQuery("Rollback")
+            Throw
+        End Try
         Call TableToCSV(dm.GetDataTable("Select * from co_bar", "exporttable"), myCSV, True, ",")
         Scoreboard.Refreshme()
     End Sub
