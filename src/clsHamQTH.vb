@@ -35,9 +35,13 @@ Public Class clsHamQTH
             ' Clear removes rows only; tables inferred from earlier replies remain.
             QTHData.Clear()
             wc = New WebClient
-            strm = wc.OpenRead(url)
-            QTHData.ReadXml(strm, System.Data.XmlReadMode.InferSchema)
-            strm.Close()
+            Try
+                strm = wc.OpenRead(url)
+                QTHData.ReadXml(strm, System.Data.XmlReadMode.InferSchema)
+            Finally
+                If strm IsNot Nothing Then strm.Close()
+                wc.Dispose()
+            End Try
 
             If Not QTHData.Tables.Contains("HamQTH") Then
                 MessageBox.Show("Error: failed to receive HamQTH Database object", "XML Server Error")
@@ -75,9 +79,13 @@ Public Class clsHamQTH
         Try
             QTHData.Clear()
             wc = New WebClient
-            strm = wc.OpenRead(url)
-            QTHData.ReadXml(strm, System.Data.XmlReadMode.InferSchema)
-            strm.Close()
+            Try
+                strm = wc.OpenRead(url)
+                QTHData.ReadXml(strm, System.Data.XmlReadMode.InferSchema)
+            Finally
+                If strm IsNot Nothing Then strm.Close()
+                wc.Dispose()
+            End Try
 
             If Not QTHData.Tables.Contains("HamQTH") Then
                 MessageBox.Show("Error: failed to receive HamQTH Database object", "XML Server Error")
@@ -137,7 +145,7 @@ Public Class clsHamQTH
         If isOnline Then Exit Sub
         username = user
         password = pword
-        Dim loginurl As String = dburl & "?u=" & username & "&p=" & password
+        Dim loginurl As String = dburl & "?u=" & Uri.EscapeDataString(username) & "&p=" & Uri.EscapeDataString(password)
         loginQTH(loginurl)
     End Sub
 
