@@ -26,6 +26,7 @@ Public Class clsMenuRenderer
         MyBase.OnRenderToolStripBackground(e)
         Dim GradientMenuBackground As New LinearGradientBrush(e.AffectedBounds, clsColors.clrHorBG_GrayBlue, clsColors.clrHorBG_White, LinearGradientMode.Horizontal)
         e.Graphics.FillRectangle(GradientMenuBackground, e.AffectedBounds)
+        GradientMenuBackground.Dispose()
     End Sub
     Protected Overrides Sub OnRenderImageMargin(ByVal e As System.Windows.Forms.ToolStripRenderEventArgs)
         MyBase.OnRenderImageMargin(e)
@@ -54,6 +55,11 @@ Public Class clsMenuRenderer
         e.Graphics.FillRectangle(ImageMarginSingleLine, InnerRectSingle)
 
         e.Graphics.DrawRectangle(MenuBorder, rect)
+        ImageMarginBackground.Dispose()
+        ImageMarginLine.Dispose()
+        ImageMarginSingleLine.Dispose()
+        OuterRectB.Dispose()
+        MenuBorder.Dispose()
     End Sub
     Protected Overrides Sub OnRenderItemCheck(ByVal e As System.Windows.Forms.ToolStripItemImageRenderEventArgs)
         MyBase.OnRenderItemCheck(e)
@@ -115,6 +121,8 @@ Public Class clsMenuRenderer
                 e.Graphics.FillRectangle(RectGradientBrush, rect)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 4, clsColors.clrToolstripBtn_Border)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 2, rect.Top - 2, rect.Width + 2, rect.Height + 3, 4, White)
+                RectGradientBrush.Dispose()
+                RectBorder.Dispose()
                 e.Item.ForeColor = Black
 
             ElseIf e.Item.IsOnDropDown AndAlso e.Item.Selected Then
@@ -127,6 +135,8 @@ Public Class clsMenuRenderer
 
                 e.Graphics.FillRectangle(RectGradientBrush, rect)
                 clsColors.DrawRoundedRectangle(e.Graphics, rect.Left - 1, rect.Top - 1, rect.Width, rect.Height + 1, 6, clsColors.clrSelectedBG_Border)
+                RectGradientBrush.Dispose()
+                RectBorder.Dispose()
                 e.Item.ForeColor = Black
             End If
             ' The cast requires every item rendered here to be a ToolStripMenuItem. An open
