@@ -105,15 +105,15 @@ Public Class frmomxyl
     Dim selectedidx As Integer = -1
 
     Private Sub ListView1_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs) Handles ListView1.ItemSelectionChanged
-        If selectedidx = e.ItemIndex Then Exit Sub
+        If selectedidx = e.ItemIndex OrElse Not e.IsSelected Then Exit Sub
 
         Dim item As ListViewItem = e.Item
         Dim ten As String = item.subitems(0).text
         Dim callsign As String = item.subitems(1).text
         Dim ten2 As String = item.subitems(3).text
         Dim callsign2 As String = item.subitems(4).text
-        Dim DTpaired1 As DataTable = dm.GetDataTable("select * from log where tenten=" & ten, "pair1")
-        Dim DTpaired2 As DataTable = dm.GetDataTable("select * from log where tenten=" & ten2, "pair2")
+        Dim DTpaired1 As DataTable = dm.GetDataTable("select * from log where tenten=" & ten & " order by Date_time desc", "pair1")
+        Dim DTpaired2 As DataTable = dm.GetDataTable("select * from log where tenten=" & ten2 & " order by Date_time desc", "pair2")
         Dim msg As String = ""
         If DTpaired1.Rows.Count > 0 Then
             msg += ("For Ten-Ten: " & ten & "  " & callsign & vbCrLf)
