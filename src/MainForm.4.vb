@@ -497,7 +497,7 @@ Partial Public Class MainForm
         If sixth <> 0 Then log_p070.Text = sixth.ToString
 
         ' The <CALL>.not file NoteEdit writes in PublicFolder marks that the call has a note.
-        hascallnote.Visible = File.Exists(PublicFolder & log_callsign.Text.ToUpper & ".not")
+        hascallnote.Visible = File.Exists(PublicFolder & log_callsign.Text.ToUpper.Replace("/", "_") & ".not")
         edSearch.Clear()
 
     End Sub

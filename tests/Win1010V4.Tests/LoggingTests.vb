@@ -223,6 +223,16 @@ Public Class LoggingTests
         app.Pump()
         Assert.False(File.Exists(note))
         f.log_btnclear.PerformClick()
+
+        ' A portable call's note is saved under a name without the slash, and marks the call.
+        AddContact("LT7NOTE/P")
+        f.log_callsign.Text = "LT7NOTE/P"
+        app.AnswerNext("OK")
+        f.mnuNote.PerformClick()
+        app.Pump()
+        DoubleClickRow("LT7NOTE/P")
+        Assert.True(f.hascallnote.Visible)
+        f.log_btnclear.PerformClick()
     End Sub
 
     <Theory>
