@@ -232,6 +232,7 @@ Public Class awd_counties
         End Try
         Call TableToCSV(dm.GetDataTable("Select * from co_bar", "exporttable"), myCSV, True, ",")
         Scoreboard.Refreshme()
+        ProcessCounties()
     End Sub
 
     Private Sub btnRevert_Click(sender As Object, e As EventArgs) Handles btnRevert.Click

@@ -242,6 +242,7 @@ Public Class awd_dx
         dm.ExecuteNonQuery("Commit")
         ' The bar table is updated only after the log update has been committed.
         UpdateBarTables()
+        DoWorked()
     End Sub
 
     Private Sub UpdateBarTables()

@@ -267,6 +267,7 @@ Public Class AwardTests
                              f.edSubmit.Text = "1"
                              Answer("Yes", "No")
                              f.btnSubmit.PerformClick()
+                             Assert.DoesNotContain("AW5A", Values(f.dgv, "callsign"))
                              f.btnPrint.PerformClick()
                              Assert.True(File.Exists(Module1.PublicFolder & "dx_bar.csv"))
                              f.rbBarFile.PerformClick()
@@ -299,6 +300,7 @@ Public Class AwardTests
         Answer("Yes", "No")
         f.btnSubmit.PerformClick()
         app.Pump()
+        Assert.DoesNotContain("AW6A", Values(f.dgv, "callsign"))
         f.btnCOBAR.PerformClick()
         app.Pump()
         Dim cobar = Application.OpenForms.OfType(Of ShowCoBar).Last()
