@@ -205,7 +205,7 @@ Public Class CountyFix
     End Sub
 
     Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
-        ShellExecute(Handle.ToInt64(), "open", "https://www.logbook-help.example/Support/UpdateCountyUtility.html", Nothing, "C:\", 1)
+        ShellExecute(Handle.ToInt64(), "open", "https://www.logbook-help.example/Support/UpdateCountyUtility.html", Nothing, "C:\", vbNormalFocus)
     End Sub
 
     Private Sub dgv_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick

@@ -539,7 +539,7 @@ Partial Public Class MainForm
 
 
     Private Sub OpenPublicFolderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenPublicFolderToolStripMenuItem.Click
-        ShellExecute(Me.Handle, "open", PublicFolder, 0, 0, 1)
+        ShellExecute(Me.Handle, "open", PublicFolder, 0, 0, vbNormalFocus)
 
     End Sub
 

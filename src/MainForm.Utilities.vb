@@ -305,8 +305,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ReadmeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReadmeToolStripMenuItem.Click
-        ' The final argument 1 asks for a normal window, and the PDF opens in the default viewer.
-        Dim rsp As Long = ShellExecute(Me.Handle, "open", ApplicationFolder + "readme.pdf", vbNullString, "C:\", 1)
+        ' The PDF opens in the default viewer.
+        Dim rsp As Long = ShellExecute(Me.Handle, "open", ApplicationFolder + "readme.pdf", vbNullString, "C:\", vbNormalFocus)
 
     End Sub
 
@@ -357,7 +357,7 @@ Partial Public Class MainForm
         If rsp = Windows.Forms.DialogResult.Yes Then
             ' This opens the installer link through the shell, then closes the main form so the
             ' install can proceed.
-            ShellExecute(Me.Handle, "open", "https://downloads.example/download/Win1010V4.2_Setup.exe", vbNullString, "C:\", 1)
+            ShellExecute(Me.Handle, "open", "https://downloads.example/download/Win1010V4.2_Setup.exe", vbNullString, "C:\", vbNormalFocus)
             Me.Close()
         End If
 
@@ -382,7 +382,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub RevisionsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RevisionsToolStripMenuItem.Click
-        ShellExecute(Me.Handle, "open", ApplicationFolder + "Revisions.html", vbNullString, "C:\", 1)
+        ShellExecute(Me.Handle, "open", ApplicationFolder + "Revisions.html", vbNullString, "C:\", vbNormalFocus)
     End Sub
 
     Private Sub UpdateCountryPrefixToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UpdateCountryPrefixToolStripMenuItem.Click

@@ -55,7 +55,7 @@ Public Class UpdateCountry
     End Sub
 
     Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
-        ShellExecute(Me.Handle, "open", ApplicationFolder + "CountryUpdate.pdf", vbNullString, "C:\", 1)
+        ShellExecute(Me.Handle, "open", ApplicationFolder + "CountryUpdate.pdf", vbNullString, "C:\", vbNormalFocus)
     End Sub
 
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click

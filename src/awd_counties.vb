@@ -167,7 +167,7 @@ Public Class awd_counties
             CommitData()
         End If
         If MessageBox.Show(Me, "View the File?", "Open Document", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
-            Call ShellExecute(Me.Handle, "open", curFile, vbNullString, "C:\", 1)
+            Call ShellExecute(Me.Handle, "open", curFile, vbNullString, "C:\", vbNormalFocus)
         End If
     End Sub
     ''' <summary>

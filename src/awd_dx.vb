@@ -215,7 +215,7 @@ Public Class awd_dx
 
         If MessageBox.Show(Me, "View the File?", "Open Document", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
 
-            ShellExecute(Me.Handle, "open", mysheet, Nothing, "C:\", 1)
+            ShellExecute(Me.Handle, "open", mysheet, Nothing, "C:\", vbNormalFocus)
         End If
     End Sub
 
@@ -316,7 +316,7 @@ Public Class awd_dx
             GridToPDF(txtView, docName, awards)
         End If
 
-        ShellExecute(Me.Handle, "open", docName, Nothing, "C:\", 1)
+        ShellExecute(Me.Handle, "open", docName, Nothing, "C:\", vbNormalFocus)
     End Sub
 
     Private Sub btnSubmit_Click(sender As Object, e As EventArgs) Handles btnSubmit.Click

@@ -255,9 +255,8 @@ Public Class awd_was
         Dim msg As String = "File saved to: " & Outfile & vbCrLf & "Do you wnat to view the file? Click Yes, otherwise click no to end"
         Dim Response As DialogResult = MessageBox.Show(Me, msg, "Open Document", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
         If Response = DialogResult.Yes Then
-            ' Opens the saved file with its associated program. The last argument, 1, shows the
-            ' window normally.
-            ShellExecute(Me.Handle, "open", Outfile, Nothing, "C:\", 1)
+            ' Opens the saved file with its associated program.
+            ShellExecute(Me.Handle, "open", Outfile, Nothing, "C:\", vbNormalFocus)
         End If
     End Sub
     Public Class _states
