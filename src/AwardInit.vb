@@ -175,17 +175,17 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
-                Dim EngX As String()
-                EngX = lines(i).Replace("""", "").Split(","c)
+                Dim fields As String()
+                fields = lines(i).Replace("""", "").Split(","c)
                 ' Columns in field 1 are 0-6 sequence, 7-13 tenten, 14-25 call, 26-39 name, 40-56
                 ' county and 57-64 date as mm-dd-yy. A shorter line makes Substring throw.
-                Dim sequence As Integer = Convert.ToInt32(EngX(1).Substring(0, 7))
-                Dim ton As Integer = Convert.ToInt32(EngX(1).Substring(7, 7).Trim)
-                Dim call1 As String = EngX(1).Substring(14, 12).Trim
-                Dim name As String = TitleCase(EngX(1).Substring(26, 14).ToLower.Trim())
-                Dim county As String = EngX(1).Substring(40, 17).Trim()
+                Dim sequence As Integer = Convert.ToInt32(fields(1).Substring(0, 7))
+                Dim ton As Integer = Convert.ToInt32(fields(1).Substring(7, 7).Trim)
+                Dim call1 As String = fields(1).Substring(14, 12).Trim
+                Dim name As String = TitleCase(fields(1).Substring(26, 14).ToLower.Trim())
+                Dim county As String = fields(1).Substring(40, 17).Trim()
                 Dim clen As Integer = county.Length
-                Dim ctx As String = EngX(1).Substring(57, 8)
+                Dim ctx As String = fields(1).Substring(57, 8)
                 ' A date containing % cannot be parsed, so it is replaced with 01-01-79, which
                 ' maps to 1979-01-01.
                 If ctx.Contains("%") Then ctx = "01-01-79"
@@ -205,7 +205,7 @@ Public Class AwardInit
 
                 Dim rcd_key As String = dm.ExecuteScalar(strsql)
                 If rcd_key = "" Then Continue For
-                Dim fkey As Integer = Convert.ToInt32(EngX(2))
+                Dim fkey As Integer = Convert.ToInt32(fields(2))
                 ' The day count is added to 1979-12-31, so 1 gives 1980-01-01 and 366 gives
                 ' 1980-12-31.
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
@@ -291,22 +291,22 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin Transaction")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
-                Dim EngX As String()
-                EngX = lines(i).Replace("""", "").Split(","c)
+                Dim fields As String()
+                fields = lines(i).Replace("""", "").Split(","c)
                 ' Columns in field 1 are 0-5 prefix, 6-10 tenten, 13-23 call, 24-36 name, 37-51
                 ' county and 52-61 date as mm-dd-yyyy.
-                Dim ton As Integer = Convert.ToInt32(EngX(1).Substring(6, 5).Trim)
-                Dim call1 As String = EngX(1).Substring(13, 11).Trim
-                Dim name As String = TitleCase(EngX(1).Substring(24, 13).Trim)
-                Dim pfx As String = EngX(1).Substring(0, 6).Trim
-                Dim county As String = EngX(1).Substring(37, 15).Trim
+                Dim ton As Integer = Convert.ToInt32(fields(1).Substring(6, 5).Trim)
+                Dim call1 As String = fields(1).Substring(13, 11).Trim
+                Dim name As String = TitleCase(fields(1).Substring(24, 13).Trim)
+                Dim pfx As String = fields(1).Substring(0, 6).Trim
+                Dim county As String = fields(1).Substring(37, 15).Trim
                 Dim clen As Integer = county.Length
-                Dim ctx As String = EngX(1).Substring(52, 10)
+                Dim ctx As String = fields(1).Substring(52, 10)
                 Dim yr As Integer = Convert.ToInt32(ctx.Substring(6, 4))
                 Dim mt As Integer = Convert.ToInt32(ctx.Substring(0, 2))
                 Dim dy As Integer = Convert.ToInt32(ctx.Substring(3, 2))
                 Dim dx As Date = New Date(yr, mt, dy)
-                Dim fkey As Integer = Convert.ToInt32(EngX(2))
+                Dim fkey As Integer = Convert.ToInt32(fields(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
                 Dim strsql As String = "select pkey from log where tenten=" & ton.ToString() &
@@ -412,23 +412,23 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin Transaction")
             For Each variable As String In lines
                 Dim tenten As String
-                Dim EngX As String()
-                EngX = variable.Split(","c)
-                Dim cty As String = EngX(1)
-                Dim ctry As String = EngX(2)
-                Dim yr As Integer = Convert.ToInt32(EngX(3).Substring(6, 4))
-                Dim mt As Integer = Convert.ToInt32(EngX(3).Substring(0, 2))
-                Dim dy As Integer = Convert.ToInt32(EngX(3).Substring(3, 2))
+                Dim fields As String()
+                fields = variable.Split(","c)
+                Dim cty As String = fields(1)
+                Dim ctry As String = fields(2)
+                Dim yr As Integer = Convert.ToInt32(fields(3).Substring(6, 4))
+                Dim mt As Integer = Convert.ToInt32(fields(3).Substring(0, 2))
+                Dim dy As Integer = Convert.ToInt32(fields(3).Substring(3, 2))
                 Dim dx As Date = New Date(yr, mt, dy)
-                tenten = EngX(4)
+                tenten = fields(4)
                 strsql = "select pkey from log where tenten=" & tenten & " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
                 Dim reckey As String = dm.ExecuteScalar(strsql)
                 If reckey = "" Then Continue For
-                Dim fkey As Integer = Convert.ToInt32(EngX(6))
+                Dim fkey As Integer = Convert.ToInt32(fields(6))
                 ' The day count here is added to 1979-12-13, so 1 gives 1979-12-14.
                 Dim daysub As DateTime = New DateTime(1979, 12, 13)
                 daysub = daysub.AddDays(fkey)
-                Dim seqence As Integer = Convert.ToInt32(EngX(0))
+                Dim seqence As Integer = Convert.ToInt32(fields(0))
 
                 strCmd = seqence.ToString & "," & QuotedStr(cty) & "," & QuotedStr(ctry) & "," &
                     QuotedStr(dx.ToString("yyyy-MM-dd")) & "," & tenten & "," & reckey & "," &
@@ -509,18 +509,18 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin Transaction")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
-                Dim EngX As String()
-                EngX = lines(i).Replace("""", "").Split(","c)
+                Dim fields As String()
+                fields = lines(i).Replace("""", "").Split(","c)
                 ' Columns in field 1 are 0-6 tenten, 7-16 call, 17-29 name, 30-45 county, 49-58
                 ' date as mm-dd-yyyy and 64-69 mode. Lines shorter than 70 characters make
                 ' Substring throw.
-                Dim tenten As String = CStr(Convert.ToInt32(EngX(1).Substring(0, 7).Trim))
-                Dim call1 As String = EngX(1).Substring(7, 10).Trim
-                Dim name As String = TitleCase(EngX(1).Substring(17, 13).ToLower.Trim())
-                Dim county As String = EngX(1).Substring(30, 16).Trim()
-                Dim dbmode As String = EngX(1).Substring(64, 6).Trim()
+                Dim tenten As String = CStr(Convert.ToInt32(fields(1).Substring(0, 7).Trim))
+                Dim call1 As String = fields(1).Substring(7, 10).Trim
+                Dim name As String = TitleCase(fields(1).Substring(17, 13).ToLower.Trim())
+                Dim county As String = fields(1).Substring(30, 16).Trim()
+                Dim dbmode As String = fields(1).Substring(64, 6).Trim()
                 Dim clen As Integer = county.Length
-                Dim ctx As String = EngX(1).Substring(49, 10)
+                Dim ctx As String = fields(1).Substring(49, 10)
                 Dim yr As Integer = Convert.ToInt32(ctx.Substring(6, 4))
                 Dim mt As Integer = Convert.ToInt32(ctx.Substring(0, 2))
                 Dim dy As Integer = Convert.ToInt32(ctx.Substring(3, 2))
@@ -529,7 +529,7 @@ Public Class AwardInit
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
                 Dim recpt As String = dm.ExecuteScalar(strsql)
                 If recpt = "" Then Continue For
-                fkey = Convert.ToInt32(EngX(2))
+                fkey = Convert.ToInt32(fields(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
                 strCmd = "update dig_bar set reckey=" & recpt.ToString & ", submitted=1, submitdate=" & QuotedStr(daysub.ToString("yyyy-MM-dd")) & " where tenten=" & tenten.ToString & " and mode=" & QuotedStr(dbmode)
@@ -641,16 +641,16 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin Transaction")
             For i As Integer = 0 To lines.Length - 1
                 Dim strsql As String
-                Dim EngX As String()
-                EngX = lines(i).Replace("""", "").Split(","c)
+                Dim fields As String()
+                fields = lines(i).Replace("""", "").Split(","c)
                 ' Columns in field 1 are 4-5 ct, 19-38 name, 39-43 tenten, 44-53 state, 54-65 call
                 ' and 66-73 date as mm-dd-yy.
-                Dim tenten As String = EngX(1).Substring(39, 5).Trim
-                Dim state As String = EngX(1).Substring(44, 10).Trim
-                Dim call1 As String = TitleCase(EngX(1).ToLower.Substring(54, 12).Trim)
-                Dim name As String = TitleCase(EngX(1).ToLower.Substring(19, 20).Trim())
-                Dim ct As String = EngX(1).Substring(4, 2).Trim
-                Dim ctx As String = EngX(1).Substring(66, 8)
+                Dim tenten As String = fields(1).Substring(39, 5).Trim
+                Dim state As String = fields(1).Substring(44, 10).Trim
+                Dim call1 As String = TitleCase(fields(1).ToLower.Substring(54, 12).Trim)
+                Dim name As String = TitleCase(fields(1).ToLower.Substring(19, 20).Trim())
+                Dim ct As String = fields(1).Substring(4, 2).Trim
+                Dim ctx As String = fields(1).Substring(66, 8)
                 Dim mt As Integer = Convert.ToInt32(ctx.Substring(0, 2))
                 Dim dy As Integer = Convert.ToInt32(ctx.Substring(3, 2))
                 Dim yr As Integer = Convert.ToInt32(ctx.Substring(6, 2))
@@ -664,7 +664,7 @@ Public Class AwardInit
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
                 Dim rcdkey As String = dm.ExecuteScalar(strsql)
                 If rcdkey = "" Then Continue For
-                Dim fkey As Integer = Convert.ToInt32(EngX(2))
+                Dim fkey As Integer = Convert.ToInt32(fields(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
                 strCmd = tenten & "," & call1 & "," & name & "," & state & "," & ct _
@@ -737,16 +737,16 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
-                Dim EngX As String()
-                EngX = lines(i).Replace("""", "").Split(","c)
+                Dim fields As String()
+                fields = lines(i).Replace("""", "").Split(","c)
                 ' Columns in field 1 are 0-6 tenten, 7-16 call, 17-29 name, 30-45 county and 46-55
                 ' date as mm-dd-yyyy.
-                Dim tenten As String = CStr(Convert.ToInt32(EngX(1).Substring(0, 7).Trim))
-                Dim call1 As String = EngX(1).Substring(7, 10).Trim
-                Dim name As String = TitleCase(EngX(1).Substring(17, 13).ToLower.Trim())
-                Dim county As String = EngX(1).Substring(30, 16).Trim()
+                Dim tenten As String = CStr(Convert.ToInt32(fields(1).Substring(0, 7).Trim))
+                Dim call1 As String = fields(1).Substring(7, 10).Trim
+                Dim name As String = TitleCase(fields(1).Substring(17, 13).ToLower.Trim())
+                Dim county As String = fields(1).Substring(30, 16).Trim()
                 Dim clen As Integer = county.Length
-                Dim ctx As String = EngX(1).Substring(46, 10)
+                Dim ctx As String = fields(1).Substring(46, 10)
                 Dim yr As Integer = Convert.ToInt32(ctx.Substring(6, 4))
                 Dim mt As Integer = Convert.ToInt32(ctx.Substring(0, 2))
                 Dim dy As Integer = Convert.ToInt32(ctx.Substring(3, 2))
@@ -755,7 +755,7 @@ Public Class AwardInit
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
                 Dim recpt As String = dm.ExecuteScalar(strsql)
                 If recpt = "" Then Continue For
-                Dim fkey As Integer = Convert.ToInt32(EngX(2))
+                Dim fkey As Integer = Convert.ToInt32(fields(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
                 strCmd = "update m_bar set reckey=" & recpt.ToString & ", submitted=1, submitdate=" & QuotedStr(daysub.ToString("yyyy-MM-dd")) & " where tenten=" & tenten.ToString
@@ -871,16 +871,16 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin Transaction")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
-                Dim EngX As String()
-                EngX = lines(i).Replace("""", "").Split(","c)
+                Dim fields As String()
+                fields = lines(i).Replace("""", "").Split(","c)
                 ' Columns in field 1 are 0-6 tenten, 7-16 call, 17-29 name, 30-45 county and 46-55
                 ' date as mm-dd-yyyy.
-                Dim tenten As String = CStr(Convert.ToInt32(EngX(1).Substring(0, 7).Trim))
-                Dim call1 As String = EngX(1).Substring(7, 10).Trim
-                Dim name As String = TitleCase(EngX(1).Substring(17, 13).ToLower.Trim())
-                Dim county As String = EngX(1).Substring(30, 16).Trim()
+                Dim tenten As String = CStr(Convert.ToInt32(fields(1).Substring(0, 7).Trim))
+                Dim call1 As String = fields(1).Substring(7, 10).Trim
+                Dim name As String = TitleCase(fields(1).Substring(17, 13).ToLower.Trim())
+                Dim county As String = fields(1).Substring(30, 16).Trim()
                 Dim clen As Integer = county.Length
-                Dim ctx As String = EngX(1).Substring(46, 10)
+                Dim ctx As String = fields(1).Substring(46, 10)
                 Dim yr As Integer = Convert.ToInt32(ctx.Substring(6, 4))
                 Dim mt As Integer = Convert.ToInt32(ctx.Substring(0, 2))
                 Dim dy As Integer = Convert.ToInt32(ctx.Substring(3, 2))
@@ -889,7 +889,7 @@ Public Class AwardInit
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
                 Dim recpt As String = dm.ExecuteScalar(strsql)
                 If recpt = "" Then Continue For
-                Dim fkey As Integer = Convert.ToInt32(EngX(2))
+                Dim fkey As Integer = Convert.ToInt32(fields(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
                 strCmd = "update cw_bar set reckey=" & recpt.ToString & ", submitted=1, submitdate='" & daysub.ToString("yyyy-MM-dd") & "' where tenten=" & tenten.ToString
@@ -915,15 +915,15 @@ Public Class AwardInit
             dm.ExecuteNonQuery("Begin")
             lines = File.ReadAllLines(fileIn)
             For i As Integer = 0 To lines.Length - 1
-                Dim EngX As String()
-                EngX = lines(i).Replace("""", "").Split(","c)
-                Dim tenten As String = CStr(Convert.ToInt32(EngX(1).Substring(0, 7).Trim))
-                Dim call1 As String = EngX(1).Substring(7, 10).Trim
-                Dim name As String = TitleCase(EngX(1).Substring(17, 13).ToLower.Trim())
-                Dim county As String = EngX(1).Substring(30, 16).Trim()
+                Dim fields As String()
+                fields = lines(i).Replace("""", "").Split(","c)
+                Dim tenten As String = CStr(Convert.ToInt32(fields(1).Substring(0, 7).Trim))
+                Dim call1 As String = fields(1).Substring(7, 10).Trim
+                Dim name As String = TitleCase(fields(1).Substring(17, 13).ToLower.Trim())
+                Dim county As String = fields(1).Substring(30, 16).Trim()
                 Dim clen As Integer = county.Length
                 ' The date starts at column 47 here, one later than in cw_bar.dat and m_bar.dat.
-                Dim ctx As String = EngX(1).Substring(47, 10)
+                Dim ctx As String = fields(1).Substring(47, 10)
                 ' Unreadable dates become 01-01-1979. This file uses a four-digit year, unlike
                 ' vp_bar.dat.
                 If ctx.Contains("%") Then ctx = "01-01-1979"
@@ -935,7 +935,7 @@ Public Class AwardInit
                     " and date(date_time)=date('" & dx.ToString("yyyy-MM-dd") & "')"
                 Dim recpt As String = dm.ExecuteScalar(strsql)
                 If recpt = "" Then Continue For
-                Dim fkey As Integer = Convert.ToInt32(EngX(2))
+                Dim fkey As Integer = Convert.ToInt32(fields(2))
                 Dim daysub As DateTime = New DateTime(1979, 12, 31)
                 daysub = daysub.AddDays(fkey)
                 strCmd = "update [10x_bar] set reckey=" & recpt.ToString & ", submitted=1, submitdate='" & daysub.ToString("yyyy-MM-dd") & "' where tenten=" & tenten.ToString
