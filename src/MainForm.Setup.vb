@@ -123,7 +123,7 @@ Partial Public Class MainForm
         lblCapsLock.Enabled = My.Computer.Keyboard.CapsLock
         lblNumLock.Enabled = My.Computer.Keyboard.NumLock
     End Sub
-    Private Sub Form1_Load(sender As Object, e As EventArgs) _
+    Private Sub MainForm_Load(sender As Object, e As EventArgs) _
         Handles MyBase.Load
         '======================================================
         'Initial form load and creates folder structure
