@@ -9,11 +9,11 @@ Public Class Contest
     ''' </summary>
     Dim isactive As Boolean = False
     Public tablename As String = ""
-    Dim cnn As SQlite.SQLiteConnection
-    Dim da As SQlite.SQLiteDataAdapter
+    Dim cnn As SQLite.SQLiteConnection
+    Dim da As SQLite.SQLiteDataAdapter
     Dim dt As DataTable
     Dim ds As DataSet
-    Dim cmd As SQlite.SQLiteCommand
+    Dim cmd As SQLite.SQLiteCommand
     Dim SelectedRow As Integer = 0
     ''' <summary>
     ''' State of Pworked when this form opened: -1 not created, 0 already hidden, 1 was visible and
@@ -233,17 +233,17 @@ Public Class Contest
                 cnn = New SQLite.SQLiteConnection("Data Source=" + DatabaseName)
             End If
             cnn.Open()
-            cmd = New SQlite.SQLiteCommand(selectstr, cn)
-            da = New SQlite.SQLiteDataAdapter(cmd)
+            cmd = New SQLite.SQLiteCommand(selectstr, cn)
+            da = New SQLite.SQLiteDataAdapter(cmd)
             dt = New DataTable
             ds = New DataSet
 
-            da.SelectCommand = New SQlite.SQLiteCommand(selectstr, cn)
+            da.SelectCommand = New SQLite.SQLiteCommand(selectstr, cn)
             ' The command builder derives update, delete and insert from the select. This needs
             ' the select to return the key column (pkey, hidden below).
-            da.UpdateCommand = New SQlite.SQLiteCommandBuilder(da).GetUpdateCommand
-            da.DeleteCommand = New SQlite.SQLiteCommandBuilder(da).GetDeleteCommand
-            da.InsertCommand = New SQlite.SQLiteCommandBuilder(da).GetInsertCommand
+            da.UpdateCommand = New SQLite.SQLiteCommandBuilder(da).GetUpdateCommand
+            da.DeleteCommand = New SQLite.SQLiteCommandBuilder(da).GetDeleteCommand
+            da.InsertCommand = New SQLite.SQLiteCommandBuilder(da).GetInsertCommand
             ' The name "mylog" is also used by bs1_CurrentItemChanged when writing changes back,
             ' so keep the two in step.
             da.Fill(ds, "mylog")
