@@ -83,6 +83,12 @@ Public Class SettingsLogTests
         app.AnswerNext("OK",
             Sub(w)
                 Dim p = DirectCast(w, Personal)
+                ' The dialog reads the profile on its first activation: a user types after that.
+                Dim activated = GetType(Personal).GetField("isactive", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim until As Date = Now.AddSeconds(5)
+                Do Until CBool(activated.GetValue(p)) OrElse Now > until
+                    Application.DoEvents()
+                Loop
                 p.edVP.Text = "4321"
                 p.edvpdate.Text = ""
                 ' After the warning the dialog is still open with what was typed.
