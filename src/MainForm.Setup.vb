@@ -467,7 +467,6 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub CheckStatus()
 
-        ' The 10-10 number is put into the SQL unquoted, so the field must hold numeric text.
         If log_tenten.Text = "" Then Return
         Dim sql As String
         ' In insert mode the current mode setting decides whether this is a digital check. In edit
@@ -475,8 +474,8 @@ Partial Public Class MainForm
         If (Not EditMode And isDigitalModes(AppSettings.CurrentMode)) Or
             (EditMode And isDigitalModes(log_modes.SelectedItem)) Then
             ' Handle testing of digital contests
-            sql = "select tenten from log where tenten=" & log_tenten.Text & " and mode='" & AppSettings.CurrentMode.Replace("'", "''") & "'"
-            If dm.ExecuteScalar(sql) = "" Then
+            sql = "select tenten from log where tenten=$p0 and mode=$p1"
+            If dm.ExecuteScalar(sql, log_tenten.Text, AppSettings.CurrentMode) = "" Then
                 ' Colors show which contest is still needed: light blue for digital, green for CW,
                 ' red for AM, FM or SSB.
                 log_modes.BackColor = Color.LightBlue
@@ -484,30 +483,30 @@ Partial Public Class MainForm
             End If
         ElseIf AppSettings.CurrentMode = "CW" Then
             'Current contest is 10M CW
-            sql = "select tenten from log where tenten=" & log_tenten.Text & " and mode='CW'"
-            If dm.ExecuteScalar(sql) = "" Then
+            sql = "select tenten from log where tenten=$p0 and mode='CW'"
+            If dm.ExecuteScalar(sql, log_tenten.Text) = "" Then
                 log_modes.BackColor = Color.Green
                 logrecord.CW = "N"c
             End If
 
         ElseIf {"AM", "FM", "SSB"}.Contains(AppSettings.CurrentMode) Then
             'Current contests are 10MFM, 10MSSB or 10MAM
-            sql = "select tenten from log where tenten=" & log_tenten.Text & " and mode in ('AM','FM','SSB')"
-            If dm.ExecuteScalar(sql) = "" Then
+            sql = "select tenten from log where tenten=$p0 and mode in ('AM','FM','SSB')"
+            If dm.ExecuteScalar(sql, log_tenten.Text) = "" Then
                 log_modes.BackColor = Color.Red
                 logrecord.BAR = "N"
             End If
         End If
         ' Checks the number against all modes. A number never logged in any mode also sets BAR.
-        sql = "select tenten from log where tenten=" & log_tenten.Text
-        If dm.ExecuteScalar(sql) = "" Then
+        sql = "select tenten from log where tenten=$p0"
+        If dm.ExecuteScalar(sql, log_tenten.Text) = "" Then
             log_tenten.BackColor = Color.Red
             logrecord.BAR = "N"
         End If
 
         If log_vp.Text <> "" Then
-            sql = "Select VP from log where VP=" & log_vp.Text
-            If dm.ExecuteScalar(sql) = "" Then
+            sql = "Select VP from log where VP=$p0"
+            If dm.ExecuteScalar(sql, log_vp.Text) = "" Then
                 log_vp.BackColor = Color.Red
                 logrecord.VPBAR = "N"c
             End If

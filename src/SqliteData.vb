@@ -241,12 +241,15 @@ Friend Class SqliteData
         Return Res
     End Function
 
-    ' Execute a command that returns a single value
-    Public Function ExecuteScalar(ByVal sql As String) As String
+    ' Execute a command that returns a single value. Any values are bound in order to $p0, $p1, ...
+    Public Function ExecuteScalar(ByVal sql As String, ByVal ParamArray values() As Object) As String
         If Not IsOpen Then OpenConnection(DatabaseName)
         Dim cm As New SQLiteCommand(Cnn)
         Dim Res As String
         cm.CommandText = sql
+        For i As Integer = 0 To values.Length - 1
+            cm.Parameters.AddWithValue("p" & i, values(i))
+        Next
         Dim value As Object = cm.ExecuteScalar()
         ' Both "no row" and a NULL value come back as "", because DBNull.ToString is empty.
         If Not (value Is Nothing) Then

@@ -401,6 +401,19 @@ Public Class LoggingTests
     End Sub
 
     <Fact>
+    Public Sub CheckStatusLooksForATypedNumberThatIsNotANumber()
+        f.rbDX.Checked = True
+        TypeAndLeave(f.log_callsign, "LT23TXT")
+        f.log_tenten.Text = "72a"
+        f.log_vp.Text = "81b"
+        f.log_qth.SelectedItem = "Belgium"
+        app.Pump()
+        Assert.Equal(Color.Red, f.log_tenten.BackColor)
+        Assert.Equal(Color.Red, f.log_vp.BackColor)
+        f.log_btnclear.PerformClick()
+    End Sub
+
+    <Fact>
     Public Sub ChosenBandDecidesWhetherTheTenTenNumberIsFilledIn()
         AddContact("LT21BAND", "Austria", "72021")
         AppSettings.CheckPWork = True
