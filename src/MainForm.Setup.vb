@@ -163,8 +163,7 @@ Partial Public Class MainForm
             File.Copy(ApplicationFolder & "WASApp.xlsx", AwardsSource & "WASApp.xlsx")
         End If
         If Not File.Exists(DatabaseName) Then
-            ' The relative path resolves against the current working directory.
-            File.Copy("Win1010.db", DatabaseName)
+            File.Copy(ApplicationFolder & "Win1010.db", DatabaseName)
         End If
         'Load Options and ini settings
         ini = New IniFiles(PublicFolder & "Win1010V4.ini")
