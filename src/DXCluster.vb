@@ -81,7 +81,7 @@ Public Class DXCluster
                       rxBuffer.AppendText(sData)
                       rxBuffer.SelectionStart = rxBuffer.TextLength
                       rxBuffer.ScrollToCaret()
-                      rxBuffer.Focus()
+                      If Not txtSend.Focused Then rxBuffer.Focus()
 
                       If sData.Contains("enter your call") Then
                           SendMessage(login)
@@ -113,8 +113,11 @@ Public Class DXCluster
 
     End Sub
 
+    ''' <summary>
+    ''' Nothing is sent in TNC mode or before the connect timer has made the socket.
+    ''' </summary>
     Private Sub SendMessage(msg As String)
-        Cluster.SendData(msg & vbCrLf)
+        If Cluster IsNot Nothing Then Cluster.SendData(msg & vbCrLf)
     End Sub
 
     Private Sub UpdateListView()
@@ -501,7 +504,7 @@ Public Class DXCluster
             Exit Sub
         End If
 
-        Cluster.SendData(msg & vbCrLf)
+        If Cluster IsNot Nothing Then Cluster.SendData(msg & vbCrLf)
 
     End Sub
 

@@ -90,6 +90,23 @@ Public Class ClusterTests
         Assert.Equal("W1AW", Spot(c, "ZL1XYZ")("Spotter"))
         c.btnSHUsers.PerformClick()
         WaitFor(Function() c.rxBuffer.Text.Contains(ClusterServer.Server.NodeCall & ":" & vbCrLf & "K9ZZ W1AW"))
+
+        ' A spot that arrives while a command is typed leaves the send box focused.
+        c.txtSend.Focus()
+        SendAsOther("DX 28075.0 VK2XYZ CW")
+        WaitFor(Function() Spot(c, "VK2XYZ") IsNot Nothing)
+        Assert.True(c.txtSend.Focused)
+    End Sub
+
+    <Fact>
+    Public Sub CommandsBeforeTheConnectSendNothing()
+        app.Form.DXClusterToolStripMenuItem.PerformClick()
+        Dim c As DXCluster = Module1.cluster
+        ' The window connects 2 s after it is shown.
+        c.btnSHDX.PerformClick()
+        c.txtSend.Text = "SH/DX"
+        Raise(c.txtSend, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("", c.rxBuffer.Text)
     End Sub
 
     <Fact>
