@@ -432,6 +432,7 @@ Public Class RadioControl
                 btn6.Click, btn2.Click, btn125.Click, btn70.Click, btn80.Click
         Dim btn As Button
 
+        If Rig Is Nothing Then Exit Sub
         btn = sender
         ' Save the rig's current frequency and mode into the slot of the band being left before
         ' BandIndex changes, so coming back to that band restores them.
@@ -457,15 +458,21 @@ Public Class RadioControl
         Dim x As Integer
         Dim y As Integer
 
+        If Rig Is Nothing Then Exit Sub
         f = New RadioEdit
         f.Frequency = freq
         f.Mode = mode
         If f.ShowDialog(Me) = DialogResult.OK Then
             y = Mode2Int(f.Mode)
             ' The dialog text is in MHz, so it is scaled to Hz. For example, "14.074000" gives
-            ' 14074000. Double.Parse follows the current culture and throws on text it cannot
-            ' read. Assigning to an Integer rounds, and it overflows above about 2147.48 MHz.
-            x = Double.Parse(f.Frequency) * 1000000
+            ' 14074000. Text that the current culture can't read as a number, or a frequency
+            ' above what an Integer holds in Hz (about 2147.48 MHz), is refused.
+            Dim mhz As Double
+            If Not Double.TryParse(f.Frequency, mhz) OrElse mhz * 1000000 > Integer.MaxValue Then
+                MessageBox.Show(Me, "Frequency entered is not a valid value", "Frequency Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+            x = mhz * 1000000
             Rig.Freq = x
             Rig.Mode = y
         End If
@@ -564,42 +571,42 @@ Public Class RadioControl
     ''' change.
     ''' </summary>
     Private Sub md_am_Click(sender As Object, e As EventArgs) Handles md_am.Click
-        Rig.Mode = RigParamX.PM_AM
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_AM
     End Sub
 
     Private Sub md_fm_Click(sender As Object, e As EventArgs) Handles md_fm.Click
-        Rig.Mode = RigParamX.PM_FM
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_FM
     End Sub
 
     Private Sub md_usb_Click(sender As Object, e As EventArgs) Handles md_usb.Click
-        Rig.Mode = RigParamX.PM_SSB_U
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_SSB_U
     End Sub
 
     Private Sub md_lsb_Click(sender As Object, e As EventArgs) Handles md_lsb.Click
-        Rig.Mode = RigParamX.PM_SSB_L
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_SSB_L
     End Sub
 
     Private Sub md_cwn_Click(sender As Object, e As EventArgs) Handles md_cwn.Click
-        Rig.Mode = RigParamX.PM_CW_U
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_CW_U
     End Sub
 
     Private Sub md_cwr_Click(sender As Object, e As EventArgs) Handles md_cwr.Click
-        Rig.Mode = RigParamX.PM_CW_L
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_CW_L
     End Sub
 
     Private Sub md_datu_Click(sender As Object, e As EventArgs) Handles md_datu.Click
-        Rig.Mode = RigParamX.PM_DIG_U
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_DIG_U
     End Sub
 
 
     Private Sub md_datl_Click(sender As Object, e As EventArgs) Handles md_datl.Click
-        Rig.Mode = RigParamX.PM_DIG_L
+        If Rig IsNot Nothing Then Rig.Mode = RigParamX.PM_DIG_L
     End Sub
 
     ''' <summary>
     ''' freq is in Hz. The display follows through the ParamsChange event.
     ''' </summary>
     Public Sub ExtFreq(freq As Integer)
-        Rig.Freq = freq
+        If Rig IsNot Nothing Then Rig.Freq = freq
     End Sub
 End Class

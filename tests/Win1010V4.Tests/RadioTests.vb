@@ -80,6 +80,25 @@ Public Class RadioTests
         CloseRadio()
     End Sub
 
+    <Fact>
+    Public Sub AnUnreadableFrequencyIsRefusedAndClicksWhileTheRadioIsOffChangeNothing()
+        Dim r As RadioControl = OpenRadio()
+        Dim shown As String = r.lblFreq.Text
+        SettingsTests.AnswerTitled(app, "Frequency Error", "OK")
+        app.AnswerNext("OK", Sub(w) DirectCast(w, RadioEdit).txtFreq.Text = "7.07x")
+        Raise(r.lblFreq, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal(shown, r.lblFreq.Text)
+        Assert.StartsWith("Frequency Error", app.Answered(app.Answered.Count - 1))
+
+        r.btnEnable.PerformClick()
+        r.btn40.PerformClick()
+        Raise(r.md_cwn, "OnClick", EventArgs.Empty)
+        r.ExtFreq(14074000)
+        app.Pump()
+        Assert.Equal("No Radio", r.lblFreq.Text)
+        CloseRadio()
+    End Sub
+
     <Theory>
     <InlineData(1800000, 0)>
     <InlineData(7150000, 3)>
