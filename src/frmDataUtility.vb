@@ -207,6 +207,16 @@ Public Class frmDataUtility
             bs1.Filter = ""
         End If
     End Sub
+
+    Private Sub Search_Like(column As String)
+        Dim searchfor As String = search.Text.ToUpper
+        If searchfor <> "" Then
+            bs1.Filter = column + " like '" + searchfor.Replace("'", "''") + "%'"
+        Else
+            search.Text = ""
+            bs1.Filter = ""
+        End If
+    End Sub
 #End Region
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
@@ -219,6 +229,11 @@ Public Class frmDataUtility
             Search_State()
         ElseIf tablename.Contains("Zip") Then
             Search_Zip()
+        ElseIf tablename.Contains("EPC") Or tablename.Contains("P070") Then
+            Search_Like("callsign")
+        ElseIf tablename.Contains("Prefix") Then
+            ' The old prefix is the one a callsign starts with, which the country look-up matches.
+            Search_Like("old")
         End If
         ' The rows found are kept by their pkey, so an edit never takes a row out of the view: Mono's
         ' grid breaks rows when one leaves it. Rows added and not yet saved have no pkey.
