@@ -425,12 +425,12 @@ Module Adif
                     If res.Country <> "" Then Continue For
                     res.Country = Dxcc2country(res.dxcc)
                 Case "<STATE:"
-                    ' State and county are only taken for DXCC entity 291; for any other entity
-                    ' they stay "".
-                    If res.dxcc <> 291 Then Continue For
+                    ' State and county are only taken for DXCC entity 291, or a record without
+                    ' DXCC, which Dxcc2country also takes as 291; for any other entity they stay "".
+                    If res.dxcc <> "" AndAlso res.dxcc <> 291 Then Continue For
                     res.State = ProcessADIFTag(tag, line)
                 Case "<CNTY:"
-                    If res.dxcc <> 291 Then Continue For
+                    If res.dxcc <> "" AndAlso res.dxcc <> 291 Then Continue For
                     Co = ProcessADIFTag(tag, line)
                     ' Only the part after the comma is kept as the county, and a value without a
                     ' comma leaves County as "".

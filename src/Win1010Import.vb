@@ -95,25 +95,25 @@ Public Class Win1010Import
 
     Private Sub btnCH95_Click(sender As Object, e As EventArgs) Handles btnCH95.Click
         FolderBrowserDialog1.SelectedPath = DefaultPath
-        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then CH95Path = FolderBrowserDialog1.SelectedPath
+        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then CH95Path = FolderBrowserDialog1.SelectedPath & "\ch95.dat"
 
     End Sub
 
     Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
         FolderBrowserDialog1.SelectedPath = DefaultPath
-        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then LogPath = FolderBrowserDialog1.SelectedPath
+        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then LogPath = FolderBrowserDialog1.SelectedPath & "\log.dat"
 
 
     End Sub
 
     Private Sub btnDB95_Click(sender As Object, e As EventArgs) Handles btnDB95.Click
         FolderBrowserDialog1.SelectedPath = DefaultPath
-        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then DB95Path = FolderBrowserDialog1.SelectedPath
+        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then DB95Path = FolderBrowserDialog1.SelectedPath & "\db95.dat"
     End Sub
 
     Private Sub btnOMXYL_Click(sender As Object, e As EventArgs) Handles btnOMXYL.Click
         FolderBrowserDialog1.SelectedPath = DefaultPath
-        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then OMXYLPath = FolderBrowserDialog1.SelectedPath
+        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then OMXYLPath = FolderBrowserDialog1.SelectedPath & "\omxyl.dat"
     End Sub
 
     Private Sub btnContest_Click(sender As Object, e As EventArgs) Handles btnContest.Click
@@ -248,7 +248,7 @@ Public Class Win1010Import
                 rec.tenten = daily.tenten
                 rec.vp = daily.vp
                 rec.band = GetBand(daily.band)
-                rec.eqsl = daily.qsl
+                rec.qsl = daily.qsl
                 rec.epc = daily.epc
                 rec.p070 = daily.p070
                 rec.qrz = "0"
@@ -412,7 +412,7 @@ Public Class Win1010Import
                     rec.newco = ch95.newco
                     rec.newcty = ch95.newcty
                     rec.bar = ch95.bar
-                    rec.eqsl = ch95.qsl
+                    rec.qsl = ch95.qsl
                     rec.cobar = ch95.cobar
                     rec.vpbar = ch95.vpbar
                     rec.mbar = ch95.mbar

@@ -98,13 +98,14 @@ Public Class ImportExportTests
     End Sub
 
     ' ADIF field parsing: a date tag anywhere in the record, with or without its type letter; RST
-    ' defaults by mode; band default; state and county only for DXCC 291, CNTY's length that of
+    ' defaults by mode; band default; state and county only for DXCC 291 or none, CNTY's length that of
     ' "State,County" as the standard has it, even at the end of the record.
     <Theory>
     <InlineData("<call:5>K1IEE <qso_date:8:d>20240115 <time_on:4>1435 <mode:2>CW <dxcc:3>291 <state:2>MA <cnty:12>MA,MIDDLESEX",
                 "2024-01-15 14:35:00|K1IEE|599|10M|MA|Middlesex|United States")>
     <InlineData("<QSO_DATE:8>20231231<TIME_ON:6>235959<CALL:5>DL1IF<BAND:3>20M<DXCC:3>230<STATE:2>TX",
                 "2023-12-31 23:59:00|DL1IF|59|20M|||Germany")>
+    <InlineData("<QSO_DATE:8>20231231<TIME_ON:4>2359<CALL:5>K1IEL<STATE:2>TX<CNTY:9>TX,DALLAS", "2023-12-31 23:59:00|K1IEL|59|10M|TX|Dallas|United States")>
     Public Sub AdifRecordFieldsAreRead(line As String, expected As String)
         Dim r = Adif.ProcessADIFLine(line)
         Assert.Equal(expected, String.Join("|", r._datetime, r.callsign, r.RstSnt, r.Band, r.State, r.County, r.Country))
@@ -188,6 +189,7 @@ Public Class ImportExportTests
             Assert.Equal(New DateTime(2023, 10, 21, 14, 35, 0), CDate(app.Scalar("select Date_Time from log where Callsign='K1IEG'")))
             Assert.Equal("DL1IEH|Germany|15M|RTTY|3|4|6", app.Scalar("select Callsign||'|'||Country||'|'||Band||'|'||Mode||'|'||VP||'|'||EPC||'|'||P070 from log where Callsign='DL1IEH'"))
             Assert.Equal(New DateTime(2021, 1, 24, 9, 5, 0), CDate(app.Scalar("select Date_Time from log where Callsign='DL1IEH'")))
+            Assert.Equal("N|N", app.Scalar("select group_concat(QSL,'|') from log where Callsign in ('K1IEG','DL1IEH')"))
             Assert.Equal("K1IEK|OH|4242|CW|2", app.Scalar("select Callsign||'|'||State||'|'||TenTen||'|'||Mode||'|'||Points from Q95_IETEST"))
             Assert.Equal("1", app.Scalar("select count(*) from OMXYL where Pair1=990012 and Pair2=990013"))
             Assert.True(File.Exists(Module1.PublicFolder & "K1IEG.not"))
