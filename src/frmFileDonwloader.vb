@@ -5,6 +5,10 @@ Imports System.Net.ServicePointManager
 Public Class frmFileDonwloader
     Public Finished As Boolean = False
     Private StartTime As Date
+    ''' <summary>
+    ''' The file that execute moved to its .bak, or Nothing when there was none.
+    ''' </summary>
+    Private mBackedUp As String
 
     Private mtotalbytes As Integer = 0
     Private mBytes As Integer = 0
@@ -34,7 +38,8 @@ Public Class frmFileDonwloader
 
             ' Example: 1,536,000 bytes after 3 seconds gives 512,000 bytes per second; with
             ' 1,024,000 bytes left, TimeRemaining is 2.
-            TransferSpeed = Convert.ToInt64(mBytes / t.TotalSeconds)
+            ' No time has passed yet on the first event of the same clock tick: the speed is 0.
+            TransferSpeed = If(t.TotalSeconds > 0, Convert.ToInt64(mBytes / t.TotalSeconds), 0)
             If mTransferSpeed > 0 Then
                 TimeRemaining = Convert.ToInt64(byteRemaining / mTransferSpeed)
             Else
@@ -99,6 +104,7 @@ Public Class frmFileDonwloader
                 File.Delete(fpath & ".bak")
             End If
             File.Move(fpath, fpath & ".bak")
+            mBackedUp = fpath
         End If
 
         TextBox1.Text += struri + Environment.NewLine
@@ -125,6 +131,11 @@ Public Class frmFileDonwloader
         If Not e.Error Is Nothing Then
 
             TextBox1.Text += e.Error.Message + Environment.NewLine
+            ' The previous file, moved aside by execute, takes the failed download's place again.
+            If mBackedUp <> "" Then
+                If File.Exists(mBackedUp) Then File.Delete(mBackedUp)
+                File.Move(mBackedUp & ".bak", mBackedUp)
+            End If
 
         End If
 
@@ -132,7 +143,7 @@ Public Class frmFileDonwloader
 
             TextBox1.Text += "Download cancelled." + Environment.NewLine
 
-        Else
+        ElseIf e.Error Is Nothing Then
 
             TextBox1.Text += "Download complete." + Environment.NewLine
 

@@ -153,6 +153,23 @@ Public Class SettingsTests
         Assert.Equal(CInt(app.Scalar("select count(*) from " & table)), rows)
     End Sub
 
+    <Theory>
+    <InlineData(4, "k5", "callsign", "K5ABC")>
+    <InlineData(8, "ve", "old", "VE")>
+    Public Sub DatabaseUtilitiesSearchTheColumnTheSearchBoxNames(item As Integer, typed As String, column As String, found As String)
+        Dim values As New List(Of String)
+        app.AnswerNext("Dismiss",
+            Sub(w)
+                Dim u = DirectCast(w, frmDataUtility)
+                u.search.Text = typed
+                u.btnSearch.PerformClick()
+                values.AddRange(From r In u.bs1.Cast(Of DataRowView)() Select CStr(r(column)))
+            End Sub)
+        app.Form.DatabaseUtilitiesToolStripMenuItem.DropDownItems(item).PerformClick()
+        app.Pump()
+        Assert.Equal({found}, values.Distinct.ToArray)
+    End Sub
+
     ''' <summary>Types text into a cell of the grid's current row and leaves the cell, as a user does.</summary>
     Friend Shared Sub TypeInCell(g As DataGridView, column As String, text As String)
         g.CurrentCell = g.CurrentRow.Cells(column)
@@ -351,17 +368,23 @@ Public Class SettingsTests
         Dim server As New HttpListener
         server.Prefixes.Add("http://localhost:" & port & "/")
         server.Start()
+        ' The second request fails.
         Dim serve As New Thread(
             Sub()
-                Dim c = server.GetContext()
-                Dim body = Text.Encoding.ASCII.GetBytes("new data " & c.Request.Url.AbsolutePath)
-                c.Response.ContentLength64 = body.Length
-                c.Response.OutputStream.Write(body, 0, body.Length)
-                c.Response.Close()
+                For Each status In {200, 404}
+                    Dim c = server.GetContext()
+                    Dim body = Text.Encoding.ASCII.GetBytes("new data " & c.Request.Url.AbsolutePath)
+                    c.Response.StatusCode = status
+                    c.Response.ContentLength64 = body.Length
+                    c.Response.OutputStream.Write(body, 0, body.Length)
+                    c.Response.Close()
+                Next
             End Sub) With {.IsBackground = True}
         serve.Start()
         File.WriteAllText(Module1.PublicFolder & "update.dat", "old data")
         Dim url As String = "http://localhost:" & port & "/files/update.dat"
+        Dim files As String() = Nothing
+        Dim failed As String = ""
         Try
             app.AnswerNext("Close",
                 Sub(w)
@@ -369,14 +392,22 @@ Public Class SettingsTests
                     d.txtURL.Text = url
                     d.btnDownload.PerformClick()
                     PumpUntil(Function() Not Application.OpenForms.OfType(Of frmFileDonwloader).Any)
+                    files = {File.ReadAllText(Module1.PublicFolder & "update.dat"), File.ReadAllText(Module1.PublicFolder & "update.dat.bak")}
+                    d.btnDownload.PerformClick()
+                    Dim f = Application.OpenForms.OfType(Of frmFileDonwloader).Single
+                    AddHandler f.TextBox1.TextChanged, Sub() failed = f.TextBox1.Text
+                    PumpUntil(Function() Not Application.OpenForms.OfType(Of frmFileDonwloader).Any)
                 End Sub)
             app.Form.UpdateDatabasesToolStripMenuItem.PerformClick()
             app.Pump()
         Finally
             server.Close()
         End Try
+        Assert.Equal({"new data /files/update.dat", "old data"}, files)
+        ' A failed download says so, and the file it replaced is back in its place.
+        Assert.Contains("404", failed)
+        Assert.DoesNotContain("complete", failed)
         Assert.Equal("new data /files/update.dat", File.ReadAllText(Module1.PublicFolder & "update.dat"))
-        Assert.Equal("old data", File.ReadAllText(Module1.PublicFolder & "update.dat.bak"))
     End Sub
 
     <Fact>
