@@ -81,7 +81,8 @@ Public Class DXCluster
                       rxBuffer.AppendText(sData)
                       rxBuffer.SelectionStart = rxBuffer.TextLength
                       rxBuffer.ScrollToCaret()
-                      If Not txtSend.Focused Then rxBuffer.Focus()
+                      ' Focus stays where the user types, in the send box or in another window.
+                      If ContainsFocus And Not txtSend.Focused Then rxBuffer.Focus()
 
                       If sData.Contains("enter your call") Then
                           SendMessage(login)
