@@ -78,9 +78,8 @@ Module Adif
         ret = True
         recs = File.ReadAllText(filename)
 
-        ' Only an upper-case <EOH> passes this test; a file whose header ends in <eoh> is
-        ' rejected.
-        If recs.Contains(ADIFeor(2)) Or Not recs.Contains(ADIFeor(3)) Then
+        ' The header must end in <EOH> or <eoh>, the two forms the split below cuts at.
+        If Not (recs.Contains(ADIFeor(2)) Or recs.Contains(ADIFeor(3))) Then
             ret = False
             ErrorMessage =
                 "Incorreclty formattted ADIF header.  File is not usable"
@@ -91,7 +90,7 @@ Module Adif
         ' lines(0) is the text before the header marker. Markers in mixed case such as <Eoh> are
         ' not split on.
         lines = recs.Split(New String() {"<EOH>", "<eoh>", "<EOR>", "<eor>"}, StringSplitOptions.RemoveEmptyEntries)
-        If Not lines(0).Contains("<ADIF_VER") Then
+        If Not lines(0).ToUpper.Contains("<ADIF_VER") Then
             ErrorMessage = "Incorreclty formattted ADIF header. Missing ADIF version tag." & vbCrLf &
                            "This file may otherwise be useable.  Edit the file and insert the following" & vbCrLf &
                            "as text just before the <EOH> tag, save the file and try the import again" & vbCrLf &

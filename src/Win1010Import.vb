@@ -70,8 +70,8 @@ Public Class Win1010Import
             edContestPath.Text = value
             FileListBox1.Items.Clear()
             ' Only *.Q95 files are listed, so every entry has a dot for ImportContest95 to cut the
-            ' extension at.
-            Dim filenames() As String = Directory.GetFiles(value, "*.Q95")
+            ' extension at. A folder that does not exist, or an empty box, leaves the list empty.
+            Dim filenames() As String = If(Directory.Exists(value), Directory.GetFiles(value, "*.Q95"), New String() {})
             For Each fname In filenames
                 ' Drops the folder and its separator so the list shows bare file names.
                 ' ImportContest95 joins them back to ContestPath.

@@ -111,6 +111,15 @@ Public Class ImportExportTests
         Assert.Equal(expected, String.Join("|", r._datetime, r.callsign, r.RstSnt, r.Band, r.State, r.County, r.Country))
     End Sub
 
+    ' ADIF tags are read in either case: a header in lower case, ended by <eoh>, passes the check.
+    <Fact>
+    Public Sub AdifHeaderInLowerCaseIsAccepted()
+        Dim file As String = Path.Combine(dir, "lower.adi")
+        IO.File.WriteAllText(file, "Test <adif_ver:5>3.1.0 <eoh>" & vbLf & "<call:5>K1IEM <dxcc:3>291 <eor>" & vbLf)
+        Dim message As String = ""
+        Assert.True(Adif.CheckADIFFile(file, message), message)
+    End Sub
+
     ' Writes values into a fixed-size record: text padded with spaces, numbers little-endian.
     Private Shared Sub Put(b As Byte(), at As Integer, s As String, width As Integer)
         Text.Encoding.ASCII.GetBytes(s.PadRight(width)).CopyTo(b, at)
@@ -157,6 +166,30 @@ Public Class ImportExportTests
             Module1.dm.ExecuteNonQuery("delete from DB95; insert into DB95 select * from ie_db95; drop table ie_db95")
         End Try
     End Function
+
+    ' Without a C:\Win1010 folder the window opens with an empty contest list, and the contest path box
+    ' can be cleared and left.
+    <Fact>
+    Public Sub ImportWin1010OpensWithoutTheOldFolder()
+        Dim old As String = Environment.CurrentDirectory
+        Dim seen As String = Nothing
+        Try
+            Environment.CurrentDirectory = dir
+            app.AnswerNext("Cancel",
+                Sub(f)
+                    Dim w = DirectCast(f, Win1010Import)
+                    w.edContestPath.Focus()
+                    w.edContestPath.Text = ""
+                    w.edCh95Path.Focus()
+                    seen = w.FileListBox1.Items.Count & "|" & w.ContestPath
+                End Sub)
+            app.Form.Win1010ToolStripMenuItem.PerformClick()
+            app.Pump()
+            Assert.Equal("0|", seen)
+        Finally
+            Environment.CurrentDirectory = old
+        End Try
+    End Sub
 
     <Fact>
     Public Sub ImportWin1010ReadsTheOldFiles()
